@@ -1,0 +1,64 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCancelIndex As System.Windows.Forms.Button
+    Friend WithEvents cmdGoIndex As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents bCancel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents picTextBox As System.Windows.Forms.PictureBox
+    Friend WithEvents BtnColor As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnFormat As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ImageListlarge As System.Windows.Forms.ImageList
+    Friend WithEvents TabOCR As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbOCRTopThird As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOCRTopCenter As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOCRAllZones As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOCRTopRight As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOCRTopLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbOCRUseGoogle As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOCRUseLanmeRix As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkOCRRemGarbage As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRRemoveUnderlines As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRInvert As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRAutoRotate As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRisOthers As System.Windows.Forms.CheckBox
+    Friend WithEvents txtOCRNumericChars As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents chkOCRisNumeric As System.Windows.Forms.CheckBox
+    Friend WithEvents txtOCRSpecialCharacters As System.Windows.Forms.TextBox
+    Friend WithEvents chkOCRisLower As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRisUpper As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRRemoveSpaces As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRDespeckle As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRRemoveGridLines As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOCRThickenCharacters As System.Windows.Forms.CheckBox
+    Friend WithEvents tabBarcode As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtCSVDelimiter As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblMinimallength As System.Windows.Forms.Label
+
+End Class

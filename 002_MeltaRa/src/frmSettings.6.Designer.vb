@@ -1,0 +1,57 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BarcodeMinLength As DevComponents.Editors.IntegerInput
+    Friend WithEvents txtLineJump As System.Windows.Forms.TextBox
+    Friend WithEvents txtSkewTolerance As System.Windows.Forms.TextBox
+    Friend WithEvents txtNoiseReduction As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents chkUseOverSampling As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMedianFilter As System.Windows.Forms.CheckBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupLinear As System.Windows.Forms.GroupBox
+    Friend WithEvents chkQRCodes As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNoStartStop As System.Windows.Forms.CheckBox
+    Friend WithEvents CodeDataMatrix As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents codePDF417 As System.Windows.Forms.CheckBox
+    Friend WithEvents PatchCode As System.Windows.Forms.CheckBox
+    Friend WithEvents Code25Non As System.Windows.Forms.CheckBox
+    Friend WithEvents Code39Ext As System.Windows.Forms.CheckBox
+    Friend WithEvents EAN13 As System.Windows.Forms.CheckBox
+    Friend WithEvents UPCE As System.Windows.Forms.CheckBox
+    Friend WithEvents I25 As System.Windows.Forms.CheckBox
+    Friend WithEvents Code128 As System.Windows.Forms.CheckBox
+    Friend WithEvents EAN8 As System.Windows.Forms.CheckBox
+    Friend WithEvents UPCA As System.Windows.Forms.CheckBox
+    Friend WithEvents Code93 As System.Windows.Forms.CheckBox
+    Friend WithEvents Codabar As System.Windows.Forms.CheckBox
+    Friend WithEvents Code39 As System.Windows.Forms.CheckBox
+    Friend WithEvents tabSplitRename As System.Windows.Forms.TabPage
+    Friend WithEvents grpSplitting As System.Windows.Forms.GroupBox
+    Friend WithEvents btnManualSplit As System.Windows.Forms.RadioButton
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtRegexBarcodePattern As System.Windows.Forms.TextBox
+    Friend WithEvents chkRemoveIfContains As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents optBCSearchRL As System.Windows.Forms.RadioButton
+    Friend WithEvents optBCSearchLR As System.Windows.Forms.RadioButton
+    Friend WithEvents optBCSearchTB As System.Windows.Forms.RadioButton
+    Friend WithEvents txtBCContains As System.Windows.Forms.TextBox
+    Friend WithEvents chkSplitIfContains As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRemoveSeparationSheet As System.Windows.Forms.CheckBox
+    Friend WithEvents txtBlankSplit As System.Windows.Forms.TextBox
+    Friend WithEvents lblBlankSplit As System.Windows.Forms.Label
+    Friend WithEvents lblPages As System.Windows.Forms.Label
+    Friend WithEvents txtPagesPer As System.Windows.Forms.TextBox
+    Friend WithEvents btnNoSplit As System.Windows.Forms.RadioButton
+    Friend WithEvents btnSplitatBarcodes As System.Windows.Forms.RadioButton
+    Friend WithEvents btnSplitnPages As System.Windows.Forms.RadioButton
+    Friend WithEvents btnSplitatBlanks As System.Windows.Forms.RadioButton
+    Friend WithEvents tabPDF As System.Windows.Forms.TabPage
+    Friend WithEvents grpBookmarks As System.Windows.Forms.GroupBox
+    Friend WithEvents chkBookMarkSplits As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBookMarkPages As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox25 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAppendPDF As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPDFA As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAutoInvert As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPDFISMono As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents GroupPDFSecurity As System.Windows.Forms.GroupBox
+    Friend WithEvents chkDisallowModify As System.Windows.Forms.CheckBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtConfirmUserPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtUserPassword As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPDFConfirm As System.Windows.Forms.TextBox
+    Friend WithEvents ChkEncrypt As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxPDFPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblPDFPassword As System.Windows.Forms.Label
+    Friend WithEvents lblPDFEncryption As System.Windows.Forms.Label
+    Friend WithEvents ComboPDFEncryption As System.Windows.Forms.ComboBox
+    Friend WithEvents ChkLinearize As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkDisAllowCutCopy As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDisAllowPrint As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioPDFExtract As System.Windows.Forms.RadioButton
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents cmbResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents radioPDFColor As System.Windows.Forms.RadioButton
+    Friend WithEvents radioPDFGrey As System.Windows.Forms.RadioButton
+    Friend WithEvents radioPDFBW As System.Windows.Forms.RadioButton
+    Friend WithEvents tabFileSplitIndex As System.Windows.Forms.TabPage
+    Friend WithEvents GrpIndex As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdEditProfile As System.Windows.Forms.Button
+    Friend WithEvents combIndexProfile As System.Windows.Forms.ComboBox
+    Friend WithEvents grpIndexData As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAutoIndex As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUseInternalProfiles As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSavetoCSV As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSavetoXML As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSavetoDB As System.Windows.Forms.CheckBox
+    Friend WithEvents grpTargetDB As System.Windows.Forms.GroupBox
+    Friend WithEvents optODBC As System.Windows.Forms.RadioButton
+    Friend WithEvents btnCabAuthenticate As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents optDBCabinet As System.Windows.Forms.RadioButton
+    Friend WithEvents optExcell As System.Windows.Forms.RadioButton
+    Friend WithEvents txtspLibrary As System.Windows.Forms.TextBox
+    Friend WithEvents lblspLibrary As System.Windows.Forms.Label
+    Friend WithEvents optSharePoint As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAccess As System.Windows.Forms.Button
+    Friend WithEvents lblSQL4 As System.Windows.Forms.Label
+    Friend WithEvents txtTableName As System.Windows.Forms.TextBox
+    Friend WithEvents lblTableName As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSQLPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSQLLogin As System.Windows.Forms.TextBox
+    Friend WithEvents txtSQLServer As System.Windows.Forms.TextBox
+    Friend WithEvents txtSQLDBName As System.Windows.Forms.TextBox
+    Friend WithEvents lblSQL6 As System.Windows.Forms.Label
+    Friend WithEvents lblSQL5 As System.Windows.Forms.Label
+    Friend WithEvents lblSQL2 As System.Windows.Forms.Label
+    Friend WithEvents lblSQL1 As System.Windows.Forms.Label
+    Friend WithEvents txtIndexAccessDB As System.Windows.Forms.TextBox
+    Friend WithEvents lblAccess As System.Windows.Forms.Label
+    Friend WithEvents optDBSQL As System.Windows.Forms.RadioButton
+    Friend WithEvents optDBAccess As System.Windows.Forms.RadioButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents tabBatchRenew As System.Windows.Forms.TabPage
+    Friend WithEvents grpImgEnhance As System.Windows.Forms.GroupBox
+    Friend WithEvents grpRotate As System.Windows.Forms.GroupBox
+    Friend WithEvents rbrotate270 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbrotatenone As System.Windows.Forms.RadioButton
+    Friend WithEvents rbrotate180 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbrotate90 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkBlankPages As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents chkAutoRotate As System.Windows.Forms.CheckBox
+    Friend WithEvents chkInvertText As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRemLines As System.Windows.Forms.CheckBox
+    Friend WithEvents grpColor As System.Windows.Forms.GroupBox
+    Friend WithEvents chkFormClarify As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSensitivity As System.Windows.Forms.TextBox
+    Friend WithEvents lblSensitivity As System.Windows.Forms.Label
+    Friend WithEvents txtThreshold As System.Windows.Forms.TextBox
+    Friend WithEvents lblThreshold As System.Windows.Forms.Label
+    Friend WithEvents chkAdvClarify As System.Windows.Forms.CheckBox
+    Friend WithEvents grpDespeckle As System.Windows.Forms.GroupBox
+    Friend WithEvents chkRemoveNoise As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSpeckle1 As System.Windows.Forms.Label
+    Friend WithEvents txtSpeckle As System.Windows.Forms.TextBox
+    Friend WithEvents grpThickenThin As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioNoneThickenThin As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioThin As System.Windows.Forms.RadioButton
+    Friend WithEvents radioThicken As System.Windows.Forms.RadioButton
+    Friend WithEvents chkRemoveHalftones As System.Windows.Forms.CheckBox
+    Friend WithEvents grpCrop As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAutoCrop As System.Windows.Forms.CheckBox
+    Friend WithEvents txtBorderSize As System.Windows.Forms.TextBox
+    Friend WithEvents lblMarginSize1 As System.Windows.Forms.Label
+    Friend WithEvents chkSmoothChars As System.Windows.Forms.CheckBox
+    Friend WithEvents chkStraightenPage As System.Windows.Forms.CheckBox
+    Friend WithEvents tabRouting As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox14 As GroupBox
+    Friend WithEvents LinkLabel1 As LinkLabel
+End Class
