@@ -15,7 +15,7 @@ Module Module1
     ''' not survive a round trip through the INI file.
     ''' </summary>
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal lSize As Integer, ByVal lpfilename As String) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFileName As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpKeyName As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpString As String, ByVal lplFileName As String) As Integer
     Private Declare Function GetPrivateProfileSectionNames Lib "KERNEL32.DLL" Alias "GetPrivateProfileSectionNamesA" (ByVal lpReturnedString() As Byte, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
 
     Public MyProcessFolder As spProcessFolder
@@ -1602,10 +1602,10 @@ whoa:
             MonthStr = CStr(Month(myDate))
         End If
         YearStr = CStr(Year(myDate))
-        If Day(myDate) < 10 Then
-            DayStr = "0" & CStr(Day(myDate))
+        If DateAndTime.Day(myDate) < 10 Then
+            DayStr = "0" & CStr(DateAndTime.Day(myDate))
         Else
-            DayStr = CStr(Day(myDate))
+            DayStr = CStr(DateAndTime.Day(myDate))
         End If
         ' With no DateFormat the date is MMddyyyy: month 3 and day 5 give "0305" followed by the
         ' four-digit year. A non-empty DateFormat is passed to Format instead.

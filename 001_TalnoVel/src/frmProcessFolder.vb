@@ -36,7 +36,7 @@ Public Class frmProcessFolder
     End Sub
 
     Private Sub frmProcessFolder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MainForm.StatusLabel1.Text = ""
+        frmMain.StatusLabel1.Text = ""
         lblProcessFileTitle.Text = ""
         lblProcessFile.Text = ""
         Init_Profiles()

@@ -319,7 +319,7 @@ L0:
                 Next i
 
                 btnExecute.Enabled = True
-                SetUIObjects(ProgressBar, lblPage)
+                SetUIObjects(PBarPage, lblPage)
                 txtPageSelected.Text = ""
 
                 If Path.GetExtension(OpenFileDialog1.FileName).ToLower = ".pdf" Then

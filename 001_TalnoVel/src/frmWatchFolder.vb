@@ -14,7 +14,7 @@ Public Class frmWatchFolder
     Dim SelectedFolder As Integer
 
     Private Sub frmWatchFolder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MainForm.StatusLabel1.Text = ""
+        frmMain.StatusLabel1.Text = ""
 
         ' The two status icons share one position, so toggling their visibility swaps them in
         ' place.

@@ -326,10 +326,10 @@ Module mIndexFile
         Else
             strMonth = Month(DtNowTimestamp)
         End If
-        If Day(DtNowTimestamp) < 10 Then
-            strDay = "0" & Day(DtNowTimestamp)
+        If DateAndTime.Day(DtNowTimestamp) < 10 Then
+            strDay = "0" & DateAndTime.Day(DtNowTimestamp)
         Else
-            strDay = Day(DtNowTimestamp)
+            strDay = DateAndTime.Day(DtNowTimestamp)
         End If
 
         strTempTimeStamp1 = Year(DtNowTimestamp) & "-" & strMonth & "-" & strDay

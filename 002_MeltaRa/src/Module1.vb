@@ -457,7 +457,7 @@ Module Module1
    lpReturnedString As String, ByVal lSize As Integer, ByVal lpfilename As String) As Integer
 
     Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" _
-        (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, _
+        (ByVal lpApplicationName As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpKeyName As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpString As String, _
         ByVal lplFileName As String) As Integer
 
     'Copy INI Section
@@ -1689,10 +1689,10 @@ IRSaveProfileErr:
         Else
             sMonth = Month(nows)
         End If
-        If Day(nows) < 10 Then
-            sDay = "0" & Day(nows)
+        If DateAndTime.Day(nows) < 10 Then
+            sDay = "0" & DateAndTime.Day(nows)
         Else
-            sDay = Day(nows)
+            sDay = DateAndTime.Day(nows)
         End If
         nowyear = Year(nows)
         ' The date is month, day and four-digit year, with month and day padded to two digits: 5

@@ -173,7 +173,7 @@ Module ModuleComm
         Return ShowMessage
     End Function
     Public Function fujShowMessage(ByVal inString As String, ByVal Yesbtn As Boolean, ByVal Nobtn As Boolean, ByVal okBtn As Boolean) As MsgBoxResult
-
+        Return ShowMessage(inString, Yesbtn, Nobtn, okBtn)
 
     End Function
     Public Sub LoadUserDataSet()

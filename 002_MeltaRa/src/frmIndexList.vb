@@ -103,16 +103,16 @@ Public Class frmIndexList
 
     Private Sub cmdEdit_Click(sender As Object, e As EventArgs) Handles cmdEdit.Click
 
-        tempIndexMode = "EDIT"
+        TalnoVel.Module1.tempIndexMode = "EDIT"
         ' Edit is enabled only while an item is selected, so SelectedItem is not Nothing here.
-        tempIndexName = listIndex.SelectedItem.ToString()
+        TalnoVel.Module1.tempIndexName = listIndex.SelectedItem.ToString()
         ' This form treats a non-empty return name after the dialog as a saved profile, so it is
         ' cleared first.
-        tempIndexNameReturn = ""
+        TalnoVel.Module1.tempIndexNameReturn = ""
 
         Dim frm As New frmIndexSettings()
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If tempIndexNameReturn <> "" Then
+            If TalnoVel.Module1.tempIndexNameReturn <> "" Then
                 Call EnableButtons()
             End If
         End If
@@ -121,9 +121,9 @@ Public Class frmIndexList
 
     Private Sub cmdNew_Click(sender As Object, e As EventArgs) Handles cmdNew.Click
 
-        tempIndexMode = "NEW"
-        tempIndexNameReturn = ""
-        tempIndexName = ""
+        TalnoVel.Module1.tempIndexMode = "NEW"
+        TalnoVel.Module1.tempIndexNameReturn = ""
+        TalnoVel.Module1.tempIndexName = ""
 
         Dim tempStr As String = (InputBox("Enter a New Index Profile Name", "Create a New Index Profile"))
 
@@ -135,12 +135,12 @@ Public Class frmIndexList
             Exit Sub
         End If
 
-        tempIndexName = tempStr
+        TalnoVel.Module1.tempIndexName = tempStr
         Dim frm As New frmIndexSettings()
         frm.ShowDialog()
 
-        If tempIndexNameReturn <> "" Then
-            listIndex.Items.Add(tempIndexNameReturn)
+        If TalnoVel.Module1.tempIndexNameReturn <> "" Then
+            listIndex.Items.Add(TalnoVel.Module1.tempIndexNameReturn)
             If (listIndex.Items.Count > 0) Then listIndex.SelectedIndex = listIndex.Items.Count - 1
             listIndex.Refresh()
             Call EnableButtons()

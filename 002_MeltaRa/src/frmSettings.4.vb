@@ -757,7 +757,7 @@ L0:
             ButtonProps.SavetoCSV = False
         End If
     End Sub
-    Private Sub txtCSVDelimiter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCSVDelimiter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCSVDelimiter.TextChanged
         dfBarCode.CSVDelimiter = txtCSVDelimiter.Text
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)

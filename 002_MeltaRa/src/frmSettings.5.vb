@@ -306,7 +306,7 @@ Partial Public Class frmSettings
     ''' <summary>
     ''' Also enables the folder box and browse button only while folder indexing is on.
     ''' </summary>
-    Private Sub chkFolderIndex_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkFolderIndex_CheckedChanged(sender As Object, e As EventArgs) Handles chkFolderIndex.CheckedChanged
         ButtonProps.ProcessFolder = chkFolderIndex.Checked
         btnIndexFolderBrowse.Enabled = chkFolderIndex.Checked
         txtIndexFolder.Enabled = chkFolderIndex.Checked

@@ -48,7 +48,7 @@ Public Class frmUploadConfirm
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
-        Dim frmIndexFile As New frmIndexFile
+        Dim frmIndexFile As New TalnoVel.frmIndexDesktop
         frmIndexFile.Show()
         Close()
     End Sub

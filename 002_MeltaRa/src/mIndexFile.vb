@@ -374,10 +374,10 @@ Module mIndexFile
         Else
             strDateTemp = Month(locdateString)
         End If
-        If Day(locdateString) < 10 Then
-            strDayTemp = "0" & Day(locdateString)
+        If DateAndTime.Day(locdateString) < 10 Then
+            strDayTemp = "0" & DateAndTime.Day(locdateString)
         Else
-            strDayTemp = Day(locdateString)
+            strDayTemp = DateAndTime.Day(locdateString)
         End If
         ' Access gets yyyy/MM/dd and other databases get yyyy-MM-dd. Month and day are
         ' zero-padded, so month 3 and day 5 become 03 and 05.

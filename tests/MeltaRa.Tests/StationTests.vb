@@ -1,0 +1,94 @@
+Public Class StationTests
+    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "MeltaRaTests_" & Guid.NewGuid.ToString("N"))
+
+    ''' <summary>Writes a site INI and its selected profile (output and source folders exist) and starts the station.</summary>
+    Private Function Start() As String
+        Directory.CreateDirectory(Path.Combine(Dir, "out"))
+        Directory.CreateDirectory(Path.Combine(Dir, "in"))
+        File.WriteAllText(Path.Combine(Dir, "in", "scan1.pdf"), "%PDF-1.4")
+        Dim profile = Path.Combine(Dir, "profile.ini")
+        File.WriteAllLines(profile, {"ImageRamp Profile", "[io]", "DestFolder=" & Path.Combine(Dir, "out"), "SourceFolder=" & Path.Combine(Dir, "in"),
+                                     "NameMask=%BaseName_%Date", "HttpServer=127.0.0.1", "[splitting]", "PagesPerDoc=2", "SplitMode=2", "[barcodes]", "Type=5"})
+        Dim site = Path.Combine(Dir, "site.ini")
+        File.WriteAllLines(site, {"[General]", "CompanyName=Acme", "ScannerSerial=SN-42", "Language=English", "SelectedProfile=" & profile})
+        StartStation(site)
+        Return profile
+    End Function
+
+    <Fact>
+    Public Sub StartLoadsSiteInfoAndProfile()
+        Dim profile = Start()
+        Assert.Equal("Acme", LanmeRixDefaults.CompanyName)
+        Assert.Equal("SN-42", IRSession.ScannerID)
+        Assert.Equal("Acme", IRSession.Company)
+        Assert.Equal(profile, IRSession.SelectedProfile)
+        Assert.Equal(Path.Combine(Dir, "out"), ButtonProps.DestFolder)
+        Assert.Equal(2S, ButtonProps.PagesPer)
+        Assert.Equal(2S, ButtonProps.SplitMode)
+        Assert.Equal(5L, dfBarCode.Type)
+        Assert.NotNull(langMainDic)
+        Assert.True(IRSession.isConnect)
+        Assert.False(IRSession.Authorized)
+        Assert.Equal(1, eFiles.Count)
+        Assert.Equal("scan1.pdf", eFiles(1).Name)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsSavedThroughTheFormReadBack()
+        Dim profile = Start()
+        Dim newOut = Path.Combine(Dir, "out2")
+        Directory.CreateDirectory(newOut)
+        Using f As New frmSettings With {.StartupTab = "splitting"}
+            f.Show()
+            Application.DoEvents()
+            f.txtRouteFolder.Text = newOut
+            f.txtBaseName.Text = "Doc_%Bar1"
+            f.txtUploadServer.Text = "ftp.example.test"
+            f.chkIsSecureFTP.Checked = True
+            f.Code128.Checked = False
+            f.I25.Checked = True
+            f.chkSoftKeyboard.Checked = True
+            f.txtLineJump.Text = "3"
+            f.cmdSave.PerformClick()
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        ButtonProps = Nothing
+        dfBarCode = Nothing
+        Assert.True(IRLoadProfile(profile))
+        Assert.Equal(newOut, ButtonProps.DestFolder)
+        Assert.Equal("Doc_%Bar1", ButtonProps.NameMask)
+        Assert.Equal("ftp.example.test", ButtonProps.HttpServer)
+        Assert.True(ButtonProps.FTPisSecure)
+        Assert.True(ButtonProps.SoftKeyboard)
+        Assert.Equal(1L Or 8L, dfBarCode.Type)
+        Assert.Equal(3, dfBarCode.LineJump)
+        Assert.Equal(newOut, GetINISetting(profile, "io", "DestFolder"))
+    End Sub
+
+    ''' <summary>Presses a button of the open frmMsgBox from a timer while ShowMessage waits.</summary>
+    Private Function Answer(ByVal text As String, ByVal yes As Boolean, ByVal no As Boolean, ByVal ok As Boolean, ByVal press As Func(Of frmMsgBox, Button), ByRef shown As String) As MsgBoxResult
+        Dim seen As String = Nothing
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim box = Application.OpenForms.OfType(Of frmMsgBox).FirstOrDefault
+                                   If box Is Nothing OrElse Not box.Visible Then Return
+                                   t.Stop()
+                                   seen = box.txtMessage.Text & "|" & box.cmdYes.Visible & box.cmdNO.Visible & box.cmdOK.Visible
+                                   press(box).PerformClick()
+                               End Sub
+            t.Start()
+            Answer = ShowMessage(text, yes, no, ok)
+        End Using
+        shown = seen
+    End Function
+
+    <Fact>
+    Public Sub ShowMessageShowsTextAndReturnsThePressedButton()
+        Dim shown As String = Nothing
+        Assert.Equal(MsgBoxResult.No, Answer("Delete the scan?", True, True, False, Function(b) b.cmdNO, shown))
+        Assert.Equal("Delete the scan?|TrueTrueFalse", shown)
+        Assert.Equal(MsgBoxResult.Yes, Answer("Again?", True, True, False, Function(b) b.cmdYes, shown))
+        Assert.Equal(MsgBoxResult.Ok, Answer("Saved.", False, False, True, Function(b) b.cmdOK, shown))
+        Assert.Equal("Saved.|FalseFalseTrue", shown)
+    End Sub
+End Class
