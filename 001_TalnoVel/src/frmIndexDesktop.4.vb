@@ -253,6 +253,7 @@ Partial Public Class frmIndexDesktop
                     If Directory.Exists(ButtonProps.DestinationPathWithSubFolder) = False Then
                         Directory.CreateDirectory(ButtonProps.DestinationPathWithSubFolder)
                     End If
+                    TargetFilename = ButtonProps.DestinationPathWithSubFolder & "\" & TargetFilename & fileExt
                 Else
                     ButtonProps.DestinationPathWithSubFolder = ""
                     'Set the proposed destination path for the next file.

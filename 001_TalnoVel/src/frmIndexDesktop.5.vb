@@ -424,7 +424,17 @@ Partial Public Class frmIndexDesktop
     End Sub
     Private Sub NumericKeyboard()
         Try
-
+            If NumericKeypad1 Is Nothing Then
+                NumericKeypad1 = New NumericKeypad
+                AddHandler NumericKeypad1.PadPress, AddressOf NumericKeypad1_PadPress
+                AddHandler NumericKeypad1.BackspacePress, AddressOf NumericKeypad1_BackspacePress
+                AddHandler NumericKeypad1.LeftPress, AddressOf NumericKeypad1_LeftPress
+                AddHandler NumericKeypad1.RightPress, AddressOf NumericKeypad1_RightPress
+                SplitContainer3.Panel2.Controls.Add(NumericKeypad1)
+            End If
+            NumericKeypad1.Location = New Point(4, Math.Max(0, SplitContainer3.Panel2.Height - NumericKeypad1.Height - 4))
+            NumericKeypad1.Visible = True
+            NumericKeypad1.BringToFront()
         Catch ex As Exception
         End Try
 
@@ -551,10 +561,11 @@ Partial Public Class frmIndexDesktop
     Private Sub SetFocus()
 
         If Not IsNothing(myTextControl) Then
+            myTextControl.Focus()
             Exit Sub
         End If
         If Not IsNothing(myComboControl) Then
-
+            myComboControl.Focus()
         End If
 
     End Sub

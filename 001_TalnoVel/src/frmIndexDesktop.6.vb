@@ -258,7 +258,7 @@ Partial Public Class frmIndexDesktop
                 Dim CsClass As Guid = New Guid("C428DD94-A519-4FDB-BD43-10E1B86CE59C")
                 ' Late-bound COM creation from the CLSID. If the DLL is not registered, this
                 ' throws and the Catch below shows the likely causes.
-                ModuleExtractnSplit.NsOCR = Activator.CreateInstance(Type.GetTypeFromCLSID(CsClass))
+                ModuleExtractnSplit.NsOCR = New NSOCRLib.NSOCRClass
 
                 ModuleExtractnSplit.NsOCR.Engine_Initialize()
 

@@ -24,7 +24,6 @@ Public Class frmSetLineOptions
         If ButtonProps.LineMode = 3 Or ButtonProps.LineMode = 0 Then
             HVLineMode.Checked = True
         End If
-        HVLineMode.Checked = True
     End Sub
 
     ''' <summary>

@@ -190,7 +190,7 @@ Partial Public Class frmSettings
         End If
     End Sub
 
-    Private Sub combOCRLanguage_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub combOCRLanguage_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbOcrLanguage.SelectedIndexChanged
         ButtonProps.OCRLanguage = cmbOcrLanguage.Text
     End Sub
 
@@ -834,7 +834,11 @@ Partial Public Class frmSettings
         End If
         ' The profile is saved before the OCR engine settings. The OCR settings are written only
         ' when the lanmerix mode is selected and OCR-to-PDF is on.
-        Call OASaveProfile(pubSelectedProfile)
+        If Not ProfileIsValid() Then Exit Sub
+        If Not OASaveProfile(pubSelectedProfile) Then
+            ShowMessage("The profile could not be saved", False, False, True)
+            Exit Sub
+        End If
 
         If ButtonProps.OCRMode.ToLower = "lanmerix" And ButtonProps.OCRtoPDF Then
             SaveNicomSettings()
@@ -846,7 +850,9 @@ Partial Public Class frmSettings
     End Sub
 
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
-
+        ' FormClosing puts back the profile as it was when the form opened.
+        Me.DialogResult = DialogResult.Cancel
+        If Not Modal Then Close()
     End Sub
 
 End Class

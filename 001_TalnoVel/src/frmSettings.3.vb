@@ -182,7 +182,7 @@ L0:
         lblBlank.Visible = chkRemoveBlankPages.Checked
         intBPRatio.Visible = chkRemoveBlankPages.Checked
     End Sub
-    Private Sub intInputBPRatio_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub intInputBPRatio_ValueChanged(sender As System.Object, e As System.EventArgs) Handles intBPRatio.ValueChanged
         ' NumericUpDown.Value is Decimal; BlankPageSize takes a Double.
         ButtonProps.BlankPageSize = Convert.ToDouble(intBPRatio.Value)
     End Sub
@@ -284,7 +284,7 @@ L0:
         ButtonProps.SaveHeaderPages = chkSaveHeaderPages.Checked
 
     End Sub
-    Private Sub intInputHeaderPages_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub intInputHeaderPages_ValueChanged(sender As Object, e As EventArgs) Handles intInputHeaderPages.ValueChanged
         ButtonProps.HeaderSize = intInputHeaderPages.Value
     End Sub
 

@@ -10,6 +10,8 @@ Partial Class frmSettings
             thumbRegex.MultiSelect = True
             thumbRegex.SelectedThumbnailBackColor = Color.Green
             Dim Splitcount As Integer = 0
+            ' Without barcodes the preview first reads the sample's split text and fields under the rules as they stand.
+            If ButtonProps.SplitMode <> 3 And locFileName <> "" Then btnRegexExecute_Click(sender, e)
             ' myPages is indexed from 1 while thumbnail items start at 0, hence cnt - 1 on every
             ' thumbnail call. myPages must hold entries 1 through PageCount.
             For cnt As Integer = 1 To GdViewerRegex.PageCount

@@ -49,29 +49,44 @@ Module Station
     End Sub
 
     ''' <summary>
-    ''' Copies each field of src whose name and type the boxed dst also has; returns dst.
+    ''' Copies each field of src that the boxed dst has under the same name (any case) and type; returns
+    ''' dst. (ValueType, not Object: Visual Basic copies a boxed structure held in an Object at each use.)
     ''' </summary>
-    Private Function HandOver(ByVal src As Object, ByVal dst As Object) As Object
+    Private Function HandOver(ByVal src As ValueType, ByVal dst As ValueType) As ValueType
         For Each f In src.GetType.GetFields
-            Dim d = dst.GetType.GetField(f.Name)
+            Dim d = dst.GetType.GetField(f.Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
             If d IsNot Nothing AndAlso d.FieldType Is f.FieldType Then d.SetValue(dst, f.GetValue(src))
         Next
         Return dst
     End Function
 
     ''' <summary>
-    ''' 002's processing call, joined to TalnoVel's engine: hands the profile (ButtonProps, dfBarCode)
-    ''' over to TalnoVel's Module1, prepares ActiveFile as TalnoVel's Process Folder job does, runs
-    ''' ProcessFile and takes SplitFiles/ActiveFile back. ImageProcessed tells whether split files came out.
+    ''' 002's processing call, joined to TalnoVel's engine: hands the profile over to TalnoVel's Module1
+    ''' (fields of the same name, and those the engine reads under other names), prepares ActiveFile as
+    ''' TalnoVel's Process Folder job does, runs ProcessFile and takes SplitFiles (from 1) and ActiveFile
+    ''' back. ImageProcessed tells whether a split file was written.
     ''' </summary>
     Public Sub processFile(ByVal File As String, ByVal n As Integer)
         Dim pb As New ProgressBar, lbl As New Label, viewer As New GdPicture11.GdViewer
         ImageProcessed = False
         Try
             TalnoVel.Module1.ButtonProps = HandOver(ButtonProps, TalnoVel.Module1.ButtonProps)
-            TalnoVel.Module1.ButtonProps.DestinationPath = ButtonProps.DestFolder
             TalnoVel.Module1.dfBarcode = HandOver(dfBarCode, TalnoVel.Module1.dfBarcode)
-            TalnoVel.Module1.SplitFiles = New TalnoVel.Module1.FileList(1000) {}
+            With TalnoVel.Module1.ButtonProps
+                .DestinationPath = ButtonProps.DestFolder
+                .SaveToJPG = LCase(ButtonProps.Format) = "jpg"
+                .AppendToExisting = ButtonProps.PDFAppendtoExisting
+                .OnlySplitBCContains = ButtonProps.SplitIfContains
+                .BCContainsText = ButtonProps.BCContains
+                .ExportCSVofBarcodes = ButtonProps.SavetoCSV
+                .SmoothCharacters = ButtonProps.SmoothChars
+            End With
+            With TalnoVel.Module1.dfBarcode
+                .FileRename = ButtonProps.NameMask <> ""
+                .FileRenameString = ButtonProps.NameMask
+                .AddFolder = ButtonProps.SubFolder <> ""
+                .FolderString = ButtonProps.SubFolder
+            End With
             With TalnoVel.Module1.ActiveFile
                 .OriginalFile = File
                 .ISPDF = LCase(Path.GetExtension(File)) = ".pdf"
@@ -86,8 +101,7 @@ Module Station
                 SplitFiles(i) = HandOver(TalnoVel.Module1.SplitFiles(i), SplitFiles(i))
             Next
             ActiveFile = HandOver(TalnoVel.Module1.ActiveFile, ActiveFile)
-            ActiveFile.ISPDF = TalnoVel.Module1.ActiveFile.ISPDF
-            ImageProcessed = SplitFiles(0).LocalPath <> "" OrElse SplitFiles(1).LocalPath <> ""
+            ImageProcessed = SplitFiles(1).LocalPath <> ""
         Catch ex As Exception
             WriteLog(LogLevel.ERROR, "processFile " & File & ": " & ex.Message)
         Finally
@@ -175,6 +189,7 @@ Public Class frmStation
             Exit Sub
         End If
         Cursor.Current = Cursors.Default
+        If SplitFiles(nIndexLoop).LocalPath = "" Then nIndexLoop += 1
         Do While nIndexLoop <= UBound(SplitFiles) AndAlso SplitFiles(nIndexLoop).LocalPath <> ""
             Dim current As Integer = nIndexLoop
             strHttpUploadServerReply = UploadSplit(SplitFiles(current).LocalPath)

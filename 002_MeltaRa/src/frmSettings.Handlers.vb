@@ -95,20 +95,53 @@ Partial Public Class frmSettings
         dfBarCode.Type = If(sender.Checked, dfBarCode.Type Or bit, dfBarCode.Type And Not bit)
     End Sub
 
-    Private Sub ChkDisAllowCutCopy_CheckedChanged(sender As Object, e As EventArgs) Handles ChkDisAllowCutCopy.CheckedChanged
-        ButtonProps.PDFDisallowCutCopy = ChkDisAllowCutCopy.Checked
-    End Sub
-
-    Private Sub chkDisAllowPrint_CheckedChanged(sender As Object, e As EventArgs) Handles chkDisAllowPrint.CheckedChanged
-        ButtonProps.PDFDisallowPrint = chkDisAllowPrint.Checked
-    End Sub
-
-    Private Sub chkDisallowModify_CheckedChanged(sender As Object, e As EventArgs) Handles chkDisallowModify.CheckedChanged
-        ButtonProps.PDFDisallowModify = chkDisallowModify.Checked
-    End Sub
-
-    Private Sub ChkLinearize_CheckedChanged(sender As Object, e As EventArgs) Handles ChkLinearize.CheckedChanged
-        ButtonProps.PDFLinearize = ChkLinearize.Checked
+    ''' <summary>Check boxes that only set their field.</summary>
+    Private Sub Check_CheckedChanged(sender As Object, e As EventArgs) Handles ChkDisAllowCutCopy.CheckedChanged, chkDisAllowPrint.CheckedChanged, chkDisallowModify.CheckedChanged, ChkLinearize.CheckedChanged,
+            chkBookMarkPages.CheckedChanged, chkBookMarkSplits.CheckedChanged, chkAdvClarify.CheckedChanged, chkFormClarify.CheckedChanged,
+            chkInvertText.CheckedChanged, chkBlankPages.CheckedChanged, chkRemLines.CheckedChanged, chkRemoveHalftones.CheckedChanged,
+            chkSmoothChars.CheckedChanged, chkStraightenPage.CheckedChanged, chkMedianFilter.CheckedChanged, chkUseOverSampling.CheckedChanged,
+            chkNoStartStop.CheckedChanged, chkSplitIfContains.CheckedChanged, chkRemoveIfContains.CheckedChanged, chkDesktopSearch.CheckedChanged,
+            chkEnableEmail.CheckedChanged, chkPreviewBefore.CheckedChanged, chkPreviewAfter.CheckedChanged, chkSPPageFlow.CheckedChanged,
+            chkSoftKeyboard.CheckedChanged, chkSavetoXML.CheckedChanged, chkUseInternalProfiles.CheckedChanged, chkIsSecureFTP.CheckedChanged,
+            chkOCRDespeckle.CheckedChanged, chkOCRRemoveGridLines.CheckedChanged, chkOCRRemoveSpaces.CheckedChanged, chkOCRThickenCharacters.CheckedChanged,
+            chkOCRisLower.CheckedChanged, chkOCRisNumeric.CheckedChanged, chkOCRisOthers.CheckedChanged, chkOCRisUpper.CheckedChanged
+        Dim c As Boolean = sender.Checked
+        If sender Is ChkDisAllowCutCopy Then ButtonProps.PDFDisallowCutCopy = c
+        If sender Is chkDisAllowPrint Then ButtonProps.PDFDisallowPrint = c
+        If sender Is chkDisallowModify Then ButtonProps.PDFDisallowModify = c
+        If sender Is ChkLinearize Then ButtonProps.PDFLinearize = c
+        If sender Is chkBookMarkPages Then ButtonProps.PDFBookMarkPages = c
+        If sender Is chkBookMarkSplits Then ButtonProps.PDFBookMarkSplits = c
+        If sender Is chkAdvClarify Then ButtonProps.AdvClarify = c
+        If sender Is chkFormClarify Then ButtonProps.FormClarify = c
+        If sender Is chkInvertText Then ButtonProps.InvertText = c
+        If sender Is chkBlankPages Then ButtonProps.RemoveBlankPages = c
+        If sender Is chkRemLines Then ButtonProps.RemoveLines = c
+        If sender Is chkRemoveHalftones Then ButtonProps.RemoveHalfTones = c
+        If sender Is chkSmoothChars Then ButtonProps.SmoothChars = c
+        If sender Is chkStraightenPage Then ButtonProps.StraightenPage = c
+        If sender Is chkMedianFilter Then dfBarCode.MedianFilter = c
+        If sender Is chkUseOverSampling Then dfBarCode.UseOverSampling = c
+        If sender Is chkNoStartStop Then dfBarCode.NoStartStop = c
+        If sender Is chkSplitIfContains Then ButtonProps.SplitIfContains = c
+        If sender Is chkRemoveIfContains Then ButtonProps.RemoveIfContains = c
+        If sender Is chkDesktopSearch Then ButtonProps.enableDesktopSearch = c
+        If sender Is chkEnableEmail Then ButtonProps.EmailFlow = c
+        If sender Is chkPreviewBefore Then ButtonProps.ShowScanPreview = c
+        If sender Is chkPreviewAfter Then ButtonProps.DisplayPreviewAfterProcess = c
+        If sender Is chkSPPageFlow Then ButtonProps.DisplayPageFlowBeforeProcess = c
+        If sender Is chkSoftKeyboard Then ButtonProps.SoftKeyboard = c
+        If sender Is chkSavetoXML Then ButtonProps.SavetoXML = c
+        If sender Is chkUseInternalProfiles Then ButtonProps.IndexUsingInternalProfiles = c
+        If sender Is chkIsSecureFTP Then ButtonProps.FTPisSecure = c
+        If sender Is chkOCRDespeckle Then ButtonProps.OCRDespeckle = c
+        If sender Is chkOCRRemoveGridLines Then ButtonProps.OCRRemoveGridLines = c
+        If sender Is chkOCRRemoveSpaces Then ButtonProps.OCRRemoveSpaces = c
+        If sender Is chkOCRThickenCharacters Then ButtonProps.OCRThickenCharacters = c
+        If sender Is chkOCRisLower Then ButtonProps.OCRisLower = c
+        If sender Is chkOCRisNumeric Then ButtonProps.OCRisNumeric = c
+        If sender Is chkOCRisOthers Then ButtonProps.OCRisOthers = c
+        If sender Is chkOCRisUpper Then ButtonProps.OCRisUpper = c
     End Sub
 
     Private Sub ChkEncrypt_CheckedChanged(sender As Object, e As EventArgs) Handles ChkEncrypt.CheckedChanged
@@ -118,14 +151,6 @@ Partial Public Class frmSettings
         TextBoxPDFConfirm.Enabled = ButtonProps.PDFEncrypt
         txtUserPassword.Enabled = ButtonProps.PDFEncrypt
         txtConfirmUserPassword.Enabled = ButtonProps.PDFEncrypt
-    End Sub
-
-    Private Sub chkBookMarkPages_CheckedChanged(sender As Object, e As EventArgs) Handles chkBookMarkPages.CheckedChanged
-        ButtonProps.PDFBookMarkPages = chkBookMarkPages.Checked
-    End Sub
-
-    Private Sub chkBookMarkSplits_CheckedChanged(sender As Object, e As EventArgs) Handles chkBookMarkSplits.CheckedChanged
-        ButtonProps.PDFBookMarkSplits = chkBookMarkSplits.Checked
     End Sub
 
     Private Sub ComboPDFEncryption_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboPDFEncryption.SelectedIndexChanged
@@ -162,75 +187,9 @@ Partial Public Class frmSettings
         If sender.Checked Then ButtonProps.Thicken_Thin = Array.IndexOf(New Object() {RadioNoneThickenThin, radioThicken, RadioThin}, sender)
     End Sub
 
-    Private Sub chkAdvClarify_CheckedChanged(sender As Object, e As EventArgs) Handles chkAdvClarify.CheckedChanged
-        ButtonProps.AdvClarify = chkAdvClarify.Checked
-    End Sub
-
-    Private Sub chkFormClarify_CheckedChanged(sender As Object, e As EventArgs) Handles chkFormClarify.CheckedChanged
-        ButtonProps.FormClarify = chkFormClarify.Checked
-    End Sub
-
-    Private Sub chkInvertText_CheckedChanged(sender As Object, e As EventArgs) Handles chkInvertText.CheckedChanged
-        ButtonProps.InvertText = chkInvertText.Checked
-    End Sub
-
     Private Sub chkAutoRotate_CheckedChanged(sender As Object, e As EventArgs) Handles chkAutoRotate.CheckedChanged
         ButtonProps.AutoRotate = chkAutoRotate.Checked
         grpRotate.Visible = Not chkAutoRotate.Checked
-    End Sub
-
-    Private Sub chkBlankPages_CheckedChanged(sender As Object, e As EventArgs) Handles chkBlankPages.CheckedChanged
-        ButtonProps.RemoveBlankPages = chkBlankPages.Checked
-    End Sub
-
-    Private Sub chkRemLines_CheckedChanged(sender As Object, e As EventArgs) Handles chkRemLines.CheckedChanged
-        ButtonProps.RemoveLines = chkRemLines.Checked
-    End Sub
-
-    Private Sub chkRemoveHalftones_CheckedChanged(sender As Object, e As EventArgs) Handles chkRemoveHalftones.CheckedChanged
-        ButtonProps.RemoveHalfTones = chkRemoveHalftones.Checked
-    End Sub
-
-    Private Sub chkSmoothChars_CheckedChanged(sender As Object, e As EventArgs) Handles chkSmoothChars.CheckedChanged
-        ButtonProps.SmoothChars = chkSmoothChars.Checked
-    End Sub
-
-    Private Sub chkStraightenPage_CheckedChanged(sender As Object, e As EventArgs) Handles chkStraightenPage.CheckedChanged
-        ButtonProps.StraightenPage = chkStraightenPage.Checked
-    End Sub
-
-    Private Sub chkMedianFilter_CheckedChanged(sender As Object, e As EventArgs) Handles chkMedianFilter.CheckedChanged
-        dfBarCode.MedianFilter = chkMedianFilter.Checked
-    End Sub
-
-    Private Sub chkUseOverSampling_CheckedChanged(sender As Object, e As EventArgs) Handles chkUseOverSampling.CheckedChanged
-        dfBarCode.UseOverSampling = chkUseOverSampling.Checked
-    End Sub
-
-    Private Sub chkNoStartStop_CheckedChanged(sender As Object, e As EventArgs) Handles chkNoStartStop.CheckedChanged
-        dfBarCode.NoStartStop = chkNoStartStop.Checked
-    End Sub
-
-    Private Sub chkSplitIfContains_CheckedChanged(sender As Object, e As EventArgs) Handles chkSplitIfContains.CheckedChanged
-        ButtonProps.SplitIfContains = chkSplitIfContains.Checked
-    End Sub
-
-    Private Sub chkRemoveIfContains_CheckedChanged(sender As Object, e As EventArgs) Handles chkRemoveIfContains.CheckedChanged
-        ButtonProps.RemoveIfContains = chkRemoveIfContains.Checked
-    End Sub
-
-    Private Sub chkOCR_CheckedChanged(sender As Object, e As EventArgs) Handles chkOCRDespeckle.CheckedChanged, chkOCRRemoveGridLines.CheckedChanged,
-            chkOCRRemoveSpaces.CheckedChanged, chkOCRThickenCharacters.CheckedChanged, chkOCRisLower.CheckedChanged, chkOCRisNumeric.CheckedChanged,
-            chkOCRisOthers.CheckedChanged, chkOCRisUpper.CheckedChanged
-        Dim c As Boolean = sender.Checked
-        If sender Is chkOCRDespeckle Then ButtonProps.OCRDespeckle = c
-        If sender Is chkOCRRemoveGridLines Then ButtonProps.OCRRemoveGridLines = c
-        If sender Is chkOCRRemoveSpaces Then ButtonProps.OCRRemoveSpaces = c
-        If sender Is chkOCRThickenCharacters Then ButtonProps.OCRThickenCharacters = c
-        If sender Is chkOCRisLower Then ButtonProps.OCRisLower = c
-        If sender Is chkOCRisNumeric Then ButtonProps.OCRisNumeric = c
-        If sender Is chkOCRisOthers Then ButtonProps.OCRisOthers = c
-        If sender Is chkOCRisUpper Then ButtonProps.OCRisUpper = c
     End Sub
 
     Private Sub OCRZone_CheckedChanged(sender As Object, e As EventArgs) Handles rbOCRAllZones.CheckedChanged, rbOCRTopLeft.CheckedChanged, rbOCRTopCenter.CheckedChanged, rbOCRTopRight.CheckedChanged
@@ -249,46 +208,14 @@ Partial Public Class frmSettings
         ButtonProps.OCRSpecialNumericChars = txtOCRNumericChars.Text
     End Sub
 
-    Private Sub chkDesktopSearch_CheckedChanged(sender As Object, e As EventArgs) Handles chkDesktopSearch.CheckedChanged
-        ButtonProps.enableDesktopSearch = chkDesktopSearch.Checked
-    End Sub
-
-    Private Sub chkEnableEmail_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableEmail.CheckedChanged
-        ButtonProps.EmailFlow = chkEnableEmail.Checked
-    End Sub
-
     Private Sub chkFolderIndexing_CheckedChanged(sender As Object, e As EventArgs) Handles chkFolderIndexing.CheckedChanged
         ButtonProps.ProcessFolder = chkFolderIndexing.Checked
         chkFolderIndex.Checked = chkFolderIndexing.Checked
     End Sub
 
-    Private Sub chkPreviewBefore_CheckedChanged(sender As Object, e As EventArgs) Handles chkPreviewBefore.CheckedChanged
-        ButtonProps.ShowScanPreview = chkPreviewBefore.Checked
-    End Sub
-
-    Private Sub chkPreviewAfter_CheckedChanged(sender As Object, e As EventArgs) Handles chkPreviewAfter.CheckedChanged
-        ButtonProps.DisplayPreviewAfterProcess = chkPreviewAfter.Checked
-    End Sub
-
-    Private Sub chkSPPageFlow_CheckedChanged(sender As Object, e As EventArgs) Handles chkSPPageFlow.CheckedChanged
-        ButtonProps.DisplayPageFlowBeforeProcess = chkSPPageFlow.Checked
-    End Sub
-
-    Private Sub chkSoftKeyboard_CheckedChanged(sender As Object, e As EventArgs) Handles chkSoftKeyboard.CheckedChanged
-        ButtonProps.SoftKeyboard = chkSoftKeyboard.Checked
-    End Sub
-
-    Private Sub chkSavetoXML_CheckedChanged(sender As Object, e As EventArgs) Handles chkSavetoXML.CheckedChanged
-        ButtonProps.SavetoXML = chkSavetoXML.Checked
-    End Sub
-
     Private Sub chkSavetoDB_CheckedChanged(sender As Object, e As EventArgs) Handles chkSavetoDB.CheckedChanged
         ButtonProps.SavetoDB = chkSavetoDB.Checked
         grpTargetDB.Enabled = chkSavetoDB.Checked
-    End Sub
-
-    Private Sub chkUseInternalProfiles_CheckedChanged(sender As Object, e As EventArgs) Handles chkUseInternalProfiles.CheckedChanged
-        ButtonProps.IndexUsingInternalProfiles = chkUseInternalProfiles.Checked
     End Sub
 
     Private Sub DBType_CheckedChanged(sender As Object, e As EventArgs) Handles optDBAccess.CheckedChanged, optDBSQL.CheckedChanged, optSharePoint.CheckedChanged,
@@ -306,10 +233,6 @@ Partial Public Class frmSettings
         txtUploadServer.Enabled = ButtonProps.UploadToHttp
         txtUploadServerUserName.Enabled = ButtonProps.UploadToHttp
         txtUploadServerPassword.Enabled = ButtonProps.UploadToHttp
-    End Sub
-
-    Private Sub chkIsSecureFTP_CheckedChanged(sender As Object, e As EventArgs) Handles chkIsSecureFTP.CheckedChanged
-        ButtonProps.FTPisSecure = chkIsSecureFTP.Checked
     End Sub
 
     Private Sub txtField_TextChanged(sender As Object, e As EventArgs) Handles txtUploadServer.TextChanged, txtUploadServerUserName.TextChanged,

@@ -63,6 +63,41 @@ Public Class StationTests
         Assert.Equal(1L Or 8L, dfBarCode.Type)
         Assert.Equal(3, dfBarCode.LineJump)
         Assert.Equal(newOut, GetINISetting(profile, "io", "DestFolder"))
+        Using f As New frmSettings
+            f.Show()
+            Application.DoEvents()
+            f.txtBaseName.Text = "Unsaved"
+            f.bCancel.PerformClick()
+            Assert.Equal(DialogResult.Cancel, f.DialogResult)
+        End Using
+        Assert.Equal("Doc_%Bar1", ButtonProps.NameMask)
+    End Sub
+
+    <Fact>
+    Public Sub ProcessImageSplitsThroughTalnoVelsEngine()
+        Start()
+        Dim img As New GdPicture11.GdPictureImaging, ids As New List(Of Integer)
+        For i As Integer = 1 To 3
+            Dim png = Path.Combine(Dir, "p" & i & ".png")
+            Using b As New Bitmap(200, 200)
+                Using g = Graphics.FromImage(b)
+                    g.Clear(Color.White)
+                End Using
+                b.Save(png, Imaging.ImageFormat.Png)
+            End Using
+            ids.Add(img.CreateGdPictureImageFromFile(png))
+        Next
+        img.TiffAppendPageFromGdPictureImage(ids(0), ids(1))
+        img.TiffAppendPageFromGdPictureImage(ids(0), ids(2))
+        Dim tif = Path.Combine(Dir, "in", "batch.tif")
+        img.SaveAsTIFF(ids(0), tif, GdPicture11.TiffCompression.TiffCompressionAUTO)
+        ButtonProps.NameMask = ""
+        Assert.True(ProcessImage(tif))
+        Assert.Equal(2, ActiveFile.SplitCount)
+        Assert.Equal(2, SplitFiles(1).pageCount)
+        Assert.Equal(1, SplitFiles(2).pageCount)
+        Assert.Equal(Path.Combine(Dir, "out", "batch_1.tif"), SplitFiles(1).LocalPath)
+        Assert.True(File.Exists(SplitFiles(2).LocalPath))
     End Sub
 
     ''' <summary>Presses a button of the open frmMsgBox from a timer while ShowMessage waits.</summary>
