@@ -427,6 +427,16 @@ Module ModuleExtractnSplit
         If mTextFile <> inFile Then ExtractPagetext(inFile, PB, inLabel, False)
     End Sub
 
+    ''' <summary>The first match of a pattern of the profile; an invalid pattern is logged and matches nothing.</summary>
+    Private Function FindMatch(ByVal inText As String, ByVal inPattern As String) As Match
+        Try
+            Return Regex.Match(If(inText, ""), inPattern, SetRegexOptions())
+        Catch ex As ArgumentException
+            WriteExceptionLog("Regex", inPattern & ": " & ex.Message)
+            Return Match.Empty
+        End Try
+    End Function
+
     ''' <summary>The value of a match: its last group that matched, else the whole match.</summary>
     Private Function MatchValue(ByVal m As Match) As String
         For g As Integer = m.Groups.Count - 1 To 1 Step -1
@@ -445,7 +455,7 @@ Module ModuleExtractnSplit
         For p = 1 To mvarPagecount
             myPages(p).SplitText = ""
             If ButtonProps.RegexSplitRule = "" Then Continue For
-            m = Regex.Match(myPages(p).OCRText, ButtonProps.RegexSplitRule, SetRegexOptions())
+            m = FindMatch(myPages(p).OCRText, ButtonProps.RegexSplitRule)
             If m.Success Then myPages(p).SplitText = MatchValue(m)
         Next
     End Sub
@@ -464,10 +474,14 @@ Module ModuleExtractnSplit
             For k = 0 To 4
                 vals(k) = ""
                 If rules(k) = "" Then Continue For
-                m = Regex.Match(myPages(p).OCRText, rules(k), SetRegexOptions())
+                m = FindMatch(myPages(p).OCRText, rules(k))
                 If Not m.Success Then Continue For
                 vals(k) = MatchValue(m)
-                If removes(k) <> "" Then vals(k) = Regex.Replace(vals(k), removes(k), "", SetRegexOptions())
+                Try
+                    If removes(k) <> "" Then vals(k) = Regex.Replace(vals(k), removes(k), "", SetRegexOptions())
+                Catch ex As ArgumentException
+                    WriteExceptionLog("Regex", removes(k) & ": " & ex.Message)
+                End Try
                 If remSp(k) Then vals(k) = vals(k).Replace(" ", "")
             Next
             myPages(p).RegexFields = If(String.Concat(vals) = "", "", String.Join("|", vals))
@@ -561,7 +575,7 @@ Module ModuleExtractnSplit
         Dim prevText As String = ""
         Dim docs As New List(Of SplitDoc), doc As SplitDoc = Nothing
         Dim mode As Integer = If(ButtonProps.SplitWithRegex, SplitModes.RegexSplit, ButtonProps.SplitMode)
-        Dim masks As String = LCase(If(dfBarcode.FileRename, dfBarcode.FileRenameString, "") & If(dfBarcode.AddFolder, dfBarcode.FolderString, ""))
+        Dim masks As String = LCase(RenameMask() & If(dfBarcode.AddFolder, dfBarcode.FolderString, ""))
         Dim perDoc As Integer = Math.Max(1, CInt(ButtonProps.PagesPer))
         SetUIObjects(PB, inLabel)
         Try
@@ -621,6 +635,12 @@ Module ModuleExtractnSplit
         End Try
     End Sub
 
+    ''' <summary>The rename mask; renaming without a mask names the file after its first barcode.</summary>
+    Private Function RenameMask() As String
+        If Not dfBarcode.FileRename Then Return ""
+        Return If(dfBarcode.FileRenameString <> "", dfBarcode.FileRenameString, "%bar1")
+    End Function
+
     Private Function SafeName(ByVal inName As String) As String
         For Each c As Char In Path.GetInvalidFileNameChars()
             inName = inName.Replace(c, "_"c)
@@ -642,8 +662,8 @@ Module ModuleExtractnSplit
         Dim outName As String = "", target As String, saveTo As String, i As Integer
         Dim startPage As Integer = doc.Pages(0)
         mvarCurrentPage = startPage - 1
-        If dfBarcode.FileRename And dfBarcode.FileRenameString <> "" Then
-            outName = GetFileName(dfBarcode.FileRenameString, doc.Barcodes, "", baseName, doc.Fields)
+        If RenameMask() <> "" Then
+            outName = GetFileName(RenameMask(), doc.Barcodes, "", baseName, doc.Fields)
             If InStr(outName, "%") > 0 Then outName = GetOutputString(outName, doc.Barcodes, "|", True, CStr(doc.Pages.Count))
             outName = SafeName(outName)
         End If
@@ -754,9 +774,9 @@ Module ModuleExtractnSplit
     Private Function OCRToPDF(ByVal inTif As String, ByVal outPDF As String) As Boolean
         Dim res As Integer
         InitOCR()
-        If NsOCR.Img_LoadFile(ImgObj, inTif) <> 0 Then Return False
         If SvrObj <> 0 Then NsOCR.Svr_Destroy(SvrObj)
         If NsOCR.Svr_Create(CfgObj, 1, SvrObj) <> 0 Then NsOCR = Nothing : InitOCR() : NsOCR.Svr_Create(CfgObj, 1, SvrObj)
+        If NsOCR.Img_LoadFile(ImgObj, inTif) <> 0 Then Return False
         NsOCR.Svr_NewDocument(SvrObj)
         res = NsOCR.Ocr_ProcessPages(ImgObj, SvrObj, 0, -1, 0, 0)
         If res <= &H70000000 Then

@@ -58,7 +58,8 @@ Namespace Global.GdPicture11
                         b = Argb(CType(img, Bitmap))
                         If GetPixels(b).All(Function(p) p = -16777216 OrElse p = -1) Then b = Bilevel(BlackMask(b), b.Width, b.Height, b)
                     End If
-                    b.SetResolution(img.HorizontalResolution, img.VerticalResolution)
+                    ' A file without a resolution (e.g. a JPEG written without one) is taken as 200 dpi.
+                    If img.HorizontalResolution > 0 And img.VerticalResolution > 0 Then b.SetResolution(img.HorizontalResolution, img.VerticalResolution) Else b.SetResolution(200, 200)
                     l.Add(b)
                 Next
             End Using
