@@ -423,11 +423,11 @@ Public Class frmProcessFolder
         MyProcessFolder.Profile = combProfile.Text
     End Sub
 
-    Private Sub comdSource_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub comdSource_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comdSource.Click
         comdSource_Click(sender, e)
     End Sub
 
-    Private Sub cmdDest_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDest_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDest.Click
         cmdDest_Click(sender, e)
     End Sub
 
@@ -624,6 +624,7 @@ Err_Handler:
                 Dim gdStat As GdPicture11.GdPictureStatus
                 ' If PDF mode then convert the file to TIF or if TIF
                 ' directly load the File.
+                GdViewer1.DisplayFromFile(locFileName)
                 gdStat = GdViewer1.GetStat
                 mvarPagecount = GdViewer1.PageCount
                 ' GetStat reports the viewer's last operation. A non-OK status counts as an

@@ -37,6 +37,7 @@ Partial Class frmWatchFolder
         Me.optProfile = New System.Windows.Forms.ComboBox()
         Me.txtOut1 = New System.Windows.Forms.TextBox()
         Me.cmdSaveApply = New System.Windows.Forms.Button()
+        Me.cmdView1 = New System.Windows.Forms.Button()
         Me.cmdBackup1 = New System.Windows.Forms.Button()
         Me.cmdStopProcess = New System.Windows.Forms.Button()
         Me.cmdStart = New System.Windows.Forms.Button()
@@ -410,6 +411,15 @@ Partial Class frmWatchFolder
         Me.Controls.Add(Me.txtFolder1)
         Me.Controls.Add(Me.txtBackup1)
         Me.Controls.Add(Me.optProfile)
+        '
+        'cmdView1
+        '
+        Me.cmdView1.Location = New System.Drawing.Point(281, 255)
+        Me.cmdView1.Name = "cmdView1"
+        Me.cmdView1.Size = New System.Drawing.Size(90, 27)
+        Me.cmdView1.Tag = "1"
+        Me.cmdView1.Text = "Edit Profile"
+        Me.Controls.Add(Me.cmdView1)
         Me.Controls.Add(Me.txtOut1)
         Me.Controls.Add(Me.lblTitle)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -438,6 +448,7 @@ Partial Class frmWatchFolder
     Friend WithEvents txtFolder1 As System.Windows.Forms.TextBox
     Friend WithEvents txtBackup1 As System.Windows.Forms.TextBox
     Friend WithEvents optProfile As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdView1 As System.Windows.Forms.Button
     Friend WithEvents txtOut1 As System.Windows.Forms.TextBox
     Friend WithEvents cmdSaveApply As System.Windows.Forms.Button
     Friend WithEvents cmdBackup1 As System.Windows.Forms.Button

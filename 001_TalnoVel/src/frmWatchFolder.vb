@@ -443,7 +443,7 @@ SkipFile:
         Return strError
     End Function
 
-    Private Sub cmdView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdView1.Click
 
         'Profile button is always 1
         Dim ButtonIndex As String = sender.tag.ToString

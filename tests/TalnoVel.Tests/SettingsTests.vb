@@ -48,6 +48,17 @@ Public Class SettingsTests
         Return CType(f.Controls.Find(name, True).Single, T)
     End Function
 
+    ''' <summary>Brings the control's tab pages forward and clicks it.</summary>
+    Private Shared Sub Click(ByVal c As Control)
+        Dim p = c.Parent
+        Do While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
+            p = p.Parent
+        Loop
+        Application.DoEvents()
+        Invoke(c, "OnClick", EventArgs.Empty)
+    End Sub
+
     Private Shared Sub Invoke(ByVal f As Object, ByVal method As String, ParamArray args() As Object)
         f.GetType.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
     End Sub
@@ -127,7 +138,7 @@ Public Class SettingsTests
         ' Input/output
         f.txtDestFolder.Text = "/data/out" : f.chkProcessSubFolders.Checked = True : f.radioSaveJPG.Checked = True : f.txtDateFormat.Text = "yyyyMMdd"
         ' Barcodes
-        f.BC128.Checked = True : f.chkQRCodes.Checked = True : f.chkDuplicateCoverPage.Checked = True : f.numExpectCoverPageBarcodes.Value = 2
+        f.BC39.Checked = False : f.chkQRCodes.Checked = True : f.chkDuplicateCoverPage.Checked = True : f.numExpectCoverPageBarcodes.Value = 2
         f.chkExportCSVofBarcodes.Checked = True : f.cmbSkewTolerance.SelectedIndex = 3 : f.numReduceNoise.Value = 5 : f.numLineJump.Value = 3
         f.txtRegexBarcodePattern.Text = "^INV-\d+$"
         ' Clean-up
@@ -143,7 +154,7 @@ Public Class SettingsTests
         ' Fields Module1 does not save or load: set, but lost on reopening.
         f.CheckBox2.Checked = True : f.chkSavetoXML.Checked = True : f.chkUseInternalProfiles.Checked = True : f.chkUseRestServices.Checked = True
         Assert.True(ButtonProps.SaveToCSV And ButtonProps.SaveTOXML And ButtonProps.IndexUsingInternalProfiles And ButtonProps.UseRestServices)
-        Assert.Empty(Dialogs(Sub() f.cmdSave.PerformClick()))
+        Assert.Empty(Dialogs(Sub() Click(f.cmdSave)))
         Assert.Equal(DialogResult.OK, f.DialogResult)
         f.Close()
 
@@ -152,7 +163,7 @@ Public Class SettingsTests
         Assert.Equal({"/data/out", "yyyyMMdd", "^INV-\d+$", "TopThird"}, {ButtonProps.DestinationPath, ButtonProps.DateFormat, ButtonProps.BCRegex, ButtonProps.OCRLocation})
         Assert.True(ButtonProps.ProcessSubFolders And ButtonProps.SaveToJPG And Not ButtonProps.SavetoPDF And ButtonProps.InvertText And ButtonProps.OCRRemGarbage)
         Assert.True(ButtonProps.OCRRemUnderlines And ButtonProps.OCRThreaded And ButtonProps.ExportCSVofBarcodes And ButtonProps.AutoRotate And ButtonProps.SavetoDB)
-        Assert.Equal(CLng(BarcodeType.Code128 Or BarcodeType.QRCode), dfBarcode.Type)
+        Assert.Equal(CLng(BarcodeType.Code39Extended Or BarcodeType.Code128 Or BarcodeType.QRCode), dfBarcode.Type)
         Assert.True(dfBarcode.CoverPage)
         Assert.Equal({2, 3, 5, 3}, {dfBarcode.CoverPageBarcodeCount, dfBarcode.SkewTolerance, dfBarcode.NoiseReduction, dfBarcode.LineJump})
         Assert.Equal(1S, ButtonProps.ThickThin)
@@ -165,7 +176,7 @@ Public Class SettingsTests
                      {ButtonProps.HttpServer, ButtonProps.HttpServerUserName, ButtonProps.HttpServerPassword, ButtonProps.HttpSubFolder, ButtonProps.HttpPrivateKey, ButtonProps.HttpPassPhrase, CStr(ButtonProps.FTPPort)})
 
         f = OpenProfile(False)
-        Assert.True(f.radioSaveJPG.Checked And f.chkQRCodes.Checked And f.BC128.Checked And f.chkThicken.Checked And f.optDBSQL.Checked And f.rbOCRTopThird.Checked)
+        Assert.True(f.radioSaveJPG.Checked And f.chkQRCodes.Checked And f.BC128.Checked And Not f.BC39.Checked And f.chkThicken.Checked And f.optDBSQL.Checked And f.rbOCRTopThird.Checked)
         Assert.Equal({"/data/out", "ftp.example.test", "db1"}, {f.txtDestFolder.Text, f.txtUploadServer.Text, f.txtSQLServer.Text})
         Assert.Equal({2222D, 2D, 98.5D}, {f.numFTPPort.Value, f.numExpectCoverPageBarcodes.Value, f.intBPRatio.Value})
         Assert.True(f.txtUploadServer.Enabled)
@@ -178,7 +189,7 @@ Public Class SettingsTests
         Dim before = ButtonProps, types = dfBarcode.Type
         f.txtDestFolder.Text = "/elsewhere" : f.chkPosttoHTTP.Checked = True : f.BC39.Checked = True : f.optDBSQL.Checked = True
         Assert.Equal("/elsewhere", ButtonProps.DestinationPath)
-        f.cmdCancel.PerformClick()
+        Click(f.cmdCancel)
         Assert.True(f.IsDisposed)
         Assert.Equal({before.DestinationPath, before.IndexDBType}, {ButtonProps.DestinationPath, ButtonProps.IndexDBType})
         Assert.False(ButtonProps.UploadToHttp)
@@ -192,18 +203,18 @@ Public Class SettingsTests
         f.txtDestFolder.Text = "/out"
         f.txtRegexBarcodePattern.Text = "INV-([0-9"
         Assert.Equal(Color.Red, f.txtRegexBarcodePattern.ForeColor)
-        Assert.Equal({"This regex pattern is not valid"}, Dialogs(Sub() f.cmdSave.PerformClick()))
+        Assert.Equal({"This regex pattern is not valid"}, Dialogs(Sub() Click(f.cmdSave)))
         f.txtRegexBarcodePattern.Text = "INV-[0-9]+"
         f.txtRegexSplitting.Text = "(?<no"
-        Assert.Equal({"This regex pattern is not valid: (?<no"}, Dialogs(Sub() f.cmdSave.PerformClick()))
+        Assert.Equal({"This regex pattern is not valid: (?<no"}, Dialogs(Sub() Click(f.cmdSave)))
         f.txtRegexSplitting.Text = "INVOICE (\d+)"
         f.ChkEncrypt.Checked = True : f.TextBoxPDFPassword.Text = "abc" : f.TextBoxPDFConfirm.Text = "abd"
         Assert.Equal(Color.Red, f.TextBoxPDFConfirm.BackColor)
-        Assert.Equal({"The PDF passwords and their confirmations do not match"}, Dialogs(Sub() f.cmdSave.PerformClick()))
+        Assert.Equal({"The PDF passwords and their confirmations do not match"}, Dialogs(Sub() Click(f.cmdSave)))
         Assert.NotEqual(DialogResult.OK, f.DialogResult)
         Assert.Equal("", GetINISetting(iniFile, Profile, "DestFolder"))
         f.TextBoxPDFConfirm.Text = "abc"
-        Assert.Empty(Dialogs(Sub() f.cmdSave.PerformClick()))
+        Assert.Empty(Dialogs(Sub() Click(f.cmdSave)))
         Assert.Equal(DialogResult.OK, f.DialogResult)
         Assert.Equal({"/out", "INV-[0-9]+", "INVOICE (\d+)"}, {"DestFolder", "Barcode.Regex", "RegexSplitScript"}.Select(Function(k) GetINISetting(iniFile, Profile, k)).ToArray)
         f.Close()
@@ -214,10 +225,10 @@ Public Class SettingsTests
         Dim file = Tiff("barcodes", Page(Barcode("INV-1001")), Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 300, 20)), Page(Barcode("INV-1002")))
         Dim f = OpenProfile()
         f.chkSplitatBarcodes.Checked = True : f.BC128.Checked = True
-        Assert.Empty(Dialogs(Sub() f.btnLoadRegexTest.PerformClick(), file))
+        Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Equal({"INV-1001", "", "INV-1002"}, {myPages(1).Barcodes, myPages(2).Barcodes, myPages(3).Barcodes})
         Assert.Contains("Mined Data:" & vbCrLf & "  (1)INV-1001", f.txtPageSelected.Text)
-        f.btnShowRegexSplitPages.PerformClick()
+        Click(f.btnShowRegexSplitPages)
         Assert.Equal({"SplitFile 1", "Page 2", "SplitFile 2"}, Thumbs(f.thumbRegex))
         f.Close()
     End Sub
@@ -228,14 +239,14 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.chkSplitatRegex.Checked = True
         f.txtRegexSplitting.Text = "INVOICE (\d+)" : f.txtField1Title.Text = "Total" : f.txtRegexField1.Text = "TOTAL (\d+)"
-        Assert.Empty(Dialogs(Sub() f.btnLoadRegexTest.PerformClick(), file))
+        Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Contains("INVOICE 1001", f.RichTextBox1.Text)
-        f.btnShowRegexSplitPages.PerformClick()
+        Click(f.btnShowRegexSplitPages)
         Assert.Equal({"SplitFile 1", "2", "SplitFile 2"}, Thumbs(f.thumbRegex))
         Invoke(f, "thumbRegex_ItemClicked", 2, MouseButton.MouseButtonLeft)
         Assert.Equal("Splitting with: 1002" & vbCrLf & "Fields:" & vbCrLf & "  Total:75", f.txtPageSelected.Text)
         f.txtLibValue.Text = "INVOICE \d+"
-        f.btnRunScript.PerformClick()
+        Click(f.btnRunScript)
         Assert.Equal({"INVOICE 1002"}, f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
         f.Close()
     End Sub
@@ -249,9 +260,9 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.optRotation90.Checked = True : f.chkRemoveLines.Checked = True
         Assert.Equal(90S, ButtonProps.Rotation)
-        Assert.Empty(Dialogs(Sub() f.btnPreviewTif.PerformClick(), file))
+        Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
         Assert.True(f.btnExecute.Enabled)
-        f.btnExecute.PerformClick()
+        Click(f.btnExecute)
         Dim gd As New GdPictureImaging
         Assert.Equal({700, 1000}, {gd.GetWidth(m_CurrentImage), gd.GetHeight(m_CurrentImage)})
         Assert.InRange(BlackPercent(), 0.4, 0.6)
@@ -264,8 +275,8 @@ Public Class SettingsTests
                         Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 100, 100)))
         Dim f = OpenProfile()
         f.chkRemoveBlankPages.Checked = True : f.intBPRatio.Value = 99D
-        Assert.Empty(Dialogs(Sub() f.btnPreviewTif.PerformClick(), file))
-        f.btnShowBlanks.PerformClick()
+        Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
+        Click(f.btnShowBlanks)
         Assert.Equal({"Page 1", "Blank2", "Page 3"}, Thumbs(f.ThumbCleanup))
         f.Close()
     End Sub
@@ -279,7 +290,7 @@ Public Class SettingsTests
                                           l.VerLineMode.Checked = True : l.cmdOK.PerformClick()
                                       End Sub
         Assert.Empty(Dialogs(Sub() Invoke(f.LinkLineRemoval, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkLineRemoval.Links(0))), , fill))
-        f.cmdSave.PerformClick()
+        Click(f.cmdSave)
         f.Close()
         ButtonProps = Nothing
         OALoadSettings(Profile)
@@ -333,13 +344,13 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.chkPosttoHTTP.Checked = True : f.txtUploadServer.Text = "127.0.0.1" : f.txtUploadServerUserName.Text = "scanner" : f.txtUploadServerPassword.Text = "s3cret"
         f.numFTPPort.Value = FtpServer(seen)
-        Assert.Equal({"Connected to 127.0.0.1"}, Dialogs(Sub() f.btnTestFTP.PerformClick()))
+        Assert.Equal({"Connected to 127.0.0.1"}, Dialogs(Sub() Click(f.btnTestFTP)))
         SyncLock seen
             Assert.Equal({"USER scanner", "PASS s3cret"}, seen.Take(2).ToArray)
         End SyncLock
         Dim closed = FreePort()
         f.numFTPPort.Value = CType(closed.LocalEndpoint, IPEndPoint).Port : closed.Stop()
-        Assert.StartsWith("The connection to 127.0.0.1 failed:", Dialogs(Sub() f.btnTestFTP.PerformClick()).Single)
+        Assert.StartsWith("The connection to 127.0.0.1 failed:", Dialogs(Sub() Click(f.btnTestFTP)).Single)
         f.Close()
     End Sub
 
@@ -348,13 +359,13 @@ Public Class SettingsTests
         Dim mdb = Path.Combine(Dir, "index.mdb")
         Directory.CreateDirectory(Dir) : File.WriteAllText(mdb, "")
         Dim f = OpenProfile()
-        Assert.Empty(Dialogs(Sub() f.btnAccess.PerformClick(), mdb))
+        Assert.Empty(Dialogs(Sub() Click(f.btnAccess), mdb))
         Assert.Equal(mdb, ButtonProps.IndexDBName)
         ' The index profile editor reads an SQL server here: none answers, which it reports.
         f.chkUseInternalProfiles.Checked = True : f.optDBSQL.Checked = True : f.txtSQLServer.Text = "127.0.0.1,1"
         f.combIndexProfile.Items.Add("Invoices") : f.combIndexProfile.SelectedIndex = 0
         Dim title As String = ""
-        Dim seen = Dialogs(Sub() f.cmdEditProfile.PerformClick(), , Sub(o)
+        Dim seen = Dialogs(Sub() Click(f.cmdEditProfile), , Sub(o)
                                                                         If TypeOf o Is frmIndexSettings Then title = CType(o, frmIndexSettings).lblTitle.Text : o.Close()
                                                                     End Sub)
         Assert.Equal({"EDIT", "Invoices", "Index Fields for 'Invoices'"}, {tempIndexMode, tempIndexName, title})
