@@ -1,10 +1,13 @@
 Public Class frmSetLineOptions
+    ' The designer's checked option sets LineMode while the form is built; the profile's is put back on Load.
+    Private OpenedLineMode As Short = ButtonProps.LineMode
 
     ''' <summary>
     ''' Fills the boxes from ButtonProps; setting each Text raises its TextChanged handler, which
     ''' writes the same value back.
     ''' </summary>
     Private Sub frmLineOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ButtonProps.LineMode = OpenedLineMode
         txtLpMaxGap.Text = ButtonProps.LineMaxGap
         txtLpMinLength.Text = ButtonProps.LineMinLength
         txtLpInterception.Text = ButtonProps.LineMaxInterception

@@ -245,7 +245,9 @@ Partial Public Class frmSettings
 
 
     Private Sub LinkLineRemoval_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLineRemoval.LinkClicked
-        frmSetLineOptions.ShowDialog()
+        Using dlg As New frmSetLineOptions
+            dlg.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub chkBookMarkSplits_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkBookMarkSplits.CheckedChanged

@@ -7,6 +7,12 @@ Partial Public Class frmSettings
     Private OpenedProps As myBatch = ButtonProps
     Private OpenedBarcode As myBarcode = dfBarcode
 
+    ''' <summary>The designer's values reach the profile through the handlers while the form is built: undone before LoadInterface.</summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        ButtonProps = OpenedProps : dfBarcode = OpenedBarcode
+        MyBase.OnLoad(e)
+    End Sub
+
     Private Sub frmSettings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If DialogResult <> DialogResult.OK Then ButtonProps = OpenedProps : dfBarcode = OpenedBarcode
     End Sub

@@ -149,7 +149,10 @@ Public Class frmWatchFolder
                 Exit Sub
             End If
 
+            ' The profile's own destination would replace the slot's output folder set by the timer.
+            Dim slotOutput As String = ButtonProps.DestinationPath
             OALoadSettings(ProfileName)
+            ButtonProps.DestinationPath = slotOutput
 
             lblTitle.Text = "Watching " & ProfileName & ":  " & objFileItems.Count.ToString & " files found"
             Application.DoEvents()

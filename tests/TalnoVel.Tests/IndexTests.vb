@@ -20,11 +20,13 @@ Public Class IndexTests
     Private Shared Function Scan(ByVal ds As DataSet) As String
         Dim root = Path.Combine(Path.GetTempPath, "idx" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(root, "in")) : Directory.CreateDirectory(Path.Combine(root, "out"))
-        Dim tif = Path.Combine(root, "in", "scan.tif")
+        Dim tif = Path.Combine(root, "in", "scan.tif"), png = Path.ChangeExtension(tif, ".png")
         Using b As New Bitmap(850, 1100), g = Graphics.FromImage(b)
-            g.Clear(Color.White) : g.DrawString("INVOICE INV-001", New Font("DejaVu Sans", 40), Brushes.Black, 50, 100)
-            b.Save(tif, Imaging.ImageFormat.Tiff)
+            b.SetResolution(200, 200) : g.Clear(Color.White) : g.DrawString("INVOICE INV-001", New Font("DejaVu Sans", 40), Brushes.Black, 50, 100)
+            b.Save(png, Imaging.ImageFormat.Png)
         End Using
+        GDImaging.SaveAsTIFF(GDImaging.CreateGdPictureImageFromFile(png), tif, GdPicture11.TiffCompression.TiffCompressionAUTO)
+        File.Delete(png)
         ClearSettings()
         ButtonProps.SourceFolder = Path.Combine(root, "in") : ButtonProps.DestinationPath = Path.Combine(root, "out")
         ButtonProps.SavetoPDF = True : ButtonProps.SavetoDB = True : ButtonProps.IndexDBType = "cabinet"

@@ -8,7 +8,7 @@ Public Class SettingsTests
     Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath, "settings" & Guid.NewGuid.ToString("N"))
 
     ''' <summary>A fresh profile opened in the editor as Process Folder's Edit does, with every licensed tab.</summary>
-    Private Shared Function OpenProfile(Optional ByVal fresh As Boolean = True) As frmSettings
+    Private Shared Function OpenProfile(Optional ByVal fresh As Boolean = True, Optional ByVal setup As Action = Nothing) As frmSettings
         frmMain.StartSession()
         With LanmeRixSession
             .isIndexing = True : .isDataMining = True : .IsProEdition = True : .is2DBarcode = True : .Authorized = True
@@ -16,6 +16,7 @@ Public Class SettingsTests
         pubSelectedProfile = Profile
         If fresh Then DeleteINISection(iniFile, Profile) : ButtonProps = Nothing : dfBarcode = Nothing : ClearSettings()
         OALoadSettings(Profile)
+        If setup IsNot Nothing Then setup()
         Dim f As New frmSettings
         Assert.Empty(Dialogs(Sub() f.Show()))
         Application.DoEvents()
@@ -50,7 +51,7 @@ Public Class SettingsTests
 
     ''' <summary>Brings the control's tab pages forward and clicks it.</summary>
     Private Shared Sub Click(ByVal c As Control)
-        Dim p = c.Parent
+        Dim p = c
         Do While p IsNot Nothing
             If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
             p = p.Parent
@@ -124,15 +125,16 @@ Public Class SettingsTests
         Return file
     End Function
 
-    Private Shared Function BlackPercent() As Double
-        Return CountColor(m_CurrentImage, Color.Black)
+    ''' <summary>The page the form shows in its clean-up viewer.</summary>
+    Private Shared Function Shown(ByVal f As frmSettings) As Integer
+        Return CInt(GetType(frmSettings).GetField("m_CurrentImage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
     <Fact>
     Public Sub ControlsOfEveryTabSurviveSaveAndReopen()
         Dim f = OpenProfile()
         ' OCR tab first: clicking it loads the engine's OCR options over the profile's.
-        Invoke(f.TabOCR, "OnClick", EventArgs.Empty)
+        Click(f.TabOCR)
         f.chkOCRInvert.Checked = True : f.chkOCRRemGarbage.Checked = True : f.chkOCRRemoveUnderlines.Checked = True
         f.chkThreaded.Checked = True : f.rbOCRTopThird.Checked = True
         ' Input/output
@@ -185,15 +187,16 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub CancelLeavesTheProfileAsItWas()
-        Dim f = OpenProfile()
-        Dim before = ButtonProps, types = dfBarcode.Type
+        Dim f = OpenProfile(, Sub()
+                                  ButtonProps.DestinationPath = "/in/use" : ButtonProps.IndexDBType = "xls" : dfBarcode.Type = BarcodeType.Code128
+                              End Sub)
         f.txtDestFolder.Text = "/elsewhere" : f.chkPosttoHTTP.Checked = True : f.BC39.Checked = True : f.optDBSQL.Checked = True
         Assert.Equal("/elsewhere", ButtonProps.DestinationPath)
         Click(f.cmdCancel)
         Assert.True(f.IsDisposed)
-        Assert.Equal({before.DestinationPath, before.IndexDBType}, {ButtonProps.DestinationPath, ButtonProps.IndexDBType})
+        Assert.Equal({"/in/use", "xls"}, {ButtonProps.DestinationPath, ButtonProps.IndexDBType})
         Assert.False(ButtonProps.UploadToHttp)
-        Assert.Equal(types, dfBarcode.Type)
+        Assert.Equal(CLng(BarcodeType.Code128), dfBarcode.Type)
         Assert.Equal("", GetINISetting(iniFile, Profile, "DestFolder"))
     End Sub
 
@@ -264,8 +267,8 @@ Public Class SettingsTests
         Assert.True(f.btnExecute.Enabled)
         Click(f.btnExecute)
         Dim gd As New GdPictureImaging
-        Assert.Equal({700, 1000}, {gd.GetWidth(m_CurrentImage), gd.GetHeight(m_CurrentImage)})
-        Assert.InRange(BlackPercent(), 0.4, 0.6)
+        Assert.Equal({700, 1000}, {gd.GetWidth(Shown(f)), gd.GetHeight(Shown(f))})
+        Assert.InRange(CountColor(Shown(f), Color.Black), 0.4, 0.6)
         f.Close()
     End Sub
 
@@ -289,20 +292,22 @@ Public Class SettingsTests
                                           l.txtLpMinLength.Text = "150" : l.txtLpMaxGap.Text = "4" : l.txtLpInterception.Text = "3" : l.txtLPLineThickness.Text = "6"
                                           l.VerLineMode.Checked = True : l.cmdOK.PerformClick()
                                       End Sub
-        Assert.Empty(Dialogs(Sub() Invoke(f.LinkLineRemoval, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkLineRemoval.Links(0))), , fill))
+        Dim openLink = Sub() Invoke(f.LinkLineRemoval, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkLineRemoval.Links(0)))
+        Assert.Empty(Dialogs(openLink, , fill))
         Click(f.cmdSave)
         f.Close()
         ButtonProps = Nothing
         OALoadSettings(Profile)
         Assert.Equal({150S, 4S, 3S, 6S, 1S}, {ButtonProps.LineMinLength, ButtonProps.LineMaxGap, ButtonProps.LineMaxInterception, ButtonProps.LineMaxThickness, ButtonProps.LineMode})
-        TalnoVel.My.MyProject.Forms.frmSetLineOptions = Nothing
+        f = OpenProfile(False)
         Dim shown As Boolean
-        Dialogs(Sub() TalnoVel.My.MyProject.Forms.frmSetLineOptions.ShowDialog(), , Sub(o)
+        Dialogs(openLink, , Sub(o)
                                                                                       shown = CType(o, frmSetLineOptions).VerLineMode.Checked
                                                                                       o.Close()
                                                                                   End Sub)
         Assert.True(shown)
         Assert.Equal(1S, ButtonProps.LineMode)
+        f.Close()
     End Sub
 
     ''' <summary>A listening port the FTP port box takes (up to 9999).</summary>
