@@ -26,8 +26,27 @@ Public Class StartTests
         Dim main As New frmMain
         main.Show()
         Application.DoEvents()
-        Assert.Equal({"Process Folder", "Watch Folder 1", "About"}, main.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        ' The unlicensed edition has one watch slot, labelled with its profile when it has one.
+        Dim nodes As String() = main.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray
+        Assert.Equal(3, nodes.Length)
+        Assert.Equal("Process Folder", nodes(0))
+        Assert.StartsWith("Watch Folder 1", nodes(1))
+        Assert.Equal("About", nodes(2))
         Assert.NotNull(main.StatusLabel1)
         main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LicenceKeyIsRefusedAndTheSessionStaysUnlicensed()
+        frmMain.StartSession()
+        Dim form As New frmLicense
+        form.Show()
+        form.txtKey.Text = "ANY-KEY-1234"
+        form.cmdActivate.PerformClick()
+        Assert.NotEqual("License activated.", form.lblResult.Text)
+        Assert.NotEqual("", form.lblResult.Text)
+        Assert.False(LanmeRixSession.Authorized Or LanmeRixSession.isFolderWatching Or LanmeRixSession.IsProEdition Or LanmeRixSession.isIndexing)
+        Assert.Equal("", GetINISetting(iniFile, "General", "LicenseKey"))
+        form.Close()
     End Sub
 End Class
