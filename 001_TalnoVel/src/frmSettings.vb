@@ -283,7 +283,8 @@ Partial Public Class frmSettings
            chkMedianFilter.Checked = dfBarcode.MedianFilter
            chkUseOverSampling.Checked = dfBarcode.UseOverSampling
            txtPagesPer.Text = ButtonProps.PagesPer
-           numExpectCoverPageBarcodes.Value = dfBarcode.CoverPageBarcodeCount
+           ' A profile without the count (0) shows the least the box takes, 1, as the engine reads it.
+           numExpectCoverPageBarcodes.Value = Math.Max(1, Math.Min(5, dfBarcode.CoverPageBarcodeCount))
            numSpeckle.Value = ButtonProps.SpeckleSize
 
            ' AppendToExisting wins over SequenceFileName. All three options are set explicitly,

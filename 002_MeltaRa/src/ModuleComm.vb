@@ -11,8 +11,8 @@ Imports System.Net.Http
 Imports System.Net.Http.Headers
 
 Module ModuleComm
-    Private _sftp As KellermanSoftware.NetSFtpLibrary.SFTP
-    Private _ftp As KellermanSoftware.NetFtpLibrary.FTP
+    Friend _sftp As KellermanSoftware.NetSFtpLibrary.SFTP
+    Friend _ftp As KellermanSoftware.NetFtpLibrary.FTP
     Public Function GetFileNameWithoutExt(ByVal flname As String) As String
         ' --------------------------------------------------------------------------------------------------
         ' Module Name: GetFileNameWithoutExt
@@ -560,7 +560,7 @@ errHnd:
                 Return False
             End If
             localFileName = fileName
-            RemoteFilename = ButtonProps.HttpSubFolder & "/" & FTPName
+            RemoteFilename = If(ButtonProps.HttpSubFolder = "", FTPName, ButtonProps.HttpSubFolder & "/" & FTPName)
             Dim FTPSubfolder As String = ""
             FTPSubfolder = ButtonProps.HttpSubFolder
             writelog(2, "FTP_UploadFileKellerman: Source(" & fileName & ")Dest(" & FTPName & ")")
@@ -580,13 +580,12 @@ errHnd:
                     fujShowMessage("The Target SFTP folder does not exist :" & ButtonProps.HttpSubFolder, False, False, True)
                     Return False
                 End If
-                _sftp.CurrentDirectory = FTPSubfolder
-                If Not _sftp.FileExists(FTPName) Then
+                If Not _sftp.FileExists(RemoteFilename) Then
                     Dim formProgress As New frmProgressForm()
-                    _sftp.UploadFileAsync(fileName, FTPName)
+                    _sftp.UploadFileAsync(fileName, RemoteFilename)
                     writelog(2, "FTP_UploadFileKellerman: Successfull Upload")
                 Else
-                    _sftp.UploadFileAsync(fileName, FTPName)
+                    _sftp.UploadFileAsync(fileName, RemoteFilename)
                     fujShowMessage("File already exists but was uploaded!", False, False, True)
                     writelog(2, "FTP_UploadFileKellerman: File exists but was Uploaded")
                 End If
@@ -595,10 +594,14 @@ errHnd:
                     fujShowMessage("The Target FTP folder does not exist :" & ButtonProps.HttpSubFolder, False, False, True)
                     Return False
                 End If
-
-                _ftp.UploadFileAsync(fileName, FTPName)
-                fujShowMessage("File already exists but was uploaded!", False, False, True)
-                writelog(2, "FTP_UploadFileKellerman: File exists but was Uploaded")
+                If Not _ftp.FileExists(RemoteFilename) Then
+                    _ftp.UploadFileAsync(fileName, RemoteFilename)
+                    writelog(2, "FTP_UploadFileKellerman: Successfull Upload")
+                Else
+                    _ftp.UploadFileAsync(fileName, RemoteFilename)
+                    fujShowMessage("File already exists but was uploaded!", False, False, True)
+                    writelog(2, "FTP_UploadFileKellerman: File exists but was Uploaded")
+                End If
             End If
 
             Return True
@@ -809,10 +812,11 @@ errHnd:
 
             Using client As Object = New HttpClient()
                 Dim response As Object = client.PostAsync(Url, formData)
+                strHttpUploadServerReply = response.Result.Content.ReadAsStringAsync().Result
                 If response.Result.IsSuccessStatusCode Then
                     Return True
                 Else
-                    WriteLog(2, "SavetoRestURL: Rest upload response ")
+                    WriteLog(2, "SavetoRestURL: Rest upload response " & strHttpUploadServerReply)
                     Return False
                 End If
             End Using

@@ -108,6 +108,59 @@ Module Station
             viewer.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The station's job: processes doc, then uploads its split files one by one from nIndexLoop and
+    ''' shows each outcome in frmUploadConfirm; its Next moves nIndexLoop on, Back (or closing) ends the run.
+    ''' </summary>
+    Public Sub ProcessAndUpload(ByVal doc As String, Optional ByVal owner As IWin32Window = Nothing)
+        If Not ProcessImage(doc) Then
+            Cursor.Current = Cursors.Default
+            ShowMessage("The document could not be processed:" & vbCrLf & doc, False, False, True)
+            Exit Sub
+        End If
+        Cursor.Current = Cursors.Default
+        If SplitFiles(nIndexLoop).LocalPath = "" Then nIndexLoop += 1
+        Do While nIndexLoop <= UBound(SplitFiles) AndAlso SplitFiles(nIndexLoop).LocalPath <> ""
+            Dim current As Integer = nIndexLoop
+            strHttpUploadServerReply = UploadSplit(SplitFiles(current).LocalPath)
+            Using f As New frmUploadConfirm
+                f.ShowDialog(owner)
+            End Using
+            If nIndexLoop = current Then Exit Do
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Uploads one file per the profile and returns the outcome ("success" or what went wrong): a POST to
+    ''' the REST URL when UseRestServices (the server's reply on failure), FtpWebRequest when HttpServer is an
+    ''' ftp:// URL, else FTP or SFTP (FTPisSecure) through the Kellerman client, waiting with frmProgressForm.
+    ''' </summary>
+    Public Function UploadSplit(ByVal file As String) As String
+        Dim name As String = Path.GetFileName(file)
+        If ButtonProps.UseRestServices Then
+            strHttpUploadServerReply = ""
+            If SaveToRestURL(file, If(ButtonProps.SavetoXML, Path.ChangeExtension(file, ".xml"), "")) Then Return "success"
+            Return If(strHttpUploadServerReply <> "", strHttpUploadServerReply, "The upload of " & name & " to " & ButtonProps.HttpServer & " failed")
+        End If
+        If LCase(ButtonProps.HttpServer).StartsWith("ftp://") Then Return FTP_UploadFile2(file)
+        If Not KellermanConnect(ButtonProps.FTPisSecure) Then Return "Could not connect to " & ButtonProps.HttpServer
+        Using progress As New frmProgressForm
+            If ButtonProps.FTPisSecure Then
+                AddHandler _sftp.FileProgressEvent, AddressOf progress.FtpProgressEvent
+                AddHandler _sftp.TransferCompleteEvent, AddressOf progress.FtpTransferCompleteEvent
+            Else
+                AddHandler _ftp.FileProgressEvent, AddressOf progress.FtpProgressEvent
+                AddHandler _ftp.TransferCompleteEvent, AddressOf progress.FtpTransferCompleteEvent
+            End If
+            Dim queued As Boolean = FTP_UploadFileKellerman(file, name)
+            If queued Then progress.ShowDialog()
+            KellermanDisconnect()
+            If Not queued Then Return "The upload of " & name & " failed"
+            If progress.TransferError IsNot Nothing Then Return "The upload of " & name & " failed: " & progress.TransferError.Message
+        End Using
+        Return "success"
+    End Function
 End Module
 
 ''' <summary>
@@ -169,10 +222,6 @@ Public Class frmStation
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Processes the selected document (or one picked from disk), uploads each split file per the
-    ''' profile (REST when UseRestServices, else FTP/SFTP) and shows the reply in frmUploadConfirm.
-    ''' </summary>
     Private Sub cmdProcess_Click(sender As Object, e As EventArgs) Handles cmdProcess.Click
         Dim doc As String = ""
         If lstFiles.SelectedIndex >= 0 Then
@@ -182,28 +231,6 @@ Public Class frmStation
                 If dlg.ShowDialog(Me) = DialogResult.OK Then doc = dlg.FileName
             End Using
         End If
-        If doc = "" Then Exit Sub
-        If Not ProcessImage(doc) Then
-            Cursor.Current = Cursors.Default
-            ShowMessage("The document could not be processed:" & vbCrLf & doc, False, False, True)
-            Exit Sub
-        End If
-        Cursor.Current = Cursors.Default
-        If SplitFiles(nIndexLoop).LocalPath = "" Then nIndexLoop += 1
-        Do While nIndexLoop <= UBound(SplitFiles) AndAlso SplitFiles(nIndexLoop).LocalPath <> ""
-            Dim current As Integer = nIndexLoop
-            strHttpUploadServerReply = UploadSplit(SplitFiles(current).LocalPath)
-            Using f As New frmUploadConfirm
-                f.ShowDialog(Me)
-            End Using
-            If nIndexLoop = current Then Exit Do
-        Loop
+        If doc <> "" Then ProcessAndUpload(doc, Me)
     End Sub
-
-    Private Function UploadSplit(ByVal file As String) As String
-        If ButtonProps.UseRestServices Then Return If(SaveToRestURL(file, ""), "success", "The upload to " & ButtonProps.HttpServer & " failed")
-        If Not KellermanConnect(ButtonProps.FTPisSecure) Then Return "Could not connect to " & ButtonProps.HttpServer
-        Dim ok As Boolean = FTP_UploadFileKellerman(file, IO.Path.GetFileName(file))
-        Return If(ok, "success", "The upload of " & IO.Path.GetFileName(file) & " failed")
-    End Function
 End Class

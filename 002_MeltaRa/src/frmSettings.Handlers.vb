@@ -50,11 +50,18 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
+    ''' <summary>Connects as the upload does (KellermanConnect reports a failure), checks the sub-folder and reports.</summary>
     Private Sub btnTestFTP_Click(sender As Object, e As EventArgs) Handles btnTestFTP.Click
-        If KellermanConnect(ButtonProps.FTPisSecure) Then
-            KellermanDisconnect()
-            ShowMessage("Connected to " & ButtonProps.HttpServer, False, False, True)
-        End If
+        If Not KellermanConnect(ButtonProps.FTPisSecure) Then Exit Sub
+        Dim folder As String = ButtonProps.HttpSubFolder, msg As String
+        Try
+            Dim found As Boolean = If(ButtonProps.FTPisSecure, _sftp.DirectoryExists(folder), _ftp.DirectoryExists(folder))
+            msg = If(found, If(folder = "", "", vbCrLf & "The folder " & folder & " exists."), ", but the folder " & folder & " does not exist.")
+        Catch ex As Exception
+            msg = ", but the folder check failed:" & vbCrLf & ex.Message
+        End Try
+        KellermanDisconnect()
+        ShowMessage("Connected to " & ButtonProps.HttpServer & msg, False, False, True)
     End Sub
 
     ''' <summary>Opens 001's index profile editor on the selected index profile, as frmIndexList's Edit does.</summary>

@@ -34,17 +34,10 @@ Public Class frmUploadConfirm
     End Sub
 
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
-        ' The form closes once the index reaches the array's upper bound or the next file has no
-        ' local path.
+        ' Moves on to the next split file and closes: the station uploads that file, when it has a
+        ' local path, and shows this form again.
         nIndexLoop += 1
-        If nIndexLoop < UBound(SplitFiles) Then
-            If (SplitFiles(nIndexLoop).LocalPath <> "") Then
-            Else
-                Close()
-            End If
-        Else
-            Close()
-        End If
+        Close()
     End Sub
 
     Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click

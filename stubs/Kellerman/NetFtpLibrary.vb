@@ -77,6 +77,12 @@ Namespace Global.KellermanSoftware.NetFtpLibrary
             End SyncLock
         End Function
 
+        Public Function FileExists(path As String) As Boolean
+            SyncLock _gate
+                Return _client.FileExists(path)
+            End SyncLock
+        End Function
+
         ''' <summary>Uploads on a background task (queued after earlier ones); raises FileProgressEvent and TransferCompleteEvent.</summary>
         Public Sub UploadFileAsync(localFile As String, remoteFile As String)
             Dim ctx = SynchronizationContext.Current

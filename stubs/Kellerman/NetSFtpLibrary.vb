@@ -68,16 +68,6 @@ Namespace Global.KellermanSoftware.NetSFtpLibrary
             _client.Disconnect() : _client.Dispose() : _client = Nothing
         End Sub
 
-        ''' <summary>Remote working directory; relative paths are taken from it.</summary>
-        Public Property CurrentDirectory As String
-            Get
-                Return _client.WorkingDirectory
-            End Get
-            Set(value As String)
-                If Not String.IsNullOrEmpty(value) Then _client.ChangeDirectory(value)
-            End Set
-        End Property
-
         Public Function DirectoryExists(path As String) As Boolean
             If String.IsNullOrEmpty(path) Then Return True
             Return _client.Exists(path) AndAlso _client.GetAttributes(path).IsDirectory

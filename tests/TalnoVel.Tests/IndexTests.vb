@@ -71,11 +71,12 @@ Public Class IndexTests
         Assert.Equal({"INV-001", "#2024/05/01#"}, x.Select(Function(e) e.Value).ToArray)
         Assert.False(File.Exists(batchPdf))
         Assert.False(File.Exists(Path.Combine(root, "in", "scan.tif")))
+        Directory.Delete(root, True)
     End Sub
 
     <Fact>
     Public Sub FieldsTakeDefaultsListsAndAreValidated()
-        Scan(Fields({"InvoiceNo", "Text", "", True, "", "TextBox", True, True, "INV-\d+"},
+        Dim root = Scan(Fields({"InvoiceNo", "Text", "", True, "", "TextBox", True, True, "INV-\d+"},
                     {"InvDate", "Date", "", True, "", "TextBox", True, False, ""},
                     {"DocType", "Numeric", "1=Invoice;2=Receipt", True, "", "ComboBox", False, False, ""},
                     {"Source", "Text", "%filename", True, "", "TextBox", False, False, ""},
@@ -100,6 +101,7 @@ Public Class IndexTests
         Field(f, "InvDate").Text = "2024/12/31"
         Assert.True(valid())
         f.Close()
+        Directory.Delete(root, True)
     End Sub
 
     <Fact>

@@ -23,6 +23,15 @@ Public Class SettingsTests
         Return f
     End Function
 
+    ''' <summary>
+    ''' Where the form's file dialog opens: a folder without images, as Mono's dialog deadlocks when closed while it
+    ''' still draws image thumbnails.
+    ''' </summary>
+    Private Shared Sub StartIn(ByVal d As FileDialog)
+        Directory.CreateDirectory(Path.Combine(Dir, "empty"))
+        d.FileName = Path.Combine(Dir, "empty", "none")
+    End Sub
+
     ''' <summary>Runs act, answering file dialogs with file, handing other modal forms to other and closing message boxes, whose texts are returned.</summary>
     Private Shared Function Dialogs(ByVal act As Action, Optional ByVal file As String = Nothing, Optional ByVal other As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
@@ -228,6 +237,7 @@ Public Class SettingsTests
         Dim file = Tiff("barcodes", Page(Barcode("INV-1001")), Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 300, 20)), Page(Barcode("INV-1002")))
         Dim f = OpenProfile()
         f.chkSplitatBarcodes.Checked = True : f.BC128.Checked = True
+        StartIn(f.OpenFileDialog1)
         Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Equal({"INV-1001", "", "INV-1002"}, {myPages(1).Barcodes, myPages(2).Barcodes, myPages(3).Barcodes})
         Assert.Contains("Mined Data:" & vbCrLf & "  (1)INV-1001", f.txtPageSelected.Text)
@@ -242,6 +252,7 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.chkSplitatRegex.Checked = True
         f.txtRegexSplitting.Text = "INVOICE (\d+)" : f.txtField1Title.Text = "Total" : f.txtRegexField1.Text = "TOTAL (\d+)"
+        StartIn(f.OpenFileDialog1)
         Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Contains("INVOICE 1001", f.RichTextBox1.Text)
         Click(f.btnShowRegexSplitPages)
@@ -263,6 +274,7 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.optRotation90.Checked = True : f.chkRemoveLines.Checked = True
         Assert.Equal(90S, ButtonProps.Rotation)
+        StartIn(f.OpenFileDialog1)
         Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
         Assert.True(f.btnExecute.Enabled)
         Click(f.btnExecute)
@@ -278,6 +290,7 @@ Public Class SettingsTests
                         Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 100, 100)))
         Dim f = OpenProfile()
         f.chkRemoveBlankPages.Checked = True : f.intBPRatio.Value = 99D
+        StartIn(f.OpenFileDialog1)
         Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
         Click(f.btnShowBlanks)
         Assert.Equal({"Page 1", "Blank2", "Page 3"}, Thumbs(f.ThumbCleanup))
@@ -364,6 +377,7 @@ Public Class SettingsTests
         Dim mdb = Path.Combine(Dir, "index.mdb")
         Directory.CreateDirectory(Dir) : File.WriteAllText(mdb, "")
         Dim f = OpenProfile()
+        f.txtIndexAccessDB.Text = Path.Combine(Dir, "empty", "none.mdb")
         Assert.Empty(Dialogs(Sub() Click(f.btnAccess), mdb))
         Assert.Equal(mdb, ButtonProps.IndexDBName)
         ' The index profile editor reads an SQL server here: none answers, which it reports.
