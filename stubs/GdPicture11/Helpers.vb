@@ -141,7 +141,7 @@ Namespace Global.GdPicture11
         ''' <summary>A 32 bpp copy of any bitmap, same pixel size and resolution.</summary>
         Friend Function Argb(ByVal b As Bitmap) As Bitmap
             Dim c As New Bitmap(b.Width, b.Height, PixelFormat.Format32bppArgb)
-            c.SetResolution(b.HorizontalResolution, b.VerticalResolution)
+            If b.HorizontalResolution > 0 And b.VerticalResolution > 0 Then c.SetResolution(b.HorizontalResolution, b.VerticalResolution) Else c.SetResolution(200, 200)
             Using g = Graphics.FromImage(c)
                 g.Clear(Color.White)
                 g.DrawImage(b, New Rectangle(0, 0, b.Width, b.Height))
