@@ -11,7 +11,7 @@ for proj in tests/*/*.vbproj; do
   name=$(basename "$proj" .vbproj)
   out=$(ls -d "$(dirname "$proj")"/bin/Debug/net48)
   log=$(mktemp)
-  (cd "$out" && xvfb-run -a mono "$runner" "$name.dll" -parallel none -noshadow) 2>&1 | tee "$log"
+  (cd "$out" && timeout 1500 xvfb-run -a mono "$runner" "$name.dll" -parallel none -noshadow) 2>&1 | tee "$log"
   [ "${PIPESTATUS[0]}" = 0 ] || status=1
   line=$(grep -E "Total: [0-9]+" "$log" | tail -1)
   [ -n "$line" ] || { status=1; continue; }
