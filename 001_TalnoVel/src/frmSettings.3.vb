@@ -95,7 +95,7 @@ L0:
     End Sub
 
     Private Sub optRotation90_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optRotation90.CheckedChanged
-        If optRotation180.Checked = True Then
+        If optRotation90.Checked = True Then
             ButtonProps.Rotation = 90
         End If
 

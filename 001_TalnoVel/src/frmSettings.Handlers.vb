@@ -65,7 +65,7 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
-    ''' <summary>Writes the OCR tab's seven options to the engine's configuration as "1" or "0".</summary>
+    ''' <summary>Writes the OCR tab's seven options to the running engine's configuration as "1" or "0".</summary>
     Public Sub SaveNicomSettings()
         If CfgObj = 0 Then
             ShowMessage("LanmeRix OCR was not initialized properly to save settings", False, False, True)
@@ -82,15 +82,17 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
+    ''' <summary>Shows the engine's default OCR options; LoadNicomSettings reads them from a configuration of its own, the engine keeps its own.</summary>
     Private Sub TabOCR_Click(sender As Object, e As EventArgs) Handles TabOCR.Click
+        Dim engineCfg As Integer = CfgObj
         If NsOCR Is Nothing Then NsOCR = New NSOCRLib.NSOCRClass
         LoadNicomSettings()
+        CfgObj = engineCfg
     End Sub
 
+    ''' <summary>Entering the barcode types with none ticked tells what the engine then reads.</summary>
     Private Sub GroupLinear_Enter(sender As Object, e As EventArgs) Handles GroupLinear.Enter
-        If (dfBarcode.Type And (BarcodeType.Code39 Or BarcodeType.Code128 Or BarcodeType.Interleaved2of5 Or BarcodeType.Codabar Or BarcodeType.PatchCode)) = 0 Then
-            PopupBox("Barcode Type", "No barcode type is ticked: Code 39 and Code 128 are read")
-        End If
+        If dfBarcode.Type = 0 Then PopupBox("Barcode Type", "No barcode type is ticked: Code 39 and Code 128 are read")
     End Sub
 
     Private Sub Check_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged, chkDuplicateCoverPage.CheckedChanged,

@@ -76,6 +76,7 @@ Partial Public Class frmSettings
            If (dfBarcode.Type And 512) And LanmeRixSession.is2DBarcode Then chkQRCodes.Checked = True
 
            chkBarcodeIsNumeric.Checked = dfBarcode.ISNumeric
+           chkMultipleBarcodes.Checked = dfBarcode.FindMultiple
            chk39NoStartStop.Checked = dfBarcode.Code39ExpectStartStop
            chkExtendedCode39.Checked = dfBarcode.ExtendedCode39
            BarcodeMinLength.Value = dfBarcode.MinLength

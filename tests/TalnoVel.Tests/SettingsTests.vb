@@ -4,8 +4,17 @@ Imports System.Reflection
 Imports GdPicture11
 
 Public Class SettingsTests
+    Implements IDisposable
     Private Const Profile As String = "SettingsTests"
     Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath, "settings" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Props As myBatch = ButtonProps, Barcodes As myBarcode = dfBarcode, Session As LanmeRixSessionDef = LanmeRixSession
+
+    ''' <summary>Other tests find the session, profile and INI file as they were.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ButtonProps = Props : dfBarcode = Barcodes : LanmeRixSession = Session
+        DeleteINISection(iniFile, Profile)
+        If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+    End Sub
 
     ''' <summary>A fresh profile opened in the editor as Process Folder's Edit does, with every licensed tab.</summary>
     Private Shared Function OpenProfile(Optional ByVal fresh As Boolean = True, Optional ByVal setup As Action = Nothing) As frmSettings
@@ -27,10 +36,9 @@ Public Class SettingsTests
     ''' Where the form's file dialog opens: a folder without images, as Mono's dialog deadlocks when closed while it
     ''' still draws image thumbnails.
     ''' </summary>
-    Private Shared Sub StartIn(ByVal d As FileDialog)
-        Directory.CreateDirectory(Path.Combine(Dir, "empty"))
-        d.FileName = Path.Combine(Dir, "empty", "none")
-    End Sub
+    Private Shared Function Nowhere() As String
+        Return Path.Combine(Directory.CreateDirectory(Path.Combine(Dir, "empty")).FullName, "none")
+    End Function
 
     ''' <summary>Runs act, answering file dialogs with file, handing other modal forms to other and closing message boxes, whose texts are returned.</summary>
     Private Shared Function Dialogs(ByVal act As Action, Optional ByVal file As String = Nothing, Optional ByVal other As Action(Of Form) = Nothing) As List(Of String)
@@ -93,20 +101,8 @@ Public Class SettingsTests
         Return Sub(g) g.DrawImage(w.Write(value), 100, 100)
     End Function
 
-    ''' <summary>The pages as one TIFF.</summary>
     Private Shared Function Tiff(ByVal name As String, ParamArray pages() As Bitmap) As String
-        Directory.CreateDirectory(Dir)
-        Dim g As New GdPictureImaging, id As Integer = 0
-        For i = 0 To pages.Length - 1
-            Dim png = Path.Combine(Dir, name & i & ".png")
-            pages(i).Save(png, Imaging.ImageFormat.Png)
-            Dim p = g.CreateGdPictureImageFromFile(png)
-            If id = 0 Then id = p Else g.TiffAppendPageFromGdPictureImage(id, p) : g.ReleaseGdPictureImage(p)
-        Next
-        Dim file = Path.Combine(Dir, name & ".tif")
-        g.SaveAsTIFF(id, file, TiffCompression.TiffCompressionNONE)
-        g.ReleaseGdPictureImage(id)
-        Return file
+        Return MakeTiff(Path.Combine(Directory.CreateDirectory(Dir).FullName, name & ".tif"), pages)
     End Function
 
     ''' <summary>A PDF with one page of Helvetica text lines per entry.</summary>
@@ -149,11 +145,13 @@ Public Class SettingsTests
         ' Input/output
         f.txtDestFolder.Text = "/data/out" : f.chkProcessSubFolders.Checked = True : f.radioSaveJPG.Checked = True : f.txtDateFormat.Text = "yyyyMMdd"
         ' Barcodes
-        f.BC39.Checked = False : f.chkQRCodes.Checked = True : f.chkDuplicateCoverPage.Checked = True : f.numExpectCoverPageBarcodes.Value = 2
-        f.chkExportCSVofBarcodes.Checked = True : f.cmbSkewTolerance.SelectedIndex = 3 : f.numReduceNoise.Value = 5 : f.numLineJump.Value = 3
+        f.BC39.Checked = False : f.chkQRCodes.Checked = True : f.BC25Int.Checked = True : f.BC25Int.Checked = False : f.chkDuplicateCoverPage.Checked = True : f.numExpectCoverPageBarcodes.Value = 2
+        f.chkExportCSVofBarcodes.Checked = True : f.chkMultipleBarcodes.Checked = True : f.cmbSkewTolerance.SelectedIndex = 3 : f.numReduceNoise.Value = 5 : f.numLineJump.Value = 3
         f.txtRegexBarcodePattern.Text = "^INV-\d+$"
         ' Clean-up
         f.chkThicken.Checked = True : f.intBPRatio.Value = 98.5D : f.optRotationAuto.Checked = True
+        ' Regular expressions
+        f.chkSaveHeaderPages.Checked = True : f.intInputHeaderPages.Value = 2
         ' Index
         f.optDBSQL.Checked = True : f.txtSQLServer.Text = "db1" : f.txtSQLDBName.Text = "docs" : f.txtSQLLogin.Text = "sa" : f.txtSQLPassword.Text = "pw"
         f.txtTableName.Text = "scans" : f.txtspLibrary.Text = "LIB1" : f.txtIndexAccessDB.Text = "/data/index.mdb" : f.chkSavetoDB.Checked = True
@@ -175,9 +173,10 @@ Public Class SettingsTests
         Assert.True(ButtonProps.ProcessSubFolders And ButtonProps.SaveToJPG And Not ButtonProps.SavetoPDF And ButtonProps.InvertText And ButtonProps.OCRRemGarbage)
         Assert.True(ButtonProps.OCRRemUnderlines And ButtonProps.OCRThreaded And ButtonProps.ExportCSVofBarcodes And ButtonProps.AutoRotate And ButtonProps.SavetoDB)
         Assert.Equal(CLng(BarcodeType.Code39Extended Or BarcodeType.Code128 Or BarcodeType.QRCode), dfBarcode.Type)
-        Assert.True(dfBarcode.CoverPage)
+        Assert.True(dfBarcode.CoverPage And dfBarcode.FindMultiple)
         Assert.Equal({2, 3, 5, 3}, {dfBarcode.CoverPageBarcodeCount, dfBarcode.SkewTolerance, dfBarcode.NoiseReduction, dfBarcode.LineJump})
-        Assert.Equal(1S, ButtonProps.ThickThin)
+        Assert.Equal({1, 2}, {ButtonProps.ThickThin, ButtonProps.HeaderSize})
+        Assert.True(ButtonProps.SaveHeaderPages)
         Assert.Equal(98.5, ButtonProps.BlankPageSize)
         Assert.Equal({"sql", "db1", "docs", "sa", "pw", "scans", "LIB1", "/data/index.mdb", "Invoices"},
                      {ButtonProps.IndexDBType, ButtonProps.indexSQLServer, ButtonProps.indexSQLDBName, ButtonProps.indexSQLLoginName, ButtonProps.indexSQLPassword,
@@ -190,8 +189,51 @@ Public Class SettingsTests
         Assert.True(f.radioSaveJPG.Checked And f.chkQRCodes.Checked And f.BC128.Checked And Not f.BC39.Checked And f.chkThicken.Checked And f.optDBSQL.Checked And f.rbOCRTopThird.Checked)
         Assert.Equal({"/data/out", "ftp.example.test", "db1"}, {f.txtDestFolder.Text, f.txtUploadServer.Text, f.txtSQLServer.Text})
         Assert.Equal({2222D, 2D, 98.5D}, {f.numFTPPort.Value, f.numExpectCoverPageBarcodes.Value, f.intBPRatio.Value})
-        Assert.True(f.txtUploadServer.Enabled)
+        Assert.True(f.txtUploadServer.Enabled And f.chkMultipleBarcodes.Checked)
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProcessFolderEditOpensTheProfileAndTakesItsFolders()
+        frmMain.StartSession()
+        DeleteINISection(iniFile, Profile) : ButtonProps = Nothing : dfBarcode = Nothing : ClearSettings()
+        ButtonProps.DestinationPath = "/data/before"
+        OASaveProfile(Profile)
+        Dim p As New frmProcessFolder
+        p.Show()
+        p.combProfile.Text = Profile
+        Dim title As String = Nothing
+        Assert.Empty(Dialogs(Sub() Click(p.cmdViewEdit), , Sub(o)
+                                                               If title IsNot Nothing OrElse TypeOf o IsNot frmSettings Then Exit Sub
+                                                               Dim s = CType(o, frmSettings)
+                                                               title = s.Text
+                                                               s.txtDestFolder.Text = "/data/edited"
+                                                               Click(s.cmdSave)
+                                                           End Sub))
+        Assert.Equal("ImageRamp Preferences:  " & Profile, title)
+        Assert.Equal({"/data/edited", "/data/edited"}, {p.txtDest.Text, GetINISetting(iniFile, Profile, "DestFolder")})
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OcrOptionsGoToTheRunningEngineOnSave()
+        Dim engineCfg = CfgObj
+        If NsOCR Is Nothing Then NsOCR = New NSOCRLib.NSOCRClass
+        NsOCR.Cfg_Create(CfgObj)
+        Dim f = OpenProfile()
+        Click(f.TabOCR)
+        f.RadioSaveOCR.Checked = True : f.chkOCRAutoRotate.Checked = True : f.chkOCRRemGarbage.Checked = True
+        Assert.Empty(Dialogs(Sub() Click(f.cmdSave)))
+        Dim v(2) As String
+        NsOCR.Cfg_GetOption(CfgObj, 0, "ImgAlizer/AutoRotate", v(0)) : NsOCR.Cfg_GetOption(CfgObj, 0, "Linezer/RemoveGarbage", v(1)) : NsOCR.Cfg_GetOption(CfgObj, 0, "Binarizer/BinSmooth", v(2))
+        Assert.Equal({"1", "1", "0"}, v)
+        ' Without a running engine the options have nowhere to go; the profile is saved all the same.
+        CfgObj = 0
+        f = OpenProfile(False)
+        Assert.Equal({"LanmeRix OCR was not initialized properly to save settings"}, Dialogs(Sub() Click(f.cmdSave)))
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        f.Close()
+        CfgObj = engineCfg
     End Sub
 
     <Fact>
@@ -237,7 +279,7 @@ Public Class SettingsTests
         Dim file = Tiff("barcodes", Page(Barcode("INV-1001")), Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 300, 20)), Page(Barcode("INV-1002")))
         Dim f = OpenProfile()
         f.chkSplitatBarcodes.Checked = True : f.BC128.Checked = True
-        StartIn(f.OpenFileDialog1)
+        f.OpenFileDialog1.FileName = Nowhere()
         Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Equal({"INV-1001", "", "INV-1002"}, {myPages(1).Barcodes, myPages(2).Barcodes, myPages(3).Barcodes})
         Assert.Contains("Mined Data:" & vbCrLf & "  (1)INV-1001", f.txtPageSelected.Text)
@@ -252,7 +294,7 @@ Public Class SettingsTests
         Dim f = OpenProfile()
         f.chkSplitatRegex.Checked = True
         f.txtRegexSplitting.Text = "INVOICE (\d+)" : f.txtField1Title.Text = "Total" : f.txtRegexField1.Text = "TOTAL (\d+)"
-        StartIn(f.OpenFileDialog1)
+        f.OpenFileDialog1.FileName = Nowhere()
         Assert.Empty(Dialogs(Sub() Click(f.btnLoadRegexTest), file))
         Assert.Contains("INVOICE 1001", f.RichTextBox1.Text)
         Click(f.btnShowRegexSplitPages)
@@ -272,9 +314,9 @@ Public Class SettingsTests
                                           g.FillRectangle(Brushes.Black, 400, 450, 60, 60)
                                       End Sub))
         Dim f = OpenProfile()
-        f.optRotation90.Checked = True : f.chkRemoveLines.Checked = True
+        f.optRotation180.Checked = True : f.optRotation90.Checked = True : f.chkRemoveLines.Checked = True
         Assert.Equal(90S, ButtonProps.Rotation)
-        StartIn(f.OpenFileDialog1)
+        f.OpenFileDialog1.FileName = Nowhere()
         Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
         Assert.True(f.btnExecute.Enabled)
         Click(f.btnExecute)
@@ -290,7 +332,7 @@ Public Class SettingsTests
                         Page(Sub(g) g.FillRectangle(Brushes.Black, 100, 100, 100, 100)))
         Dim f = OpenProfile()
         f.chkRemoveBlankPages.Checked = True : f.intBPRatio.Value = 99D
-        StartIn(f.OpenFileDialog1)
+        f.OpenFileDialog1.FileName = Nowhere()
         Assert.Empty(Dialogs(Sub() Click(f.btnPreviewTif), file))
         Click(f.btnShowBlanks)
         Assert.Equal({"Page 1", "Blank2", "Page 3"}, Thumbs(f.ThumbCleanup))
@@ -315,9 +357,9 @@ Public Class SettingsTests
         f = OpenProfile(False)
         Dim shown As Boolean
         Dialogs(openLink, , Sub(o)
-                                                                                      shown = CType(o, frmSetLineOptions).VerLineMode.Checked
-                                                                                      o.Close()
-                                                                                  End Sub)
+                                shown = CType(o, frmSetLineOptions).VerLineMode.Checked
+                                o.Close()
+                            End Sub)
         Assert.True(shown)
         Assert.Equal(1S, ButtonProps.LineMode)
         f.Close()
@@ -377,7 +419,7 @@ Public Class SettingsTests
         Dim mdb = Path.Combine(Dir, "index.mdb")
         Directory.CreateDirectory(Dir) : File.WriteAllText(mdb, "")
         Dim f = OpenProfile()
-        f.txtIndexAccessDB.Text = Path.Combine(Dir, "empty", "none.mdb")
+        f.txtIndexAccessDB.Text = Nowhere() & ".mdb"
         Assert.Empty(Dialogs(Sub() Click(f.btnAccess), mdb))
         Assert.Equal(mdb, ButtonProps.IndexDBName)
         ' The index profile editor reads an SQL server here: none answers, which it reports.
@@ -385,8 +427,8 @@ Public Class SettingsTests
         f.combIndexProfile.Items.Add("Invoices") : f.combIndexProfile.SelectedIndex = 0
         Dim title As String = ""
         Dim seen = Dialogs(Sub() Click(f.cmdEditProfile), , Sub(o)
-                                                                        If TypeOf o Is frmIndexSettings Then title = CType(o, frmIndexSettings).lblTitle.Text : o.Close()
-                                                                    End Sub)
+                                                                If TypeOf o Is frmIndexSettings Then title = CType(o, frmIndexSettings).lblTitle.Text : o.Close()
+                                                            End Sub)
         Assert.Equal({"EDIT", "Invoices", "Index Fields for 'Invoices'"}, {tempIndexMode, tempIndexName, title})
         Assert.StartsWith("Error Loading Index Fields", seen.Single)
         f.Close()
