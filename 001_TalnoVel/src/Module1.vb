@@ -583,6 +583,7 @@ Module Module1
         SaveINISetting(iniFile, inProfile, "SavetoDB", CStr(ButtonProps.SavetoDB))
         SaveINISetting(iniFile, inProfile, "SavetoCSV", CStr(ButtonProps.SaveToCSV))
         SaveINISetting(iniFile, inProfile, "SavetoXML", CStr(ButtonProps.SaveTOXML))
+        SaveINISetting(iniFile, inProfile, "OCRLanguage", ButtonProps.OCRLanguage)
         SaveINISetting(iniFile, inProfile, "IndexProfileName", ButtonProps.IndexProfileName)
         SaveINISetting(iniFile, inProfile, "IndexDBType", ButtonProps.IndexDBType)
         SaveINISetting(iniFile, inProfile, "IndexUsingInternalProfiles", CStr(ButtonProps.IndexUsingInternalProfiles))
@@ -823,6 +824,9 @@ whoa:
         IREmail.Password = GetINISetting(iniFile, "General", "MailPassword")
         IREmail.SupportEmail = GetINISetting(iniFile, "General", "SupportEmail")
 
+        ButtonProps.SaveTOXML = CBool(GetINISetting(iniFile, inProfile, "SavetoXML"))
+        ButtonProps.IndexUsingInternalProfiles = CBool(GetINISetting(iniFile, inProfile, "IndexUsingInternalProfiles"))
+        ButtonProps.OCRLanguage = GetINISetting(iniFile, inProfile, "OCRLanguage")
         'Services
         ButtonProps.PagesPer = CShort(GetINISetting(iniFile, inProfile, "PagesPerDoc"))
         ButtonProps.BlankPageSize = CDbl(GetINISetting(iniFile, inProfile, "BlankPageSize"))

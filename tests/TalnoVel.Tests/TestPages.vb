@@ -70,6 +70,8 @@ Public Module TestPages
     ''' <summary>A profile with the settings of a fresh one; the test sets what it needs before saving.</summary>
     Public Sub NewProfile()
         frmMain.StartSession()
+        ButtonProps = New myBatch
+        dfBarcode = New myBarcode
         ClearSettings()
         dfBarcode.Type = BarcodeType.Code128
     End Sub
