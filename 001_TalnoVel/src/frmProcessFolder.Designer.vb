@@ -413,6 +413,33 @@ Partial Class frmProcessFolder
         Me.ControlBox = False
         Me.Controls.Add(Me.pbarOCR)
         Me.Controls.Add(Me.btnViewLog)
+        '
+        'cmdSave
+        '
+        Me.cmdSave = New System.Windows.Forms.Button()
+        Me.cmdSave.Location = New System.Drawing.Point(28, 95)
+        Me.cmdSave.Name = "cmdSave"
+        Me.cmdSave.Size = New System.Drawing.Size(95, 28)
+        Me.cmdSave.Text = "Save Profile"
+        Me.Controls.Add(Me.cmdSave)
+        '
+        'cmdSaveAs
+        '
+        Me.cmdSaveAs = New System.Windows.Forms.Button()
+        Me.cmdSaveAs.Location = New System.Drawing.Point(128, 95)
+        Me.cmdSaveAs.Name = "cmdSaveAs"
+        Me.cmdSaveAs.Size = New System.Drawing.Size(95, 28)
+        Me.cmdSaveAs.Text = "Save As"
+        Me.Controls.Add(Me.cmdSaveAs)
+        '
+        'cmdDeleteProfile
+        '
+        Me.cmdDeleteProfile = New System.Windows.Forms.Button()
+        Me.cmdDeleteProfile.Location = New System.Drawing.Point(228, 95)
+        Me.cmdDeleteProfile.Name = "cmdDeleteProfile"
+        Me.cmdDeleteProfile.Size = New System.Drawing.Size(95, 28)
+        Me.cmdDeleteProfile.Text = "Delete Profile"
+        Me.Controls.Add(Me.cmdDeleteProfile)
         Me.Controls.Add(Me.btnOpenDest)
         Me.Controls.Add(Me.PBarPage)
         Me.Controls.Add(Me.GdViewer1)
@@ -471,6 +498,9 @@ Partial Class frmProcessFolder
     Friend WithEvents GdViewer1 As GdPicture11.GdViewer
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents btnViewLog As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents cmdSaveAs As System.Windows.Forms.Button
+    Friend WithEvents cmdDeleteProfile As System.Windows.Forms.Button
     Friend WithEvents pbarOCR As System.Windows.Forms.ProgressBar
     Friend WithEvents TimerOCR As System.Windows.Forms.Timer
 End Class

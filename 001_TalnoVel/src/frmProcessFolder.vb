@@ -299,7 +299,7 @@ Public Class frmProcessFolder
     ''' An existing profile is overwritten without asking. A name is prompted for only when the list
     ''' is empty.
     ''' </summary>
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim strname As String
         If combProfile.Text <> "" Then
             OASaveProfile(combProfile.Text)
@@ -319,7 +319,7 @@ Public Class frmProcessFolder
         End If
     End Sub
 
-    Private Sub cmdSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveAs.Click
         Dim exist As Boolean = False
         Dim sNames As New Specialized.StringCollection  'store profile names in a collection
         Dim strProfile As String
@@ -350,7 +350,7 @@ Public Class frmProcessFolder
 
     End Sub
 
-    Private Sub cmdDeleteProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDeleteProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteProfile.Click
         If combProfile.Text <> "" Then
             If MsgBox("Are you sure you want to delete Profile '" & combProfile.Text & "'", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Delete Profile Confirmation") = MsgBoxResult.Yes Then
                 DeleteINISection(iniFile, combProfile.Text)
