@@ -48,5 +48,12 @@ Public Class StartTests
         Assert.False(LanmeRixSession.Authorized Or LanmeRixSession.isFolderWatching Or LanmeRixSession.IsProEdition Or LanmeRixSession.isIndexing)
         Assert.Equal("", GetINISetting(iniFile, "General", "LicenseKey"))
         form.Close()
+        ' The unlicensed settings have no indexing, library or regex tabs.
+        ButtonProps = New myBatch : dfBarcode = New myBarcode : ClearSettings() : OALoadSettings("Unlicensed")
+        Dim settings As New frmSettings
+        settings.Show()
+        Assert.DoesNotContain(settings.TabIndexing, settings.TabControl1.TabPages.Cast(Of TabPage))
+        Assert.DoesNotContain(settings.TabRegexBuild, settings.TabControl2.TabPages.Cast(Of TabPage))
+        settings.Close()
     End Sub
 End Class
