@@ -21,8 +21,9 @@ Public Class Form3
         Me.Controls.Add(New Label With {.Text = "Reading text, please wait...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
     End Sub
 
-    Private Sub Form3_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        TimerPoll.Start()
+    ' Shown comes only the first time; frmProcessFolder shows the same Form3 for every wait.
+    Private Sub Form3_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Visible Then TimerPoll.Start()
     End Sub
 
     Private Sub TimerPoll_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerPoll.Tick

@@ -374,8 +374,9 @@ Module ModuleExtractnSplit
         Return opts
     End Function
 
+    ''' <summary>Makes the engine objects unless they are alive (CloseNicomSoft releases them but leaves their numbers).</summary>
     Private Sub InitOCR()
-        If Not NsOCR Is Nothing AndAlso ImgObj <> 0 Then Exit Sub
+        If Not NsOCR Is Nothing AndAlso ImgObj <> 0 AndAlso NsOCR.Img_GetPageCount(ImgObj) < &H70000000 Then Exit Sub
         NsOCR = New NSOCRLib.NSOCRClass
         NsOCR.Engine_Initialize()
         NsOCR.Cfg_Create(CfgObj)

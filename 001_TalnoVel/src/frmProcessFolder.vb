@@ -732,6 +732,8 @@ next_File:
 
                 End If
             Next i
+            ' The engine objects of this run (InitializeNicomSoft above, or the engine's own) are released.
+            If Not NsOCR Is Nothing Then CloseNicom()
 
             If mvarExceptionCount > 0 Then
                 ShowMessage(" (" & mvarExceptionCount & ") Exceptions were encountered", False, False, True)
