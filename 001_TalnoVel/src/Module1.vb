@@ -584,6 +584,7 @@ Module Module1
         SaveINISetting(iniFile, inProfile, "SavetoCSV", CStr(ButtonProps.SaveToCSV))
         SaveINISetting(iniFile, inProfile, "SavetoXML", CStr(ButtonProps.SaveTOXML))
         SaveINISetting(iniFile, inProfile, "OCRLanguage", ButtonProps.OCRLanguage)
+        SaveINISetting(iniFile, inProfile, "UseRestServices", CStr(ButtonProps.UseRestServices))
         SaveINISetting(iniFile, inProfile, "IndexProfileName", ButtonProps.IndexProfileName)
         SaveINISetting(iniFile, inProfile, "IndexDBType", ButtonProps.IndexDBType)
         SaveINISetting(iniFile, inProfile, "IndexUsingInternalProfiles", CStr(ButtonProps.IndexUsingInternalProfiles))
@@ -827,6 +828,7 @@ whoa:
         ButtonProps.SaveTOXML = CBool(GetINISetting(iniFile, inProfile, "SavetoXML"))
         ButtonProps.IndexUsingInternalProfiles = CBool(GetINISetting(iniFile, inProfile, "IndexUsingInternalProfiles"))
         ButtonProps.OCRLanguage = GetINISetting(iniFile, inProfile, "OCRLanguage")
+        ButtonProps.UseRestServices = CBool(GetINISetting(iniFile, inProfile, "UseRestServices"))
         'Services
         ButtonProps.PagesPer = CShort(GetINISetting(iniFile, inProfile, "PagesPerDoc"))
         ButtonProps.BlankPageSize = CDbl(GetINISetting(iniFile, inProfile, "BlankPageSize"))

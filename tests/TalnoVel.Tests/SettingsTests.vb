@@ -160,7 +160,7 @@ Public Class SettingsTests
         f.chkPosttoHTTP.Checked = True : f.txtUploadServer.Text = "ftp.example.test" : f.txtUploadServerUserName.Text = "up" : f.txtUploadServerPassword.Text = "secret"
         f.chkIsSecureFTP.Checked = True : f.numFTPPort.Value = 2222 : f.txtFTPSubFolder.Text = "in"
         Ctl(Of TextBox)(f, "txtPrivateKeyFile").Text = "/keys/id" : Ctl(Of TextBox)(f, "txtPassphrase").Text = "phrase"
-        ' SavetoCSV is written twice (dfBarcode's value wins) and UseRestServices is not saved: set, but lost on reopening.
+        ' SavetoCSV is written twice (dfBarcode's value wins): set, but lost on reopening.
         f.CheckBox2.Checked = True : f.chkSavetoXML.Checked = True : f.chkUseRestServices.Checked = True
         Assert.True(ButtonProps.SaveToCSV And ButtonProps.SaveTOXML And ButtonProps.UseRestServices)
         Assert.Empty(Dialogs(Sub() Click(f.cmdSave)))
@@ -171,7 +171,7 @@ Public Class SettingsTests
         OALoadSettings(Profile)
         Assert.Equal({"/data/out", "yyyyMMdd", "^INV-\d+$", "TopThird"}, {ButtonProps.DestinationPath, ButtonProps.DateFormat, ButtonProps.BCRegex, ButtonProps.OCRLocation})
         Assert.True(ButtonProps.ProcessSubFolders And ButtonProps.SaveToJPG And Not ButtonProps.SavetoPDF And ButtonProps.InvertText And ButtonProps.OCRRemGarbage)
-        Assert.True(ButtonProps.OCRRemUnderlines And ButtonProps.OCRThreaded And ButtonProps.ExportCSVofBarcodes And ButtonProps.AutoRotate And ButtonProps.SavetoDB And ButtonProps.SaveTOXML)
+        Assert.True(ButtonProps.OCRRemUnderlines And ButtonProps.OCRThreaded And ButtonProps.ExportCSVofBarcodes And ButtonProps.AutoRotate And ButtonProps.SavetoDB And ButtonProps.SaveTOXML And ButtonProps.UseRestServices)
         Assert.Equal(CLng(BarcodeType.Code39Extended Or BarcodeType.Code128 Or BarcodeType.QRCode), dfBarcode.Type)
         Assert.True(dfBarcode.CoverPage And dfBarcode.FindMultiple)
         Assert.Equal({2, 3, 5, 3}, {dfBarcode.CoverPageBarcodeCount, dfBarcode.SkewTolerance, dfBarcode.NoiseReduction, dfBarcode.LineJump})
