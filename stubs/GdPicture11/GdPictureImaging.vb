@@ -363,43 +363,32 @@ Namespace Global.GdPicture11
             Return n
         End Function
 
-        ''' <summary>Removes black pixels with no black 8-neighbour.</summary>
-        Public Function FxBitonalRemoveIsolatedDots8(ByVal ImageID As Integer) As GdPictureStatus
+        ''' <summary>Each pixel of the black mask becomes rule(black, black 8-neighbours), read from the unchanged mask.</summary>
+        Private Function NeighbourOp(ByVal ImageID As Integer, ByVal rule As Func(Of Boolean, Integer, Boolean)) As GdPictureStatus
             Return MaskOp(ImageID, Function(m, w, h)
-                                       Dim n = CType(m.Clone(), Boolean())
+                                       Dim n(m.Length - 1) As Boolean
                                        For y = 0 To h - 1
                                            For x = 0 To w - 1
-                                               If m(y * w + x) AndAlso Neighbours(m, w, h, x, y) = 0 Then n(y * w + x) = False
+                                               n(y * w + x) = rule(m(y * w + x), Neighbours(m, w, h, x, y))
                                            Next
                                        Next
                                        Return n
                                    End Function)
+        End Function
+
+        ''' <summary>Removes black pixels with no black 8-neighbour.</summary>
+        Public Function FxBitonalRemoveIsolatedDots8(ByVal ImageID As Integer) As GdPictureStatus
+            Return NeighbourOp(ImageID, Function(black, nb) black AndAlso nb > 0)
         End Function
 
         ''' <summary>Erodes the white background: strokes get thicker.</summary>
         Public Function FxBitonalErode8(ByVal ImageID As Integer) As GdPictureStatus
-            Return MaskOp(ImageID, Function(m, w, h)
-                                       Dim n = CType(m.Clone(), Boolean())
-                                       For y = 0 To h - 1
-                                           For x = 0 To w - 1
-                                               If Not m(y * w + x) AndAlso Neighbours(m, w, h, x, y) > 0 Then n(y * w + x) = True
-                                           Next
-                                       Next
-                                       Return n
-                                   End Function)
+            Return NeighbourOp(ImageID, Function(black, nb) black OrElse nb > 0)
         End Function
 
         ''' <summary>Dilates the white background: strokes get thinner.</summary>
         Public Function FxBitonalDilate8(ByVal ImageID As Integer) As GdPictureStatus
-            Return MaskOp(ImageID, Function(m, w, h)
-                                       Dim n = CType(m.Clone(), Boolean())
-                                       For y = 0 To h - 1
-                                           For x = 0 To w - 1
-                                               If m(y * w + x) AndAlso Neighbours(m, w, h, x, y) < 8 Then n(y * w + x) = False
-                                           Next
-                                       Next
-                                       Return n
-                                   End Function)
+            Return NeighbourOp(ImageID, Function(black, nb) black AndAlso nb >= 8)
         End Function
 
         ''' <summary>Whitens black runs longer than a tenth of the page side (at least 40 px).</summary>
