@@ -581,7 +581,7 @@ Module Module1
         SaveINISetting(iniFile, inProfile, "FileRenameString", dfBarcode.FileRenameString)
 
         SaveINISetting(iniFile, inProfile, "SavetoDB", CStr(ButtonProps.SavetoDB))
-        SaveINISetting(iniFile, inProfile, "SavetoCSV", CStr(ButtonProps.SaveToCSV))
+        SaveINISetting(iniFile, inProfile, "SaveCSVIndex", CStr(ButtonProps.SaveToCSV))
         SaveINISetting(iniFile, inProfile, "SavetoXML", CStr(ButtonProps.SaveTOXML))
         SaveINISetting(iniFile, inProfile, "OCRLanguage", ButtonProps.OCRLanguage)
         SaveINISetting(iniFile, inProfile, "UseRestServices", CStr(ButtonProps.UseRestServices))
@@ -599,8 +599,6 @@ Module Module1
         SaveINISetting(iniFile, inProfile, "indexField", ButtonProps.IndexField)
         SaveINISetting(iniFile, inProfile, "PreserveIndexValues", CStr(ButtonProps.PreserveIndexValues))
 
-        ' Writing a key that was already written replaces it, so SavetoCSV ends up holding
-        ' dfBarcode.SavetoCSV rather than ButtonProps.SaveToCSV.
         SaveINISetting(iniFile, inProfile, "SavetoCSV", CStr(dfBarcode.SavetoCSV))
         SaveINISetting(iniFile, inProfile, "CSVDelimiter", dfBarcode.CSVDelimiter)
 
@@ -826,6 +824,7 @@ whoa:
         IREmail.SupportEmail = GetINISetting(iniFile, "General", "SupportEmail")
 
         ButtonProps.SaveTOXML = CBool(GetINISetting(iniFile, inProfile, "SavetoXML"))
+        ButtonProps.SaveToCSV = CBool(GetINISetting(iniFile, inProfile, "SaveCSVIndex"))
         ButtonProps.IndexUsingInternalProfiles = CBool(GetINISetting(iniFile, inProfile, "IndexUsingInternalProfiles"))
         ButtonProps.OCRLanguage = GetINISetting(iniFile, inProfile, "OCRLanguage")
         ButtonProps.UseRestServices = CBool(GetINISetting(iniFile, inProfile, "UseRestServices"))

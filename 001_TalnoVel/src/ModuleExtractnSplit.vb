@@ -756,39 +756,21 @@ Module ModuleExtractnSplit
                 If GDImaging.SaveAsTIFF(docID, outFile, TiffCompression.TiffCompressionAUTO) <> GdPictureStatus.OK Then Throw New IOException("Cannot write " & outFile)
                 Exit Sub
             End If
-            Dim tmpTif As String = Path.Combine(Batch_Path(), "ocr.tif"), tmpPDF As String = Path.Combine(Batch_Path(), "ocr.pdf")
+            Dim tmpTif As String = Path.Combine(Batch_Path(), "ocr.tif")
             Directory.CreateDirectory(Batch_Path())
             For i = 1 To GDImaging.TiffGetPageCount(docID)
                 GDImaging.TiffSelectPage(docID, i)
                 If mono Then GDImaging.ConvertTo1Bpp(docID)
             Next
             GDImaging.SaveAsTIFF(docID, tmpTif, TiffCompression.TiffCompressionAUTO)
-            If Not OCRToPDF(tmpTif, If(Append, tmpPDF, outFile)) Then Throw New IOException("OCR failed for " & outFile)
-            If Append Then gdMergePDF(outFile, tmpPDF) : File.Delete(tmpPDF)
+            ' The searchable PDF, of the profile's OCR zone, is written (or appended) by Process Folder's OCR.
+            InitOCR()
+            If Not frmProcessFolder.OCRNicomZone(ButtonProps.OCRLocation, tmpTif, 1, pages.Count, outFile) Then Throw New IOException("OCR failed for " & outFile)
             File.Delete(tmpTif)
         Finally
             If docID <> 0 Then GDImaging.ReleaseGdPictureImage(docID)
         End Try
     End Sub
-
-    ''' <summary>A searchable PDF of every page of a TIFF, through the OCR engine's saver.</summary>
-    Private Function OCRToPDF(ByVal inTif As String, ByVal outPDF As String) As Boolean
-        Dim res As Integer
-        InitOCR()
-        If SvrObj <> 0 Then NsOCR.Svr_Destroy(SvrObj)
-        If NsOCR.Svr_Create(CfgObj, 1, SvrObj) <> 0 Then NsOCR = Nothing : InitOCR() : NsOCR.Svr_Create(CfgObj, 1, SvrObj)
-        If NsOCR.Img_LoadFile(ImgObj, inTif) <> 0 Then Return False
-        NsOCR.Svr_NewDocument(SvrObj)
-        res = NsOCR.Ocr_ProcessPages(ImgObj, SvrObj, 0, -1, 0, 0)
-        If res <= &H70000000 Then
-            NsOCR.Svr_SetDocumentInfo(SvrObj, 4, Path.GetFileNameWithoutExtension(outPDF))
-            res = NsOCR.Svr_SaveToFile(SvrObj, outPDF)
-        End If
-        NsOCR.Img_Unload(ImgObj)
-        NsOCR.Svr_Destroy(SvrObj)
-        SvrObj = 0
-        Return res <= &H70000000
-    End Function
 
     ''' <summary>Appends every page of AddPDF to TargetPDF (which is created when missing).</summary>
     Public Sub gdMergePDF(ByVal TargetPDF As String, ByVal AddPDF As String)

@@ -36,6 +36,8 @@ Partial Public Class frmIndexDesktop
             If def <> "" And Not LCase(RowText(dr, "InputBoxType")).StartsWith("combo") Then
                 def = mIndexFile.GetIndexDefault(def, ActiveFile.ActiveImage, SplitFiles(ActiveFile.SplitNumber).BarcodeString, CStr(Math.Max(1, SplitFiles(ActiveFile.SplitNumber).pageCount)))
             End If
+            ' An area selected in the viewer ("OCR:x:y:w:h", left on the clipboard) is read off a clone of the page.
+            If def.StartsWith("OCR:") Then myClonedPage = GDImaging.CreateClonedGdPictureImage(m_CurrentImage) : def = OCRRegion(def, name)
             Dim ctl As Control
             Select Case LCase(RowText(dr, "InputBoxType"))
                 Case "combobox", "combo", "list"

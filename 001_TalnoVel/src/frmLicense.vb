@@ -31,7 +31,8 @@ Public Class frmLicense
 
     ''' <summary>
     ''' Asks the licence validator about inKey and sets LanmeRixSession from its answer: the
-    ''' Feat* bits of an accepted key, or the unlicensed session when it is refused.
+    ''' Feat* bits of an accepted key, or the unlicensed session when it is refused: the trial,
+    ''' which watches one folder, three files a pass.
     ''' </summary>
     Public Shared Function ValidateKey(ByVal inKey As String, ByRef message As String) As Boolean
         Dim validator As New QLM.LicenseValidator
@@ -42,7 +43,7 @@ Public Class frmLicense
         LanmeRixSession.isStandardEdition = (features And FeatStandardVersion) <> 0
         LanmeRixSession.IsProEdition = (features And FeatProEdition) <> 0
         LanmeRixSession.isDataMining = (features And FeatDataMining) <> 0
-        LanmeRixSession.isFolderWatching = (features And FeatWatch) <> 0
+        LanmeRixSession.isFolderWatching = (features And FeatWatch) <> 0 Or Not LanmeRixSession.Authorized
         LanmeRixSession.RunAsService = (features And FeatRUNASService) <> 0
         LanmeRixSession.AdvancedServices = (features And FeatAdvancedServices) <> 0
         LanmeRixSession.is2DBarcode = (features And Feat2DBarcodes) <> 0

@@ -22,14 +22,15 @@ Public Class frmMain
             TreeView1.Nodes.Add("watch" & i, WatchNodeText(i, wf.LoadNodes(i))).Tag = i
         Next
         TreeView1.Nodes.Add("about", "About")
-        ProcessForm = New frmProcessFolder
+        ProcessForm = frmProcessFolder
         HostForm(ProcessForm)
         TreeView1.SelectedNode = TreeView1.Nodes("process")
     End Sub
 
     ''' <summary>
     ''' Makes sure the INI file exists, reads the service flag from the command line and the
-    ''' licence into LanmeRixSession, and loads the watch-folder slots.
+    ''' licence into LanmeRixSession, gives the session the default profile values, and loads the
+    ''' watch-folder slots.
     ''' </summary>
     Public Shared Sub StartSession()
         If Not IO.File.Exists(iniFile) Then
@@ -37,6 +38,7 @@ Public Class frmMain
         End If
         RunningAsService = Environment.GetCommandLineArgs.Any(Function(a) LCase(a) = "/service")
         frmLicense.LoadLicense()
+        ClearSettings()
         pubSelectedProfile = GetINISetting(iniFile, "General", "Selected Profile")
         LoadSvcSettings()
     End Sub

@@ -784,6 +784,8 @@ next_File:
             nProcessInProgress = False
             DisplayMessage("Processing of Folder Exception")
             WriteLog("cmdStart Click Exception" + Err.Description)
+        Finally
+            frmMain.TreeView1.Enabled = True
         End Try
     End Sub
 

@@ -604,7 +604,6 @@ Partial Public Class frmSettings
     Private Sub chkSplitnPages_CheckedChanged_1(sender As Object, e As EventArgs) Handles chkSplitnPages.CheckedChanged
         If chkSplitnPages.Checked Then
             txtPagesPer.Enabled = True
-            ButtonProps.SplitMode = 2
             ' A blank or zero pages-per-document value is replaced with 1 so that page-count
             ' splitting always has a positive count.
             If txtPagesPer.Text = "" Or txtPagesPer.Text = "0" Then
@@ -612,6 +611,7 @@ Partial Public Class frmSettings
             End If
             chkSplitatBarcodes.Checked = False
             chkSplitatRegex.Checked = False
+            ButtonProps.SplitMode = 2
         Else
             ' When page-count splitting is switched off, barcode splitting remains the active mode
             ' if its box is still checked.

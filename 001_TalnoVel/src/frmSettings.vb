@@ -95,7 +95,8 @@ Partial Public Class frmSettings
            End If
            chkSavetoDB.Checked = ButtonProps.SavetoDB
            chkSavetoXML.Checked = ButtonProps.SaveTOXML
-           chkSavetoCSV.Checked = ButtonProps.SaveToCSV
+           chkSavetoCSV.Checked = dfBarcode.SavetoCSV
+           CheckBox2.Checked = ButtonProps.SaveToCSV
 
            ' The type is compared without regard to case. Any other value, including empty,
            ' selects Access.

@@ -414,7 +414,7 @@ Partial Class frmWatchFolder
         '
         'cmdView1
         '
-        Me.cmdView1.Location = New System.Drawing.Point(281, 255)
+        Me.cmdView1.Location = New System.Drawing.Point(185, 287)
         Me.cmdView1.Name = "cmdView1"
         Me.cmdView1.Size = New System.Drawing.Size(90, 27)
         Me.cmdView1.Tag = "1"

@@ -1022,6 +1022,8 @@ Module Module1
         retval = SaveINISetting(outProfile, viewRelSection, "RemoveBlankPages", Math.Abs(CType(ButtonProps.RemoveBlankPages, Short)))
         retval = SaveINISetting(outProfile, viewRelSection, "SmoothChars", Math.Abs(CType(ButtonProps.SmoothChars, Short)))
         retval = SaveINISetting(outProfile, viewRelSection, "StraightenPage", Math.Abs(CType(ButtonProps.StraightenPage, Short)))
+        retval = SaveINISetting(outProfile, viewRelSection, "Rotation", ButtonProps.Rotation)
+        retval = SaveINISetting(outProfile, viewRelSection, "Thicken_Thin", ButtonProps.Thicken_Thin)
 
         viewRelSection = "pdf"
         retval = SaveINISetting(outProfile, viewRelSection, "PDFDisallowPrint", Math.Abs(CType(ButtonProps.PDFDisallowPrint, Short)))

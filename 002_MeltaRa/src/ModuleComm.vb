@@ -484,7 +484,7 @@ errHnd:
             End If
             Return True
         Catch ex As Exception
-            fujShowMessage("SFTP Failed" & vbCrLf & Err.Description & vbExclamation, False, False, True)
+            fujShowMessage("SFTP Failed" & vbCrLf & Err.Description, False, False, True)
             WriteLog(2, "SFTP connection Failed:" & Err.Description)
             Return False
         End Try

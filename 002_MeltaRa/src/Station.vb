@@ -52,7 +52,7 @@ Module Station
     ''' Copies each field of src that the boxed dst has under the same name (any case) and type; returns
     ''' dst. (ValueType, not Object: Visual Basic copies a boxed structure held in an Object at each use.)
     ''' </summary>
-    Private Function HandOver(ByVal src As ValueType, ByVal dst As ValueType) As ValueType
+    Public Function HandOver(ByVal src As ValueType, ByVal dst As ValueType) As ValueType
         For Each f In src.GetType.GetFields
             Dim d = dst.GetType.GetField(f.Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
             If d IsNot Nothing AndAlso d.FieldType Is f.FieldType Then d.SetValue(dst, f.GetValue(src))

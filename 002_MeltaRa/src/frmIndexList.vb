@@ -11,7 +11,8 @@ Public Class frmIndexList
     Dim DBName As String
 
     Private Sub frmIndexList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        ' TalnoVel's index settings form reads the station profile's index settings from TalnoVel's ButtonProps.
+        TalnoVel.Module1.ButtonProps = HandOver(ButtonProps, TalnoVel.Module1.ButtonProps)
 
         DBName = SettingDatabaseFile
         ' The settings database is the default. It is replaced only when internal profiles are on
@@ -106,6 +107,7 @@ Public Class frmIndexList
         TalnoVel.Module1.tempIndexMode = "EDIT"
         ' Edit is enabled only while an item is selected, so SelectedItem is not Nothing here.
         TalnoVel.Module1.tempIndexName = listIndex.SelectedItem.ToString()
+        TalnoVel.Module1.ButtonProps.IndexProfileName = TalnoVel.Module1.tempIndexName
         ' This form treats a non-empty return name after the dialog as a saved profile, so it is
         ' cleared first.
         TalnoVel.Module1.tempIndexNameReturn = ""

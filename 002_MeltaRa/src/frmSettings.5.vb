@@ -259,6 +259,7 @@ Partial Public Class frmSettings
     End Sub
 
     Private Sub combIndexProfile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combIndexProfile.SelectedIndexChanged
+        ButtonProps.IndexProfileName = combIndexProfile.Text
     End Sub
 
 

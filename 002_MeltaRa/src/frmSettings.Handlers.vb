@@ -67,6 +67,7 @@ Partial Public Class frmSettings
     ''' <summary>Opens 001's index profile editor on the selected index profile, as frmIndexList's Edit does.</summary>
     Private Sub cmdEditProfile_Click(sender As Object, e As EventArgs) Handles cmdEditProfile.Click
         If combIndexProfile.Text = "" Then Exit Sub
+        TalnoVel.Module1.ButtonProps = HandOver(ButtonProps, TalnoVel.Module1.ButtonProps)
         TalnoVel.Module1.tempIndexMode = "EDIT"
         TalnoVel.Module1.tempIndexName = combIndexProfile.Text
         TalnoVel.Module1.tempIndexNameReturn = ""

@@ -5,6 +5,7 @@ Imports System.Diagnostics
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Threading
+Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports PdfSharp.Pdf.IO
 
@@ -338,9 +339,29 @@ Namespace Global.NSOCRLib
             Dim svr = GetObj(Of SvrData)(SvrObj)
             If svr Is Nothing Then Return ERR_PARAM
             If img.PagePdf Is Nothing Then
-                Dim outBase = Path.Combine(img.Dir, "s")
-                If Tesseract(img, img.Pages(img.Page), outBase, "pdf") <> 0 Then Return ERR_FAIL
+                Dim outBase = Path.Combine(img.Dir, "s"), input = img.Pages(img.Page)
+                ' With blocks tesseract reads a copy of the page that is white outside them, so the text
+                ' layer holds their words only; the whole page is then drawn over that copy.
+                If img.Blocks.Count > 0 Then
+                    input = Path.Combine(img.Dir, "mask.png")
+                    Using src As New Bitmap(img.Pages(img.Page)), b As New Bitmap(src.Width, src.Height), g = Graphics.FromImage(b)
+                        g.Clear(Color.White)
+                        For Each blk In img.Blocks
+                            g.DrawImage(src, blk, blk, GraphicsUnit.Pixel)
+                        Next
+                        b.Save(input, ImageFormat.Png)
+                    End Using
+                End If
+                If Tesseract(img, input, outBase, "pdf") <> 0 Then Return ERR_FAIL
                 img.PagePdf = outBase & ".pdf"
+                If img.Blocks.Count > 0 Then
+                    Using doc = PdfReader.Open(img.PagePdf, PdfDocumentOpenMode.Modify)
+                        Using xg = XGraphics.FromPdfPage(doc.Pages(0), XGraphicsPdfPageOptions.Append), xi = XImage.FromFile(img.Pages(img.Page))
+                            xg.DrawImage(xi, 0, 0, doc.Pages(0).Width.Point, doc.Pages(0).Height.Point)
+                        End Using
+                        doc.Save(img.PagePdf)
+                    End Using
+                End If
             End If
             Dim f = Path.Combine(svr.Dir, svr.Pages.Count.ToString("00000") & ".pdf")
             File.Copy(img.PagePdf, f, True)

@@ -49,6 +49,10 @@ Public Class StationTests
             f.I25.Checked = True
             f.chkSoftKeyboard.Checked = True
             f.txtLineJump.Text = "3"
+            f.rbrotate180.Checked = True
+            f.radioThicken.Checked = True
+            f.combIndexProfile.Items.Add("Invoices")
+            f.combIndexProfile.SelectedIndex = 0
             f.cmdSave.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
@@ -62,6 +66,8 @@ Public Class StationTests
         Assert.True(ButtonProps.SoftKeyboard)
         Assert.Equal(1L Or 8L, dfBarCode.Type)
         Assert.Equal(3, dfBarCode.LineJump)
+        Assert.Equal({180S, 1S}, {ButtonProps.Rotation, ButtonProps.Thicken_Thin})
+        Assert.Equal("Invoices", ButtonProps.IndexProfileName)
         Assert.Equal(newOut, GetINISetting(profile, "io", "DestFolder"))
         Using f As New frmSettings
             f.Show()
@@ -98,6 +104,38 @@ Public Class StationTests
         Assert.Equal(1, SplitFiles(2).pageCount)
         Assert.Equal(Path.Combine(Dir, "out", "batch_1.tif"), SplitFiles(1).LocalPath)
         Assert.True(File.Exists(SplitFiles(2).LocalPath))
+    End Sub
+
+    <Fact>
+    Public Sub IndexListEditOpensTheListedProfileWithTheStationsIndexSettings()
+        Start()
+        ButtonProps.IndexUsingInternalProfiles = True : ButtonProps.IndexDBType = "access" : ButtonProps.IndexDBName = Path.Combine(Dir, "index.mdb")
+        ButtonProps.IndexProfileName = "Receipts"
+        Dim seen As String = Nothing
+        ' The index database (Jet) cannot be read here: its messages are closed.
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                       If TypeOf f Is frmMsgBox Then
+                                           DirectCast(f, frmMsgBox).cmdOK.PerformClick()
+                                       ElseIf f.GetType.Name = "MessageBoxForm" Then
+                                           f.Close()
+                                       ElseIf TypeOf f Is TalnoVel.frmIndexSettings AndAlso f.Visible Then
+                                           With TalnoVel.Module1.ButtonProps
+                                               seen = TalnoVel.Module1.tempIndexName & "|" & .IndexDBType & "|" & .IndexDBName & "|" & .IndexUsingInternalProfiles
+                                           End With
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            Using l As New frmIndexList
+                l.Show()
+                l.listIndex.Items.Add("Invoices") : l.listIndex.SelectedIndex = 0 : l.cmdEdit.Enabled = True
+                l.cmdEdit.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("Invoices|access|" & Path.Combine(Dir, "index.mdb") & "|True", seen)
     End Sub
 
     ''' <summary>Presses a button of the open frmMsgBox from a timer while ShowMessage waits.</summary>

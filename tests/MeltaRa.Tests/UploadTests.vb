@@ -144,7 +144,7 @@ Public Class UploadTests
                   End Sub)
         Assert.Equal(2, Shown.Count)
         Assert.All(Shown, Sub(m) Assert.StartsWith("SFTP Failed" & vbCrLf, m))
-        Assert.All(Shown, Sub(m) Assert.EndsWith(CStr(vbExclamation), m))
+        Assert.All(Shown, Sub(m) Assert.False(m.EndsWith(CStr(vbExclamation))))
         ButtonProps.HttpServerPassword = Pass
         Dim missing = Path.Combine(Dir, "gone.pdf")
         Answering(Sub() Assert.Equal("The upload of gone.pdf failed", UploadSplit(missing)))

@@ -42,11 +42,17 @@ Public Class OcrTests
         ActiveFile = New FileStructure With {.OriginalFile = Path.Combine(folder, "scan.tif"), .SourcePDF = ""}
         ActiveFile.ActiveImage = MakeTiff(ActiveFile.OriginalFile, TextPage("INVOICE 4711", "TOTAL AMOUNT 250"))
         Dim t As New DataTable
-        t.Columns.Add("FieldName") : t.Columns.Add("ShowUI") : t.Columns.Add("AllowModify")
-        t.Rows.Add("InvoiceNo", "true", "true")
+        t.Columns.Add("FieldName") : t.Columns.Add("ShowUI") : t.Columns.Add("AllowModify") : t.Columns.Add("DefaultValue")
+        t.Rows.Add("InvoiceNo", "true", "true", "")
+        ' A default area, as the viewer's selection leaves it on the clipboard, read in the profile's OCR zone.
+        t.Rows.Add("Heading", "true", "true", "OCR:0:0:850:550")
+        ButtonProps.OCRLocation = "topleft"
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "OCR"))
         IndexDataSet = New DataSet : IndexDataSet.Tables.Add(t)
         Dim f As New frmIndexDesktop
         f.Show() : Application.DoEvents()
+        Dim fieldText = Function(name As String) f.PanelIndexFile.Controls.OfType(Of TextBox).Single(Function(c) CStr(c.Tag) = name).Text
+        Assert.Equal("INVOICE 4711", fieldText("Heading"))
         DirectCast(GetType(DevComponents.DotNetBar.ButtonItem).GetField("_host", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.btnOCRField), Button).PerformClick()
         ' Drag across the top quarter of the page, from page pixels to the viewer's (the page is centred, fitted).
         Dim v = f.GdViewer1, z = v.Zoom, ox = (v.ClientSize.Width - 1700 * z) / 2, oy = (v.ClientSize.Height - 2200 * z) / 2
@@ -54,7 +60,7 @@ Public Class OcrTests
             Dim x = If(m = "OnMouseDown", 20, 1680), y = If(m = "OnMouseDown", 20, 550)
             GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {New MouseEventArgs(MouseButtons.Left, 1, CInt(ox + x * z), CInt(oy + y * z), 0)})
         Next
-        Assert.Equal("INVOICE 4711", f.PanelIndexFile.Controls.OfType(Of TextBox).Single.Text)
+        Assert.Equal("INVOICE 4711", fieldText("InvoiceNo"))
         f.Close()
     End Sub
 
@@ -87,5 +93,10 @@ Public Class OcrTests
         text = run(True)
         Assert.Contains("4711", text)
         Assert.DoesNotContain("INVOICE", text)
+        ' With an OCR zone only its words are written.
+        ButtonProps.OCRLocation = "topleft"
+        text = run(False)
+        Assert.Contains("INVOICE 4711", text)
+        Assert.DoesNotContain("TOTAL", text)
     End Sub
 End Class

@@ -42,8 +42,6 @@ Public Class ProcessTests
         ButtonProps.PagesPer = 1
         OASaveProfile("WatchOnePerPage")
         SaveINISetting(iniFile, WatchFolderSvcProfile, "Profile1", "WatchOnePerPage")
-        ' Behind the licence check: the refused licence gives no folder watching, so the test grants it.
-        LanmeRixSession.isFolderWatching = True
 
         Dim form As New frmWatchFolder With {.Tag = 1}
         form.Show()
@@ -53,7 +51,6 @@ Public Class ProcessTests
         Assert.True(WaitFor(Function() Directory.GetFiles(backup).Length = 3, 120))
         form.cmdStopProcess.PerformClick()
         form.Close()
-        LanmeRixSession = New LanmeRixSessionDef
 
         Assert.Single(Directory.GetFiles(watch))
         Assert.Equal(6, Directory.GetFiles(out, "*.tif").Length)

@@ -147,7 +147,7 @@ Public Class SettingsTests
         ' Barcodes
         f.BC39.Checked = False : f.chkQRCodes.Checked = True : f.BC25Int.Checked = True : f.BC25Int.Checked = False : f.chkDuplicateCoverPage.Checked = True : f.numExpectCoverPageBarcodes.Value = 2
         f.chkExportCSVofBarcodes.Checked = True : f.chkMultipleBarcodes.Checked = True : f.cmbSkewTolerance.SelectedIndex = 3 : f.numReduceNoise.Value = 5 : f.numLineJump.Value = 3
-        f.txtRegexBarcodePattern.Text = "^INV-\d+$"
+        f.txtRegexBarcodePattern.Text = "^INV-\d+$" : f.chkSplitatBarcodes.Checked = True : f.chkSplitnPages.Checked = True
         ' Clean-up
         f.chkThicken.Checked = True : f.intBPRatio.Value = 98.5D : f.optRotationAuto.Checked = True
         ' Regular expressions
@@ -160,7 +160,7 @@ Public Class SettingsTests
         f.chkPosttoHTTP.Checked = True : f.txtUploadServer.Text = "ftp.example.test" : f.txtUploadServerUserName.Text = "up" : f.txtUploadServerPassword.Text = "secret"
         f.chkIsSecureFTP.Checked = True : f.numFTPPort.Value = 2222 : f.txtFTPSubFolder.Text = "in"
         Ctl(Of TextBox)(f, "txtPrivateKeyFile").Text = "/keys/id" : Ctl(Of TextBox)(f, "txtPassphrase").Text = "phrase"
-        ' SavetoCSV is written twice (dfBarcode's value wins): set, but lost on reopening.
+        ' Index CSV on, barcode CSV off.
         f.CheckBox2.Checked = True : f.chkSavetoXML.Checked = True : f.chkUseRestServices.Checked = True
         Assert.True(ButtonProps.SaveToCSV And ButtonProps.SaveTOXML And ButtonProps.UseRestServices)
         Assert.Empty(Dialogs(Sub() Click(f.cmdSave)))
@@ -173,7 +173,8 @@ Public Class SettingsTests
         Assert.True(ButtonProps.ProcessSubFolders And ButtonProps.SaveToJPG And Not ButtonProps.SavetoPDF And ButtonProps.InvertText And ButtonProps.OCRRemGarbage)
         Assert.True(ButtonProps.OCRRemUnderlines And ButtonProps.OCRThreaded And ButtonProps.ExportCSVofBarcodes And ButtonProps.AutoRotate And ButtonProps.SavetoDB And ButtonProps.SaveTOXML And ButtonProps.UseRestServices)
         Assert.Equal(CLng(BarcodeType.Code39Extended Or BarcodeType.Code128 Or BarcodeType.QRCode), dfBarcode.Type)
-        Assert.True(dfBarcode.CoverPage And dfBarcode.FindMultiple)
+        Assert.True(dfBarcode.CoverPage And dfBarcode.FindMultiple And ButtonProps.SaveToCSV And Not dfBarcode.SavetoCSV)
+        Assert.Equal(2S, ButtonProps.SplitMode)
         Assert.Equal({2, 3, 5, 3}, {dfBarcode.CoverPageBarcodeCount, dfBarcode.SkewTolerance, dfBarcode.NoiseReduction, dfBarcode.LineJump})
         Assert.Equal({1, 2}, {ButtonProps.ThickThin, ButtonProps.HeaderSize})
         Assert.True(ButtonProps.SaveHeaderPages)
@@ -189,7 +190,7 @@ Public Class SettingsTests
         Assert.True(f.radioSaveJPG.Checked And f.chkQRCodes.Checked And f.BC128.Checked And Not f.BC39.Checked And f.chkThicken.Checked And f.optDBSQL.Checked And f.rbOCRTopThird.Checked)
         Assert.Equal({"/data/out", "ftp.example.test", "db1"}, {f.txtDestFolder.Text, f.txtUploadServer.Text, f.txtSQLServer.Text})
         Assert.Equal({2222D, 2D, 98.5D}, {f.numFTPPort.Value, f.numExpectCoverPageBarcodes.Value, f.intBPRatio.Value})
-        Assert.True(f.txtUploadServer.Enabled And f.chkMultipleBarcodes.Checked)
+        Assert.True(f.txtUploadServer.Enabled And f.chkMultipleBarcodes.Checked And f.CheckBox2.Checked And Not f.chkSavetoCSV.Checked And f.chkSplitnPages.Checked)
         f.Close()
     End Sub
 

@@ -45,7 +45,9 @@ Public Class StartTests
         form.cmdActivate.PerformClick()
         Assert.NotEqual("License activated.", form.lblResult.Text)
         Assert.NotEqual("", form.lblResult.Text)
-        Assert.False(LanmeRixSession.Authorized Or LanmeRixSession.isFolderWatching Or LanmeRixSession.IsProEdition Or LanmeRixSession.isIndexing)
+        ' The trial: folder watching and nothing else.
+        Assert.False(LanmeRixSession.Authorized Or LanmeRixSession.IsProEdition Or LanmeRixSession.isIndexing)
+        Assert.True(LanmeRixSession.isFolderWatching)
         Assert.Equal("", GetINISetting(iniFile, "General", "LicenseKey"))
         form.Close()
         ' The unlicensed settings have no indexing, library or regex tabs.

@@ -67,12 +67,10 @@ Public Module TestPages
         Return done()
     End Function
 
-    ''' <summary>A profile with the settings of a fresh one; the test sets what it needs before saving.</summary>
+    ''' <summary>A profile as a fresh start leaves it; the test sets what it needs before saving.</summary>
     Public Sub NewProfile()
-        frmMain.StartSession()
         ButtonProps = New myBatch
         dfBarcode = New myBarcode
-        ClearSettings()
-        dfBarcode.Type = BarcodeType.Code128
+        frmMain.StartSession()
     End Sub
 End Module
