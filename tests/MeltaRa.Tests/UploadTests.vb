@@ -18,6 +18,8 @@ Public Class UploadTests
         File.WriteAllLines(profile, {"ImageRamp Profile", "[io]", "DestFolder=" & Path.Combine(Dir, "out"), "[splitting]", "PagesPerDoc=2", "SplitMode=2"})
         Dim site = Path.Combine(Dir, "site.ini")
         File.WriteAllLines(site, {"[General]", "ScannerSerial=UP-1", "Language=English", "SelectedProfile=" & profile})
+        ' As the program starts: no settings of another test's profile (clean-up) are left over.
+        ButtonProps = Nothing : dfBarCode = Nothing
         StartStation(site)
         IRSession.LoggingLevel = 1
         ButtonProps.HttpServer = "127.0.0.1" : ButtonProps.HttpServerUserName = User : ButtonProps.HttpServerPassword = Pass
