@@ -82,21 +82,7 @@ Public Class StationTests
     <Fact>
     Public Sub ProcessImageSplitsThroughTalnoVelsEngine()
         Start()
-        Dim img As New GdPicture11.GdPictureImaging, ids As New List(Of Integer)
-        For i As Integer = 1 To 3
-            Dim png = Path.Combine(Dir, "p" & i & ".png")
-            Using b As New Bitmap(200, 200)
-                Using g = Graphics.FromImage(b)
-                    g.Clear(Color.White)
-                End Using
-                b.Save(png, Imaging.ImageFormat.Png)
-            End Using
-            ids.Add(img.CreateGdPictureImageFromFile(png))
-        Next
-        img.TiffAppendPageFromGdPictureImage(ids(0), ids(1))
-        img.TiffAppendPageFromGdPictureImage(ids(0), ids(2))
-        Dim tif = Path.Combine(Dir, "in", "batch.tif")
-        img.SaveAsTIFF(ids(0), tif, GdPicture11.TiffCompression.TiffCompressionAUTO)
+        Dim tif = ThreePageTiff(Path.Combine(Dir, "in", "batch.tif"))
         ButtonProps.NameMask = ""
         Assert.True(ProcessImage(tif))
         Assert.Equal(2, ActiveFile.SplitCount)
@@ -137,6 +123,24 @@ Public Class StationTests
         End Using
         Assert.Equal("Invoices|access|" & Path.Combine(Dir, "index.mdb") & "|True", seen)
     End Sub
+
+    ''' <summary>Writes a three-page white TIFF: two split files at two pages per document.</summary>
+    Friend Shared Function ThreePageTiff(ByVal tif As String) As String
+        Dim img As New GdPicture11.GdPictureImaging, ids As New List(Of Integer)
+        For i As Integer = 1 To 3
+            Dim png = tif & "." & i & ".png"
+            Using b As New Bitmap(200, 200), g = Graphics.FromImage(b)
+                g.Clear(Color.White)
+                b.Save(png, Imaging.ImageFormat.Png)
+            End Using
+            ids.Add(img.CreateGdPictureImageFromFile(png))
+            File.Delete(png)
+        Next
+        img.TiffAppendPageFromGdPictureImage(ids(0), ids(1))
+        img.TiffAppendPageFromGdPictureImage(ids(0), ids(2))
+        img.SaveAsTIFF(ids(0), tif, GdPicture11.TiffCompression.TiffCompressionAUTO)
+        Return tif
+    End Function
 
     ''' <summary>Presses a button of the open frmMsgBox from a timer while ShowMessage waits.</summary>
     Private Function Answer(ByVal text As String, ByVal yes As Boolean, ByVal no As Boolean, ByVal ok As Boolean, ByVal press As Func(Of frmMsgBox, Button), ByRef shown As String) As MsgBoxResult

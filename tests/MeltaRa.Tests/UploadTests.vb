@@ -206,20 +206,7 @@ Public Class UploadTests
 
     ''' <summary>A three-page TIFF: two split files at two pages per document.</summary>
     Private Function NewDocument() As String
-        Dim img As New GdPicture11.GdPictureImaging, ids As New List(Of Integer)
-        For i As Integer = 1 To 3
-            Dim png = Path.Combine(Dir, "p" & i & ".png")
-            Using bmp As New Bitmap(200, 200), g = Graphics.FromImage(bmp)
-                g.Clear(Color.White)
-                bmp.Save(png, Imaging.ImageFormat.Png)
-            End Using
-            ids.Add(img.CreateGdPictureImageFromFile(png))
-        Next
-        img.TiffAppendPageFromGdPictureImage(ids(0), ids(1))
-        img.TiffAppendPageFromGdPictureImage(ids(0), ids(2))
-        Dim doc = Path.Combine(Dir, "st" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".tif")
-        img.SaveAsTIFF(ids(0), doc, GdPicture11.TiffCompression.TiffCompressionAUTO)
-        Return doc
+        Return StationTests.ThreePageTiff(Path.Combine(Dir, "st" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".tif"))
     End Function
 
     <Fact>

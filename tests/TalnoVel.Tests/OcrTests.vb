@@ -75,13 +75,7 @@ Public Class OcrTests
                       ' The profile as Edit leaves it loaded: Start reads its OCR mode before loading it again.
                       OALoadSettings("OcrToPdf")
                       MakeTiff(Path.Combine(src, "scan.tif"), TextPage("INVOICE 4711", "TOTAL AMOUNT 250"))
-                      Dim form As New frmProcessFolder
-                      form.Show()
-                      form.combProfile.Text = "OcrToPdf"
-                      form.txtSourceFolder.Text = src
-                      form.txtDest.Text = dst
-                      form.cmdStart.PerformClick()
-                      form.Close()
+                      RunProcessFolder("OcrToPdf", src, dst)
                       Assert.Equal(0, mvarExceptionCount)
                       Return PdfText(Path.Combine(dst, "scan.pdf"))
                   End Function

@@ -13,13 +13,7 @@ Public Class ProcessTests
         dfBarcode.FileRenameString = "%BaseName_%bar1"
         OASaveProfile("BarcodeSplit")
 
-        Dim form As New frmProcessFolder
-        form.Show()
-        form.combProfile.Text = "BarcodeSplit"
-        form.txtSourceFolder.Text = src
-        form.txtDest.Text = dst
-        form.cmdStart.PerformClick()
-        form.Close()
+        RunProcessFolder("BarcodeSplit", src, dst)
 
         Assert.Equal({"scan_INV100.pdf", "scan_INV200.pdf"}, Directory.GetFiles(dst).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray)
         Assert.Equal(2, PdfPageCount(Path.Combine(dst, "scan_INV100.pdf")))

@@ -57,6 +57,17 @@ Public Module TestPages
         GDImaging.ReleaseGdPictureImage(id)
     End Function
 
+    ''' <summary>Runs Process Folder with the saved profile on src into dst, as its Start button does.</summary>
+    Public Sub RunProcessFolder(ByVal profile As String, ByVal src As String, ByVal dst As String)
+        Dim form As New frmProcessFolder
+        form.Show()
+        form.combProfile.Text = profile
+        form.txtSourceFolder.Text = src
+        form.txtDest.Text = dst
+        form.cmdStart.PerformClick()
+        form.Close()
+    End Sub
+
     ''' <summary>Runs the message loop until done() holds or the seconds pass.</summary>
     Public Function WaitFor(ByVal done As Func(Of Boolean), ByVal seconds As Integer) As Boolean
         Dim until As Date = Now.AddSeconds(seconds)
