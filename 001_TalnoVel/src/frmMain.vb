@@ -72,6 +72,9 @@ Public Class frmMain
         If e.Node.Name = "process" Then
             ProcessForm.Show()
         Else
+            ' The slot's list takes the profiles saved since the start; its chosen profile stays.
+            WatchForms(CInt(e.Node.Tag)).LoadProfile()
+            WatchForms(CInt(e.Node.Tag)).LoadFolder(CInt(e.Node.Tag))
             WatchForms(CInt(e.Node.Tag)).Show()
         End If
     End Sub

@@ -372,7 +372,7 @@ SkipFile:
         End If
     End Sub
 
-    Private Sub LoadProfile()
+    Friend Sub LoadProfile()
 
         optProfile.Items.Clear()
         Dim SectionsCollection As New System.Collections.Specialized.StringCollection()

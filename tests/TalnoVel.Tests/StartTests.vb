@@ -37,6 +37,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub WatchSlotListsAProfileSavedAfterTheStartAndKeepsItsOwn()
+        NewProfile()
+        ButtonProps.DestinationPath = NewFolder("slot-out")
+        Directory.CreateDirectory(Path.Combine(ButtonProps.DestinationPath, "Backup"))
+        OASaveProfile("SlotEarlier")
+        SaveINISetting(iniFile, WatchFolderSvcProfile, "Profile1", "SlotEarlier")
+        DeleteINISection(iniFile, "SlotLater")
+        Dim main As New frmMain
+        main.Show()
+        OASaveProfile("SlotLater")
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes("watch1")
+        Dim slot As frmWatchFolder = main.PanelForms.Controls.OfType(Of frmWatchFolder).First
+        Assert.Contains("SlotLater", slot.optProfile.Items.Cast(Of String))
+        Assert.Equal("SlotEarlier", slot.optProfile.Text)
+        Assert.Equal("SlotEarlier", GetINISetting(iniFile, WatchFolderSvcProfile, "Profile1"))
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub LicenceKeyIsRefusedAndTheSessionStaysUnlicensed()
         frmMain.StartSession()
         Dim form As New frmLicense
