@@ -73,9 +73,10 @@ Public Class frmMain
             ProcessForm.Show()
         Else
             ' The slot's list takes the profiles saved since the start; its chosen profile stays.
-            WatchForms(CInt(e.Node.Tag)).LoadProfile()
-            WatchForms(CInt(e.Node.Tag)).LoadFolder(CInt(e.Node.Tag))
-            WatchForms(CInt(e.Node.Tag)).Show()
+            Dim slot As Integer = CInt(e.Node.Tag)
+            WatchForms(slot).LoadProfile()
+            WatchForms(slot).LoadFolder(slot)
+            WatchForms(slot).Show()
         End If
     End Sub
 End Class
