@@ -36,22 +36,28 @@ Module mManageDBFields
                 Dim ls_cnADONETcon As Object = New OleDbConnection(strConnectionString)
                 Dim Cmd As New OleDbCommand
 
-                ls_cnADONETcon.Open()
-                Cmd.Connection = CType(ls_cnADONETcon, OleDbConnection)
-                Cmd.CommandText = strSQL
-                Cmd.ExecuteNonQuery()
+                Try
+                    ls_cnADONETcon.Open()
+                    Cmd.Connection = CType(ls_cnADONETcon, OleDbConnection)
+                    Cmd.CommandText = strSQL
+                    Cmd.ExecuteNonQuery()
 
-                ls_cnADONETcon.Close()
+                Finally
+                    ls_cnADONETcon.Close()
+                End Try
             Else
                 Dim ls_cnADONETcon As Object = New SqlConnection(strConnectionString)
                 Dim Cmd As New SqlCommand
 
-                ls_cnADONETcon.Open()
-                Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
-                Cmd.CommandText = strSQL
-                Cmd.ExecuteNonQuery()
+                Try
+                    ls_cnADONETcon.Open()
+                    Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
+                    Cmd.CommandText = strSQL
+                    Cmd.ExecuteNonQuery()
 
-                ls_cnADONETcon.Close()
+                Finally
+                    ls_cnADONETcon.Close()
+                End Try
             End If
         Catch ex As Exception
 
@@ -88,6 +94,7 @@ Err_Proc:
         If Err.Number = 3265 Then
             Err.Clear()
         End If
+        If Not cnn Is Nothing Then cnn.Close()
         dbGetAccessDBTableColumnsExist = False
     End Function
 
@@ -147,17 +154,20 @@ Err_Proc:
             Dim ls_cnADONETcon As Object = New SqlConnection(strConnectionString)
             Dim Cmd As New SqlCommand
 
-            ls_cnADONETcon.Open()
-            Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
-            Cmd.CommandText = "sp_CreateDataBase_From_Bakup"
-            Cmd.CommandType = CommandType.StoredProcedure
-            ' SqlParameter truncates input longer than its Size, so names and paths over 200
-            ' characters are cut short.
-            Cmd.Parameters.Add("@NewDataBaseName", SqlDbType.NVarChar, 200).Value = _dataBaseName
-            Cmd.Parameters.Add("@BakupFilePath", SqlDbType.NVarChar, 200).Value = _dataBaseBackupPath
-            Cmd.Parameters.Add("@DataLocationFilePath", SqlDbType.NVarChar, 200).Value = _dataBaseLocationPath
-            Cmd.ExecuteNonQuery()
-            ls_cnADONETcon.Close()
+            Try
+                ls_cnADONETcon.Open()
+                Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
+                Cmd.CommandText = "sp_CreateDataBase_From_Bakup"
+                Cmd.CommandType = CommandType.StoredProcedure
+                ' SqlParameter truncates input longer than its Size, so names and paths over 200
+                ' characters are cut short.
+                Cmd.Parameters.Add("@NewDataBaseName", SqlDbType.NVarChar, 200).Value = _dataBaseName
+                Cmd.Parameters.Add("@BakupFilePath", SqlDbType.NVarChar, 200).Value = _dataBaseBackupPath
+                Cmd.Parameters.Add("@DataLocationFilePath", SqlDbType.NVarChar, 200).Value = _dataBaseLocationPath
+                Cmd.ExecuteNonQuery()
+            Finally
+                ls_cnADONETcon.Close()
+            End Try
 
             ' Returns 1 on success and -1 after the message box on failure.
             SysDBCreateDatabaseFromBackup = 1
@@ -182,33 +192,40 @@ Err_Proc:
 
             Dim Cmd As New SqlCommand
 
-            ls_cnADONETcon.Open()
-            Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
-            Cmd.CommandText = "sp_Create_Connections_And_Link"
-            Cmd.CommandType = CommandType.StoredProcedure
+            Try
+                ls_cnADONETcon.Open()
+                Cmd.Connection = CType(ls_cnADONETcon, SqlConnection)
+                Cmd.CommandText = "sp_Create_Connections_And_Link"
+                Cmd.CommandType = CommandType.StoredProcedure
 
-            Cmd.Parameters.Add("@ConnectionName", SqlDbType.NVarChar, 510).Value = _connectionName
-            Cmd.Parameters.Add("@DBType", SqlDbType.NVarChar, 100).Value = _dbType
-            Cmd.Parameters.Add("@AccessDB_Path", SqlDbType.NVarChar, 510).Value = _accessDB_Path
-            Cmd.Parameters.Add("@SqlDatabaseName", SqlDbType.NVarChar, 100).Value = _sqlDatabaseName
-            Cmd.Parameters.Add("@SqlLogID", SqlDbType.NVarChar, 100).Value = _sqlLogID
-            Cmd.Parameters.Add("@SqlPassword", SqlDbType.NVarChar, 100).Value = _sqlPassword
-            Cmd.Parameters.Add("@DocBasePath", SqlDbType.NVarChar, 510).Value = _docBasePath
-            ' The single-character flags take values such as "Y"; Active must be "Y" for
-            ' SysGetListofConnectionsDataBases to list the row.
-            Cmd.Parameters.Add("@ShowTopFolderDoc", SqlDbType.NVarChar, 1).Value = _showTopFolderDoc
-            Cmd.Parameters.Add("@EnableDocProcessing", SqlDbType.NVarChar, 1).Value = _enableDocProcessing
-            Cmd.Parameters.Add("@DefaultScreen", SqlDbType.NVarChar, 100).Value = _defaultScreen
-            Cmd.Parameters.Add("@ShowDocTree", SqlDbType.NVarChar, 1).Value = _showDocTree
-            ' UploadDocPath allows only 50 characters, while the other paths allow 510.
-            Cmd.Parameters.Add("@UploadDocPath", SqlDbType.NVarChar, 50).Value = _uploadDocPath
-            Cmd.Parameters.Add("@ThumbType", SqlDbType.NVarChar, 100).Value = _thumbType
-            Cmd.Parameters.Add("@Active", SqlDbType.NVarChar, 1).Value = _active
+                Cmd.Parameters.Add("@ConnectionName", SqlDbType.NVarChar, 510).Value = _connectionName
+                Cmd.Parameters.Add("@DBType", SqlDbType.NVarChar, 100).Value = _dbType
+                Cmd.Parameters.Add("@AccessDB_Path", SqlDbType.NVarChar, 510).Value = _accessDB_Path
+                Cmd.Parameters.Add("@SqlDatabaseName", SqlDbType.NVarChar, 100).Value = _sqlDatabaseName
+                Cmd.Parameters.Add("@SqlLogID", SqlDbType.NVarChar, 100).Value = _sqlLogID
+                Cmd.Parameters.Add("@SqlPassword", SqlDbType.NVarChar, 100).Value = _sqlPassword
+                Cmd.Parameters.Add("@DocBasePath", SqlDbType.NVarChar, 510).Value = _docBasePath
+                ' The single-character flags take values such as "Y"; Active must be "Y" for
+                ' SysGetListofConnectionsDataBases to list the row.
+                Cmd.Parameters.Add("@ShowTopFolderDoc", SqlDbType.NVarChar, 1).Value = _showTopFolderDoc
+                Cmd.Parameters.Add("@EnableDocProcessing", SqlDbType.NVarChar, 1).Value = _enableDocProcessing
+                Cmd.Parameters.Add("@DefaultScreen", SqlDbType.NVarChar, 100).Value = _defaultScreen
+                Cmd.Parameters.Add("@ShowDocTree", SqlDbType.NVarChar, 1).Value = _showDocTree
+                ' UploadDocPath allows only 50 characters, while the other paths allow 510.
+                Cmd.Parameters.Add("@UploadDocPath", SqlDbType.NVarChar, 50).Value = _uploadDocPath
+                Cmd.Parameters.Add("@ThumbType", SqlDbType.NVarChar, 100).Value = _thumbType
+                Cmd.Parameters.Add("@Active", SqlDbType.NVarChar, 1).Value = _active
 
-            Cmd.ExecuteNonQuery()
-            ls_cnADONETcon.Close()
+                Cmd.ExecuteNonQuery()
+            Finally
+                ls_cnADONETcon.Close()
+            End Try
+
+            SysDBCreateDatabaseConnectionsAndLinks = 1
 
         Catch ex As Exception
+
+            SysDBCreateDatabaseConnectionsAndLinks = -1
 
         End Try
 
