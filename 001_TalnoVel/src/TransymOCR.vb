@@ -19,7 +19,7 @@ Module TransymOCR
 
     '-------------------------------------------------------
     'MapViewOfFile api function in kernel32 library.
-    Private Declare Function MapViewOfFileMy Lib "kernel32" Alias "MapViewOfFile" (ByVal hFileMappingObject As IntPtr, ByVal dwDesiredAccess As Long, ByVal dwFileOffsetHigh As Integer, ByVal dwFileOffsetLow As Integer, ByVal dwNumberOfBytesToMap As Integer) As IntPtr
+    Private Declare Function MapViewOfFileMy Lib "kernel32" Alias "MapViewOfFile" (ByVal hFileMappingObject As IntPtr, ByVal dwDesiredAccess As Integer, ByVal dwFileOffsetHigh As Integer, ByVal dwFileOffsetLow As Integer, ByVal dwNumberOfBytesToMap As Integer) As IntPtr
     ' ---- dwDesiredAccess -- Desired Access ----
     Private Const FILE_MAP_WRITE As Integer = 2
 
@@ -176,6 +176,7 @@ Public Structure RGBQUAD
             ' updates the bar.
             Dim pctCompleteYesterday As Single = -1
             progressBar.Maximum = 100
+            OCRState = OCRSTATES.Active
             While True
                 Result = TOCRDeclares.TOCRGetJobStatusEx(JobNo, Status, pcntComplete, Err)
                 If Result = 0 Then
@@ -197,7 +198,7 @@ Public Structure RGBQUAD
                     ' form unresponsive or invisible 
                     Application.DoEvents()
                 End If
-                ' Any state other than Active ends polling, and OCRState starts as AppClose.
+                ' Any state other than Active ends polling.
                 If OCRState <> OCRSTATES.Active Then Exit While ' Abort Or close?
                 If Result <> 0 Or Status <> 0 Then Exit While
             End While
