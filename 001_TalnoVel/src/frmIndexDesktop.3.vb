@@ -147,6 +147,8 @@ Partial Public Class frmIndexDesktop
             ' Any failure is logged with the exception text and ends the load, so LoadUI is not
             ' reached.
             WriteExceptionLog("LoadFirstFile", Err.Description)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
 
