@@ -147,11 +147,14 @@ Partial Public Class frmIndexDesktop
                         FieldDB = Trim(FieldDB)
                         If FieldDB.Trim <> "" Then
                             If ButtonProps.IndexDateSource <> "" Then
-                                Dim xx As DateTime = DateTime.Parse(FieldDB)
-                                Dim ddd As Date = xx.ToString()
-                                FieldDB = ddd.ToString(ButtonProps.IndexDateDest)
+                                Dim xx As DateTime
+                                If DateTime.TryParseExact(FieldDB, ButtonProps.IndexDateSource, New CultureInfo("en-US"), DateTimeStyles.None, xx) = False Then
+                                    ShowMessage("Please enter a valid date in the field: " & FieldName, False, False, True)
+                                    Exit Sub
+                                End If
+                                FieldDB = xx.ToString(ButtonProps.IndexDateDest)
                             End If
-                            If IsDate(FieldDB) = False Then
+                            If ButtonProps.IndexDateSource = "" AndAlso IsDate(FieldDB) = False Then
                                 ShowMessage("Please enter a valid date in the field: " & FieldName, False, False, True)
                                 Exit Sub
                             End If
@@ -220,7 +223,7 @@ Partial Public Class frmIndexDesktop
             SplitFiles(ActiveFile.SplitNumber).IndexFields = FieldString
             If TargetFilename = "" Then TargetFilename = ActiveFile.ActiveImage
             If ButtonProps.NameMask = "%fields" Then
-                FieldString = Path.GetDirectoryName(TargetFilename) & "\" & FieldString & Path.GetExtension(TargetFilename)
+                FieldString = Path.GetDirectoryName(TargetFilename) & "\" & Replace(FieldString, "|", "_") & Path.GetExtension(TargetFilename)
 
                 If File.Exists(FieldString) Then
                     File.Delete(FieldString)
@@ -396,7 +399,7 @@ Partial Public Class frmIndexDesktop
                             If sFields(Ndx).ToLower = "last_name" Then
                                 Dim NameParts() As String
                                 NameParts = sValue.Split(","c)
-                                If UBound(NameParts) > 3 Then
+                                If UBound(NameParts) >= 3 Then
                                     PatientID = NameParts(3)
                                 End If
 
@@ -405,7 +408,7 @@ Partial Public Class frmIndexDesktop
                                 If sFields(Ndx) <> "patient_id" Then
                                     Dim HField As String
                                     HField = "<" & sFields(Ndx) & ">"
-                                    HField = HField & sValue & "</" & sFields(Ndx) & ">"
+                                    HField = HField & System.Security.SecurityElement.Escape(sValue) & "</" & sFields(Ndx) & ">"
                                     xmlDelim.WriteLine(HField)
                                 Else
                                     PatientID = sDBValue(Ndx)
@@ -417,7 +420,7 @@ Partial Public Class frmIndexDesktop
                     xmlDelim.WriteLine("<Attachments>")
                     xmlDelim.WriteLine("<Attachment>")
                     xmlDelim.WriteLine("<Type>PATIENT</Type>")
-                    xmlDelim.WriteLine("<Key>" & PatientID & "</Key>")
+                    xmlDelim.WriteLine("<Key>" & System.Security.SecurityElement.Escape(PatientID) & "</Key>")
                     xmlDelim.WriteLine("</Attachment>")
                     xmlDelim.WriteLine("</Attachments>")
                     xmlDelim.WriteLine("</Document>")
@@ -442,7 +445,7 @@ Partial Public Class frmIndexDesktop
                                 'Supply the file name
                                 sDBValue(Ndx) = TargetFilename
                             End If
-                            secondValue = secondValue & " name=""" & sFields(Ndx) & """>" & sDBValue(Ndx) & "</index" & sCount + 1 & ">"
+                            secondValue = secondValue & " name=""" & sFields(Ndx) & """>" & System.Security.SecurityElement.Escape(sDBValue(Ndx)) & "</index" & sCount + 1 & ">"
                             xmlDelim.WriteLine(secondValue)
                             sCount += 1
                         End If
@@ -497,7 +500,7 @@ Partial Public Class frmIndexDesktop
                         End If
                     ElseIf LCase(ButtonProps.IndexDBType) = "odbc" Then
 
-                        SqlCmd2 = "UID=" + ButtonProps.indexSQLLoginName + ";PWD=YOUR_PASSWORD;Database=" + ButtonProps.indexSQLDBName + ";host=" + ButtonProps.indexSQLServer + ";DSN=c-treeACE ODBC Driver;port=6597"
+                        SqlCmd2 = "UID=" + ButtonProps.indexSQLLoginName + ";PWD=" + ButtonProps.indexSQLPassword + ";Database=" + ButtonProps.indexSQLDBName + ";host=" + ButtonProps.indexSQLServer + ";DSN=c-treeACE ODBC Driver;port=6597"
                         InsertCmd = "Insert into admin.v_document_types (doctype_desc) VALUES ('test');"
                         If mIndexFile.InsertODBCRecord(SqlCmd, SqlCmd2, TargetFilename) = False Then
                             success = False
@@ -604,7 +607,8 @@ Partial Public Class frmIndexDesktop
                                     System.Threading.Thread.Sleep(1000)
 
                                 Catch ex As Exception
-
+                                    ModuleComm.WriteExceptionLog("IndexToDB", ex.Message)
+                                    ShowMessage("Document filing error " & ex.Message, False, False, True)
                                 End Try
                             End If
                             ActiveFile.SourcePDF = ""
