@@ -68,8 +68,7 @@ Partial Public Class frmIndexDesktop
                                 Dim myValue As Date
 
                                 ' The value has to match the IndexDateSource format exactly under
-                                ' en-US rules. It must then also pass IsDate below, which uses the
-                                ' current culture, so both have to accept it.
+                                ' en-US rules. The check below applies the same exact parse.
                                 If DateTime.TryParseExact(strFieldName, ButtonProps.IndexDateSource, New CultureInfo("en-US"), DateTimeStyles.None, myValue) Then
                                 Else
                                     mymessage = "The field " & strFieldTag & " is not a valid date entry! " & ButtonProps.IndexDateSource
@@ -90,7 +89,7 @@ Partial Public Class frmIndexDesktop
                                 Return False
 
                             End Try
-                            If Not IsDate(strFieldName) Then
+                            If Not DateTime.TryParseExact(strFieldName, ButtonProps.IndexDateSource, New CultureInfo("en-US"), DateTimeStyles.None, New Date) Then
                                 mymessage = "The field " & strFieldTag & " is not a valid date entry! " & ButtonProps.IndexDateSource
                                 If ButtonProps.DisablePrompts Then
                                 Else
@@ -165,8 +164,8 @@ Partial Public Class frmIndexDesktop
             Dim mymessage As String = ""
             Dim result As Boolean
             ' The rule and the value each get a "Z" on both sides, e.g. rule "\d+" and value "42"
-            ' go in as "Z\d+Z" and "Z42Z".
-            result = Me.IsMatch(String.Concat("Z", inRule, "Z"), String.Concat("Z", InValue, "Z"))
+            ' go in as "Z(?:\d+)Z" and "Z42Z".
+            result = Me.IsMatch(String.Concat("Z(?:", inRule, ")Z"), String.Concat("Z", InValue, "Z"))
             If Not result Then
                 mymessage = "The value '" & InValue & "' does not match " & inField & "'s validation rule '" & inRule & "'."
                 If ButtonProps.DisablePrompts Then
@@ -266,7 +265,11 @@ Partial Public Class frmIndexDesktop
                     ' No active image means a PDF is shown. Text is then read from its text layer
                     ' inside the rectangle instead of by OCR.
                     If ActiveFile.ActiveImage = "" Then
-                        myTextControl.Text = GdViewer1.PdfGetPageTextArea(GdViewer1.CurrentPage, RectX1, RectY1, RectX2, RectY2)
+                        If TypeOf (EditableControls(CurrentEditCOntrol)) Is ComboBox Then
+                            myComboControl.Text = GdViewer1.PdfGetPageTextArea(GdViewer1.CurrentPage, RectX1, RectY1, RectX2, RectY2)
+                        Else
+                            myTextControl.Text = GdViewer1.PdfGetPageTextArea(GdViewer1.CurrentPage, RectX1, RectY1, RectX2, RectY2)
+                        End If
                     Else
                         Dim ocrStr As String
                         bstatus = GdPictureStatus.OK
@@ -283,6 +286,7 @@ Partial Public Class frmIndexDesktop
                         ' ocrClip.tif in the application folder is overwritten on every OCR, both
                         ' here and in OCRRegion.
                         GDImaging.SaveAsTIFF(lNewClipboardImageID, App_Path() & "\ocrClip.tif", TiffCompression.TiffCompressionCCITT4)
+                        GDImaging.ReleaseGdPictureImage(lNewClipboardImageID)
 
                         ocrStr = OCRNicomClipboard(App_Path() & "\ocrClip.tif")
                         ' Line breaks become spaces so a multi-line selection fills one field. The
@@ -445,6 +449,7 @@ Partial Public Class frmIndexDesktop
             If IsNothing(myTextControl) And IsNothing(myComboControl) Then Exit Sub
 
             If dfBarcode.everyPage Then
+                frmKB = New frmKeyBoard
             Else
                 frmKB = New frmKeyBoard
             End If
@@ -465,6 +470,8 @@ Partial Public Class frmIndexDesktop
             End If
 
         Catch ex As Exception
+        Finally
+            If Not IsNothing(frmKB) Then frmKB.Dispose()
         End Try
 
     End Sub
@@ -498,7 +505,7 @@ Partial Public Class frmIndexDesktop
             ElseIf ButtonProps.OCRLocation.ToLower = "topcenter" Then
                 GDImaging.Crop(myClonedPage, myWidth / 3, 0, myWidth / 3, myheight / 2)
             ElseIf ButtonProps.OCRLocation.ToLower = "topthird" Then
-                GDImaging.Crop(myClonedPage, 0, 0, myWidth, myheight / 2)
+                GDImaging.Crop(myClonedPage, 0, 0, myWidth, myheight / 3)
                 GDImaging.CopyToClipboard(myClonedPage)
             End If
         Else
@@ -506,6 +513,7 @@ Partial Public Class frmIndexDesktop
             GDImaging.DrawRectangle(m_CurrentImage, CInt(XTop), CInt(YTop), CInt(Wactual), CInt(Hactual), 2, Color.Red, False)
             GDImaging.CopyRegionToClipboard(m_CurrentImage, CInt(XTop), CInt(YTop), CInt(Wactual), CInt(Hactual))
             GdViewer1.DisplayFromClipboard()
+            GDImaging.Crop(myClonedPage, CInt(XTop), CInt(YTop), CInt(Wactual), CInt(Hactual))
 
         End If
         If ActiveFile.ISPDF And myTello Then
@@ -577,6 +585,7 @@ Partial Public Class frmIndexDesktop
                 CurrentEditCOntrol = CurrentEditCOntrol + 1
                 If TypeOf (EditableControls(CurrentEditCOntrol)) Is TextBox Then
                     myTextControl = EditableControls(CurrentEditCOntrol)
+                    myComboControl = Nothing
                 ElseIf TypeOf (EditableControls(CurrentEditCOntrol)) Is ComboBox Then
                     myComboControl = EditableControls(CurrentEditCOntrol)
                 End If
@@ -587,6 +596,7 @@ Partial Public Class frmIndexDesktop
                 CurrentEditCOntrol = 1
                 If TypeOf (EditableControls(CurrentEditCOntrol)) Is TextBox Then
                     myTextControl = EditableControls(CurrentEditCOntrol)
+                    myComboControl = Nothing
                 ElseIf TypeOf (EditableControls(CurrentEditCOntrol)) Is ComboBox Then
                     myComboControl = EditableControls(CurrentEditCOntrol)
                 End If
@@ -602,6 +612,7 @@ Partial Public Class frmIndexDesktop
                 CurrentEditCOntrol = CurrentEditCOntrol + 1
                 If TypeOf (EditableControls(CurrentEditCOntrol)) Is TextBox Then
                     myTextControl = EditableControls(CurrentEditCOntrol)
+                    myComboControl = Nothing
                 ElseIf TypeOf (EditableControls(CurrentEditCOntrol)) Is ComboBox Then
                     myComboControl = EditableControls(CurrentEditCOntrol)
                 End If
@@ -610,6 +621,7 @@ Partial Public Class frmIndexDesktop
                 CurrentEditCOntrol = 1
                 If TypeOf (EditableControls(CurrentEditCOntrol)) Is TextBox Then
                     myTextControl = EditableControls(CurrentEditCOntrol)
+                    myComboControl = Nothing
                 ElseIf TypeOf (EditableControls(CurrentEditCOntrol)) Is ComboBox Then
                     myComboControl = EditableControls(CurrentEditCOntrol)
                 End If
