@@ -34,6 +34,7 @@ Partial Public Class frmIndexDesktop
                 If e.KeyValue > 47 And e.KeyValue < 59 Or e.KeyValue = 8 Then 'digits keys allowed
                 ElseIf e.KeyValue > 95 And e.KeyValue < 106 Then 'numeric keypad keys allowed
                 ElseIf e.KeyValue = 37 Or e.KeyValue = 39 Then 'left/right keys allowed
+                ElseIf e.KeyCode = Keys.Insert Or e.KeyCode = Keys.Enter Then 'submit keys allowed
                 ElseIf e.KeyValue = 110 Or e.KeyValue = 190 Then 'single decimal point
                     ' A decimal point (110 on the keypad, 190 on the main row) is refused once the
                     ' text already holds one.
@@ -51,6 +52,7 @@ Partial Public Class frmIndexDesktop
                 If e.keyvalue > 47 And e.keyvalue < 59 Or e.KeyValue = 8 Then
                 ElseIf e.keyvalue = 191 Or e.keyvalue = 111 Then
                 ElseIf e.keyvalue = 37 Or e.keyvalue = 39 Then
+                ElseIf e.KeyCode = Keys.Insert Or e.KeyCode = Keys.Enter Then
                 ElseIf e.KeyValue > 95 And e.KeyValue < 106 Then 'numeric keypad keys allowed
                 Else
                     e.SuppressKeyPress = True
@@ -157,8 +159,8 @@ Partial Public Class frmIndexDesktop
         Dim imageID, status, locPages As Integer
         Dim locHeight, locWidth As Single
 
+        Dim gdPdf, gdPdfAppend As New GdPicture11.GdPicturePDF
         Try
-            Dim gdPdf, gdPdfAppend As New GdPicture11.GdPicturePDF
             Dim MergedPDF As String = ModuleComm.App_Path() & "tempfiles\mergedpdf.pdf"
             gdPdfAppend.LoadFromFile(AppendPDF, False)
             PageCount = gdPdfAppend.GetPageCount
@@ -178,24 +180,30 @@ Partial Public Class frmIndexDesktop
                     gdPdf.AddImageFromGdPictureImage(imageID, False, True)
                 End If
             End If
+            ModuleExtractnSplit.GDImaging.ReleaseGdPictureImage(imageID)
             For loc1 = 2 To PageCount
                 gdPdfAppend.SelectPage(loc1)
                 imageID = gdPdfAppend.RenderPageToGdPictureImage(300, False)
                 status = ModuleExtractnSplit.GDImaging.ConvertTo1Bpp(imageID)
                 gdPdf.AddImageFromGdPictureImage(imageID, False, True)
+                ModuleExtractnSplit.GDImaging.ReleaseGdPictureImage(imageID)
             Next loc1
             ' The result is saved to a temporary file first, so neither input is removed until the
             ' merge has been written.
             status = gdPdf.SaveToFile(MergedPDF)
             gdPdf.CloseDocument()
             ' Each document is closed before its file is deleted, which releases the file.
-            File.Delete(SourcePDF)
             gdPdfAppend.CloseDocument()
-            If File.Exists(AppendPDF) Then File.Delete(AppendPDF)
-            ' File.Move throws if the target exists, hence the delete just before it.
-            File.Move(MergedPDF, AppendPDF)
+            If status = 0 AndAlso locPages > 0 Then
+                File.Delete(SourcePDF)
+                If File.Exists(AppendPDF) Then File.Delete(AppendPDF)
+                ' File.Move throws if the target exists, hence the delete just before it.
+                File.Move(MergedPDF, AppendPDF)
+            End If
         Catch ex As Exception
             WriteExceptionLog("AppendPDF", Err.Description)
+            gdPdf.CloseDocument()
+            gdPdfAppend.CloseDocument()
         End Try
 
     End Sub
