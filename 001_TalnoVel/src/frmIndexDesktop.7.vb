@@ -107,6 +107,7 @@ Partial Public Class frmIndexDesktop
             lres = NsOCR.Img_OCR(ImgObj, 0, 255, 1)
             If lres > &H70000000 Then
                 WriteExceptionLog("OCRNicomClipboard", "Ocr_OcrImg(1)" + lres.ToString)
+                CloseNicomSoft()
                 Exit Try
             End If
 
@@ -115,6 +116,7 @@ Partial Public Class frmIndexDesktop
 
 
             res = frm3.res
+            frm3.Dispose()
             If res > &H70000000 Then
                 WriteExceptionLog("OCRNicomClipboard", "Img_OCR" + res.ToString)
             End If
@@ -130,6 +132,7 @@ Partial Public Class frmIndexDesktop
             ' On failure the text already read is dropped and the function returns Nothing.
             If res > &H70000000 Then
                 WriteExceptionLog("OCRNicomClipboard", "LanmeRixOCR OCR Pages " + res.ToString)
+                CloseNicomSoft()
                 done = False
                 Exit Try
             End If
@@ -142,6 +145,7 @@ Partial Public Class frmIndexDesktop
             Exit Try
 
         End Try
+        Me.Cursor = Cursors.Default
 
 
 
