@@ -120,6 +120,7 @@ Public Class frmIndexSettings
             ' Any column count other than 15 triggers InsertColumn for RegexRule, the column read
             ' for shown fields further down.
             If NumberOfFields <> 15 Then InsertColumn("RegexRule", ConnString, ButtonProps.IndexDBType.ToLower)
+            If Not ds.Tables(0).Columns.Contains("RegexRule") Then ds.Tables(0).Columns.Add("RegexRule")
 
             For I = 0 To ds.Tables(0).Rows.Count - 1
                 dr = ds.Tables(0).Rows(I)
@@ -130,7 +131,7 @@ Public Class frmIndexSettings
                 SubItems(1) = New ListViewItem.ListViewSubItem(ItemLV, dr.Item("DefaultValue").ToString)
                 ' When ShowUI is off, the display-related columns are left blank instead of
                 ' showing stored values.
-                If dr.Item("ShowUI") IsNot Nothing AndAlso CBool(dr.Item("ShowUI")) Then
+                If Not IsDBNull(dr.Item("ShowUI")) AndAlso CBool(dr.Item("ShowUI")) Then
                     SubItems(2) = New ListViewItem.ListViewSubItem(ItemLV, "Yes")
                     SubItems(3) = New ListViewItem.ListViewSubItem(ItemLV, dr.Item("DisplayName").ToString)
                     SubItems(4) = New ListViewItem.ListViewSubItem(ItemLV, dr.Item("InputBoxType").ToString)
@@ -251,6 +252,7 @@ Public Class frmIndexSettings
             SubItems(4) = New ListViewItem.ListViewSubItem(ItemLV, "") 'FieldTypeFlag
             SubItems(5) = New ListViewItem.ListViewSubItem(ItemLV, "")
             SubItems(6) = New ListViewItem.ListViewSubItem(ItemLV, "")
+            SubItems(7) = New ListViewItem.ListViewSubItem(ItemLV, "")
 
             ' SubItems(J - 1) is appended after the item's own text cell, so it lands at column J,
             ' which is the same index cmdEdit writes to.
@@ -280,6 +282,7 @@ Public Class frmIndexSettings
 
         Dim thisCommand As New OleDbCommand()
         Dim thisConnection As New OleDbConnection()
+        Dim thisConnectionsql As New SqlConnection()
 
         Try
             If ButtonProps.IndexUsingInternalProfiles = True Then
@@ -287,7 +290,6 @@ Public Class frmIndexSettings
                 If ButtonProps.IndexDBType.ToLower = "sql" Then
                     sqlDelete = "Delete from dbindex Where IndexName = @IndexName and FieldName=@FieldName"
                     Dim thisCommandsql As New SqlCommand()
-                    Dim thisConnectionsql As New SqlConnection()
                     thisConnectionsql.ConnectionString = ConnString
                     thisConnectionsql.Open()
                     thisCommandsql.Connection = thisConnectionsql
@@ -332,6 +334,7 @@ Public Class frmIndexSettings
 
         Catch ex As Exception
             If thisConnection.State = ConnectionState.Open Then thisConnection.Close()
+            If thisConnectionsql.State = ConnectionState.Open Then thisConnectionsql.Close()
             MsgBox("Delete Field Error:" & Err.Description, MsgBoxStyle.Exclamation)
         End Try
 
@@ -387,6 +390,7 @@ Public Class frmIndexSettings
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim thisCommand As New OleDbCommand()
         Dim thisConnection As New OleDbConnection()
+        Dim thisConnectionsql As New SqlConnection()
         Dim sqlStr As String = ""
         ' An empty list is neither saved nor closed.
         If ListView1.Items.Count = 0 Then
@@ -400,7 +404,6 @@ Public Class frmIndexSettings
             If ButtonProps.IndexUsingInternalProfiles = True Then
                 If ButtonProps.IndexDBType.ToLower = "sql" Then
                     Dim thisCommandsql As New SqlCommand()
-                    Dim thisConnectionsql As New SqlConnection()
 
                     Dim fieldName As String
                     thisConnectionsql.ConnectionString = ConnString
@@ -460,6 +463,7 @@ Public Class frmIndexSettings
 
         Catch ex As Exception
             If thisConnection.State = ConnectionState.Open Then thisConnection.Close()
+            If thisConnectionsql.State = ConnectionState.Open Then thisConnectionsql.Close()
             MsgBox("Update Field Error:" & Err.Description, MsgBoxStyle.Exclamation)
 
         End Try
