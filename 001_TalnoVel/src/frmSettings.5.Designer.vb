@@ -663,7 +663,7 @@ Partial Class frmSettings
         Me.BCCodabar.AutoSize = True
         Me.BCCodabar.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BCCodabar.ForeColor = System.Drawing.Color.Black
-        Me.BCCodabar.Location = New System.Drawing.Point(129, 109)
+        Me.BCCodabar.Location = New System.Drawing.Point(129, 80)
         Me.BCCodabar.Name = "BCCodabar"
         Me.BCCodabar.Size = New System.Drawing.Size(80, 19)
         Me.BCCodabar.TabIndex = 6
