@@ -166,6 +166,7 @@ Partial Public Class frmSettings
             Dim gdTemplate As Integer = GDImaging.ADRCreateTemplateEmpty()
             GDImaging.ADRSetTemplateTag(gdTemplate, "test")
 
+            If m_CurrentImage <> 0 Then GDImaging.ReleaseGdPictureImage(m_CurrentImage)
             m_CurrentImage = GDImaging.CreateGdPictureImageFromFile(OpenFileDialog1.FileName)
 
             'add pages/forms to the template - Page 0 could also be added to the template
@@ -174,7 +175,9 @@ Partial Public Class frmSettings
             ' loop does not change the template page.
             Dim gdTemplatePage As Integer = GDImaging.CreateClonedGdPictureImage(m_CurrentImage)
 
-            If GDImaging.ADRAddGdPictureImageToTemplate(gdTemplate, gdTemplatePage) = GdPictureStatus.OK Then
+            Dim addStatus As GdPictureStatus = GDImaging.ADRAddGdPictureImageToTemplate(gdTemplate, gdTemplatePage)
+            GDImaging.ReleaseGdPictureImage(gdTemplatePage)
+            If addStatus = GdPictureStatus.OK Then
 
                 'compare template form to all forms/pages in scanned document
                 thumbRegex.MultiSelect = True
@@ -188,6 +191,7 @@ Partial Public Class frmSettings
 
                     gdTemplatePage = GDImaging.CreateClonedGdPictureImage(m_CurrentImage)
                     currentTemplateID = GDImaging.ADRGetCloserTemplateForGdPictureImage(gdTemplatePage)
+                    GDImaging.ReleaseGdPictureImage(gdTemplatePage)
 
                     'if there is a valid form
                     If currentTemplateID <> 0 Then
@@ -209,6 +213,7 @@ Partial Public Class frmSettings
 
                 Next
             End If
+            GDImaging.ADRDeleteTemplate(gdTemplate)
 
         Catch ex As Exception
 

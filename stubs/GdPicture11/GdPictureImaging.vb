@@ -587,6 +587,10 @@ Namespace Global.GdPicture11
             Return GdPictureStatus.OK
         End Function
 
+        Public Function ADRDeleteTemplate(ByVal TemplateID As Integer) As GdPictureStatus
+            Return If(Templates.Remove(TemplateID), GdPictureStatus.OK, GdPictureStatus.InvalidParameter)
+        End Function
+
         Public Function ADRGetTemplateTag(ByVal TemplateID As Integer) As String
             Return If(Templates.ContainsKey(TemplateID), Templates(TemplateID).Key, "")
         End Function
