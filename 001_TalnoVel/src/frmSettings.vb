@@ -679,6 +679,10 @@ Partial Public Class frmSettings
        hdc = e.Graphics.GetHdc()
        Dim x As Integer = e.MarginBounds.Left
        Dim y As Integer = e.MarginBounds.Top + 10
+       e.Graphics.ReleaseHdc(hdc)
+       Font1.Dispose()
+       Font2.Dispose()
+       Font3.Dispose()
        ' Cover sheets are always a single page.
        e.HasMorePages = False
    End Sub
