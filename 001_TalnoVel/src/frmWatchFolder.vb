@@ -130,7 +130,7 @@ Public Class frmWatchFolder
             WriteLog("WatchFolder TimerWatch_Tick: " & ex.ToString)
         End Try
         lblTitle.Text = "Waiting for Files "
-        TimerWatch.Enabled = True
+        If blnIsWatching Then TimerWatch.Enabled = True
     End Sub
 
     Private Sub WatchFolder(ByVal folderName As String, ByVal ProfileName As String)
@@ -327,9 +327,9 @@ SkipFile:
 
         If IO.Directory.Exists("C:\") Then FolderBrowserDialog1.SelectedPath = "C:\"
 
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If Not FolderBrowserDialog1.SelectedPath = "" Then txtFolder1.Text = FolderBrowserDialog1.SelectedPath
-        ' The slot is updated from the text box on every close of the dialog. A slot is only
+        ' The slot is updated from the text box when the dialog is closed with OK. A slot is only
         ' changed when a path is chosen.
         MyWatch(SelectedFolder).Folder = txtFolder1.Text
 
@@ -344,7 +344,7 @@ SkipFile:
     Private Sub cmdBrowseOut1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseOut1.Click
         If IO.Directory.Exists("C:\") Then FolderBrowserDialog1.SelectedPath = "C:\"
         If IO.Directory.Exists(txtOut1.Text) Then FolderBrowserDialog1.SelectedPath = txtOut1.Text
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         If Not FolderBrowserDialog1.SelectedPath = "" Then txtOut1.Text = FolderBrowserDialog1.SelectedPath
         MyWatch(SelectedFolder).Output = txtOut1.Text
@@ -360,7 +360,7 @@ SkipFile:
     Private Sub cmdBrowseBackup1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBackup1.Click
         If IO.Directory.Exists("C:\") Then FolderBrowserDialog1.SelectedPath = "C:\"
         If IO.Directory.Exists(txtBackup1.Text) Then FolderBrowserDialog1.SelectedPath = txtBackup1.Text
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         If Not FolderBrowserDialog1.SelectedPath = "" Then txtBackup1.Text = FolderBrowserDialog1.SelectedPath
         MyWatch(SelectedFolder).Backup = txtBackup1.Text
