@@ -134,7 +134,8 @@ Module mIndexFile
                 Return True
             End If
         Catch ex As Exception
-
+            If conn.State = ConnectionState.Open Then conn.Close()
+            If objConnection.State = ConnectionState.Open Then objConnection.Close()
         End Try
     End Function
 
@@ -276,8 +277,7 @@ Module mIndexFile
         Dim stTimeStamp As String, strComment As String
         Dim strLogFilename As String
         Dim LogFileStream As TextWriter
-        ' hh is the 12-hour clock and no AM/PM is written, so 09:15 and 21:15 both log as 0915.
-        stTimeStamp = Format(Now(), "MM-dd-yy:hhmm") 'to be used for log.
+        stTimeStamp = Format(Now(), "MM-dd-yy:HHmm") 'to be used for log.
         'check existence of application path in case user has deleted the path
         If Not System.IO.Directory.Exists(App_Path() & "log\") Then
             System.IO.Directory.CreateDirectory(App_Path() & "log\")
@@ -341,7 +341,7 @@ Module mIndexFile
 
         'support for user timezone
         If InStr(strtempstring, "%utctime", vbTextCompare) > 0 Then
-            strTempTimeStamp = Format(Now, "HH:mm:ss")
+            strTempTimeStamp = Format(Now.ToUniversalTime(), "HH:mm:ss")
             strtempstring = Replace(strtempstring, "%utctime", strTempTimeStamp, 1, -1, vbTextCompare)
             iAllowNewFilename = iAllowNewFilename + 1
         End If
@@ -378,13 +378,13 @@ Module mIndexFile
             splitBarcode = Split(inBarcode, "|")
             For BarCodeCount = 0 To UBound(splitBarcode)
                 outputBarcode(BarCodeCount) = splitBarcode(BarCodeCount)
-                If BarCodeCount >= 15 Then
+                If BarCodeCount >= UBound(outputBarcode) Then
                     Exit For
                 End If
             Next BarCodeCount
         End If
 
-        strnumBarcodes = (BarCodeCount + 1).ToString
+        If Not Trim(inBarcode) = "" Then strnumBarcodes = (UBound(splitBarcode) + 1).ToString
 
 
         strtempstring = Replace(strtempstring, "%NumBarcodes", strnumBarcodes, 1, -1, vbTextCompare)
@@ -413,6 +413,7 @@ Module mIndexFile
         strtempstring = Replace(strtempstring, "%bar8", outputBarcode(7), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%bar9", outputBarcode(8), 1, -1, vbTextCompare)
 
+        strtempstring = Replace(strtempstring, "%Barcode10", outputBarcode(9), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%Barcode1", outputBarcode(0), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%Barcode2", outputBarcode(1), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%Barcode3", outputBarcode(2), 1, -1, vbTextCompare)
@@ -422,7 +423,6 @@ Module mIndexFile
         strtempstring = Replace(strtempstring, "%Barcode7", outputBarcode(6), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%Barcode8", outputBarcode(7), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%Barcode9", outputBarcode(8), 1, -1, vbTextCompare)
-        strtempstring = Replace(strtempstring, "%Barcode10", outputBarcode(9), 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%AllBarcodes", inBarcode, 1, -1, vbTextCompare)
         strtempstring = Replace(strtempstring, "%AllBars", inBarcode, 1, -1, vbTextCompare)
 
@@ -581,7 +581,7 @@ err_handler:
     ''' "ABCDEFG" gives "CDE", and "(4)" gives "D". A non-numeric spec jumps to err_handler and
     ''' yields "".
     ''' </summary>
-    Public Sub GetTextbyColumn(ByVal InString As String, ByVal inColumns As String, ByVal outString As String)
+    Public Sub GetTextbyColumn(ByVal InString As String, ByVal inColumns As String, ByRef outString As String)
 
         Dim i As Integer
         Dim posSep As Integer
@@ -630,7 +630,7 @@ err_handler:
     ''' Parses the same column spec as GetTextbyColumn and cuts by character position, not by
     ''' delimited field.
     ''' </summary>
-    Public Sub GetTextbyField(ByVal InString As String, ByVal inColumns As String, ByVal outString As String)
+    Public Sub GetTextbyField(ByVal InString As String, ByVal inColumns As String, ByRef outString As String)
 
         Dim posSep As Integer
         Dim StartField As Integer
@@ -715,17 +715,24 @@ err_handler:
 
         Dim regHive As RegistryKey
         Dim regKey As RegistryKey
+        Dim regParentKey As RegistryKey
 
         ' Navigate the registry to where DSNs are to be found
         regHive = Registry.LocalMachine
         regKey = regHive.OpenSubKey("Software")
         ' If any key level is missing, the walk stops and an empty list is returned.
         If Not regKey Is Nothing Then
+            regParentKey = regKey
             regKey = regKey.OpenSubKey("ODBC")
+            regParentKey.Close()
             If Not regKey Is Nothing Then
+                regParentKey = regKey
                 regKey = regKey.OpenSubKey("ODBC.INI")
+                regParentKey.Close()
                 If Not regKey Is Nothing Then
+                    regParentKey = regKey
                     regKey = regKey.OpenSubKey("ODBC Data Sources")
+                    regParentKey.Close()
                     If Not regKey Is Nothing Then
 
                         ' Retrieve each DSNs
