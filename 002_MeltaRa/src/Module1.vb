@@ -803,9 +803,13 @@ Module Module1
 
             value = GetINISetting(iniFile, GeneralProfile, "LoggingLevel")
             If (value <> "") Then
-                ' Any non-empty LoggingLevel value, including "0", gives level 1. Only a missing
-                ' key gives 0.
-                IRSession.LoggingLevel = 1
+                ' A numeric LoggingLevel is used as stored, so "0" gives 0. Any other non-empty
+                ' value gives level 1. Only a missing key gives 0.
+                If IsNumeric(value) Then
+                    IRSession.LoggingLevel = CInt(value)
+                Else
+                    IRSession.LoggingLevel = 1
+                End If
             Else
                 IRSession.LoggingLevel = 0
             End If
@@ -925,7 +929,7 @@ Module Module1
         retval = SaveINISetting(outProfile, viewRelSection, "indexDSNName", ButtonProps.indexDSNName)
         retval = SaveINISetting(outProfile, viewRelSection, "IndexDBName", ButtonProps.IndexDBName)
         retval = SaveINISetting(outProfile, viewRelSection, "indexField", ButtonProps.IndexField)
-        retval = SaveINISetting(outProfile, viewRelSection, "PreserveIndexValues", ButtonProps.PreserveIndexValues)
+        retval = SaveINISetting(outProfile, viewRelSection, "IndexPreserveValues", ButtonProps.PreserveIndexValues)
 
 
         'Splitting Section
@@ -946,7 +950,7 @@ Module Module1
         retval = SaveINISetting(outProfile, viewRelSection, "AutoScan", ButtonProps.AutoScan)
         retval = SaveINISetting(outProfile, viewRelSection, "ScanFrequency", ButtonProps.ScanFrequency)
 
-        retval = SaveINISetting(outProfile, viewRelSection, "AutoIndex", ButtonProps.AutoIndex)
+        retval = SaveINISetting(outProfile, "workflow", "AutoIndex", ButtonProps.AutoIndex)
         ' RemoveBlankPages is also written to "cleanup" below as "1" or "0", and IRLoadProfile
         ' reads it from "cleanup".
         retval = SaveINISetting(outProfile, viewRelSection, "RemoveBlankPages", ButtonProps.RemoveBlankPages)
@@ -1183,11 +1187,7 @@ IRSaveProfileErr:
         viewRelSection = "io"
         ButtonProps.XMLPath = GetINISetting(inifile, viewRelSection, "XMLPath")
 
-        If LCase(GetINISetting(inifile, viewRelSection, "FTPPassword")) = "true" Then
-            ButtonProps.ftpPassword = True
-        Else
-            ButtonProps.ftpPassword = False
-        End If
+        ButtonProps.ftpPassword = GetINISetting(inifile, viewRelSection, "FTPPassword")
 
         If LCase(GetINISetting(inifile, viewRelSection, "ToFTP")) = "true" Then
             ButtonProps.RoutetoFTP = True
@@ -1195,17 +1195,9 @@ IRSaveProfileErr:
             ButtonProps.RoutetoFTP = False
         End If
 
-        If LCase(GetINISetting(inifile, viewRelSection, "Domain")) = "true" Then
-            ButtonProps.Domain = True
-        Else
-            ButtonProps.Domain = False
-        End If
+        ButtonProps.Domain = GetINISetting(inifile, viewRelSection, "Domain")
 
-        If LCase(GetINISetting(inifile, viewRelSection, "FTPUser")) = "true" Then
-            ButtonProps.ftpUser = True
-        Else
-            ButtonProps.ftpUser = False
-        End If
+        ButtonProps.ftpUser = GetINISetting(inifile, viewRelSection, "FTPUser")
 
         ' This second read of UploadToHttp replaces the "true" check above with a plain
         ' string-to-Boolean conversion, so "1" also counts as True. A blank value fails and keeps
@@ -1379,7 +1371,7 @@ IRSaveProfileErr:
             ButtonProps.PreserveIndexValues = False
         End If
 
-        If LCase(GetINISetting(inifile, viewRelSection, "Index.CreateDBStamp")) = "true" Then
+        If LCase(GetINISetting(inifile, "io", "Index.CreateDBStamp")) = "true" Then
             ButtonProps.IndexCreateTimeStamp = True
         Else
             ButtonProps.IndexCreateTimeStamp = False
@@ -1583,12 +1575,12 @@ IRSaveProfileErr:
         ElseIf LanmeRixDefaults.FormFactor = "800" Or isbuttonform = True Then
             Inform.Width = 800
             Inform.Height = 600
+            Inform.MaximizeBox = True
             If isbuttonform Then
                 Inform.MaximizeBox = False
             Else
                 Inform.MaximizeBox = True
             End If
-            Inform.MaximizeBox = True
             Inform.MinimizeBox = True
         ElseIf LanmeRixDefaults.FormFactor = "1024" Then
             Inform.Width = 1024
@@ -1631,9 +1623,9 @@ IRSaveProfileErr:
 
         Dim lngStyle As Long
 
-        lngStyle = GetWindowLong(hWnd, GWL_STYLE)
+        lngStyle = GetWindowLong(New IntPtr(hWnd), GWL_STYLE)
         lngStyle = lngStyle And Not WS_MINIMIZEBOX
-        SetWindowLong(hWnd, GWL_STYLE, lngStyle)
+        SetWindowLong(New IntPtr(hWnd), GWL_STYLE, CInt(lngStyle))
     End Sub
 #End Region
 
@@ -1645,7 +1637,7 @@ IRSaveProfileErr:
     ''' </summary>
     Public Function DisableCloseButton(ByVal frm As Form) As Boolean
 
-        Dim hMenu As Long
+        Dim hMenu As IntPtr
         Dim result1 As Long, result2 As Long
 
         hMenu = GetSystemMenu(frm.Handle, 0)
@@ -1660,11 +1652,11 @@ IRSaveProfileErr:
 
     End Function
 
-    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As Long, ByVal bRevert As Long) As Long
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As Long, _
-    ByVal nPosition As Long, ByVal wFlags As Long) As Long
-    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hWnd As Long, ByVal nIndex As Long, ByVal dwNewLong As Long) As Long
-    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hWnd As Long, ByVal nIndex As Long) As Long
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Integer) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, _
+    ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
+    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
+    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
 
 #End Region
 
@@ -1774,6 +1766,7 @@ IRSaveProfileErr:
 
             ' The %BarcodeN tokens are replaced before the %BarN tokens. The other order would let
             ' %Bar2 consume the start of %Barcode2 and leave "code2" behind.
+            rnstring = Replace(rnstring, "%barcode10", bc(9), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%barcode1", bc(0), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Barcode2", bc(1), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Barcode3", bc(2), 1, -1, CompareMethod.Text)
@@ -1783,8 +1776,8 @@ IRSaveProfileErr:
             rnstring = Replace(rnstring, "%Barcode7", bc(6), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Barcode8", bc(7), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Barcode9", bc(8), 1, -1, CompareMethod.Text)
-            rnstring = Replace(rnstring, "%barcode10", bc(9), 1, -1, CompareMethod.Text)
 
+            rnstring = Replace(rnstring, "%bar10", bc(9), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Bar1", bc(0), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Bar2", bc(1), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Bar3", bc(2), 1, -1, CompareMethod.Text)
@@ -1794,7 +1787,6 @@ IRSaveProfileErr:
             rnstring = Replace(rnstring, "%Bar7", bc(6), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Bar8", bc(7), 1, -1, CompareMethod.Text)
             rnstring = Replace(rnstring, "%Bar9", bc(8), 1, -1, CompareMethod.Text)
-            rnstring = Replace(rnstring, "%bar10", bc(9), 1, -1, CompareMethod.Text)
 
             '/////////////////// Keep Legacy []
             rnstring = Replace(rnstring, "[barcode1]", bc(0), 1, -1, CompareMethod.Text)
@@ -2140,11 +2132,7 @@ GetFileNameError:
             ButtonProps.DisplayPageFlowBeforeProcess = False
         End If
 
-        If LCase(GetINISetting(IniFile, inProfile, "FTPPassword")) = "true" Then
-            ButtonProps.ftpPassword = True
-        Else
-            ButtonProps.ftpPassword = False
-        End If
+        ButtonProps.ftpPassword = GetINISetting(IniFile, inProfile, "FTPPassword")
 
         If LCase(GetINISetting(IniFile, inProfile, "ToFTP")) = "true" Then
             ButtonProps.RoutetoFTP = True
@@ -2152,17 +2140,9 @@ GetFileNameError:
             ButtonProps.RoutetoFTP = False
         End If
 
-        If LCase(GetINISetting(IniFile, inProfile, "Domain")) = "true" Then
-            ButtonProps.Domain = True
-        Else
-            ButtonProps.Domain = False
-        End If
+        ButtonProps.Domain = GetINISetting(IniFile, inProfile, "Domain")
 
-        If LCase(GetINISetting(IniFile, inProfile, "FTPUser")) = "true" Then
-            ButtonProps.ftpUser = True
-        Else
-            ButtonProps.ftpUser = False
-        End If
+        ButtonProps.ftpUser = GetINISetting(IniFile, inProfile, "FTPUser")
 
         If LCase(GetINISetting(IniFile, inProfile, "DisplayPageFlowBeforeProcess")) = "true" Then
             ButtonProps.DisplayPageFlowBeforeProcess = True
