@@ -34,7 +34,7 @@ Module ModuleComm
             i = i + 1
         Loop
         strtmp = Right(flname, Len(flname) - j)
-        i = InStr(strtmp, ".")
+        i = InStrRev(strtmp, ".")
         If i <> 0 Then
             strtmp = Microsoft.VisualBasic.Left(strtmp, i - 1)
         End If
@@ -205,6 +205,7 @@ Module ModuleComm
         Exit Sub
 errHnd:
         Dim ex As Exception
+        WriteLog(2, "LoadUserDataSet: " & Err.Description)
         Exit Sub
 
     End Sub
@@ -277,7 +278,7 @@ errHnd:
             End If
 
         Catch ex As Exception
-
+            WriteLog(2, "LoadIndexAdminDataSet: " & ex.Message)
         End Try
     End Sub
 
@@ -435,10 +436,10 @@ errHnd:
         Try
             If ButtonProps.FTPisSecure Then
                 _sftp.Disconnect()
-                writelog(2, "SFTP:" & Format(Now, "hhmmss") & "Disconnected")
+                writelog(2, "SFTP:" & Format(Now, "HHmmss") & "Disconnected")
             Else
                 _ftp.Disconnect()
-                writelog(2, "FTP:" & Format(Now, "hhmmss") & "Disconnected")
+                writelog(2, "FTP:" & Format(Now, "HHmmss") & "Disconnected")
             End If
             Return True
         Catch ex As Exception
@@ -505,7 +506,7 @@ errHnd:
 
             Else
                 errorstring = "Local Path not found"
-                Return False
+                Return errorstring
             End If
             localPath = PathName
             RemoteName = ButtonProps.HttpServer
@@ -629,7 +630,10 @@ errHnd:
             FTPSubfolder = ButtonProps.HttpSubFolder
             Dim fname As String = System.IO.Path.GetFileName(FileName)
 
-            Return _sftp.FileExists(FTPSubfolder & "/" & fname)
+            If ButtonProps.FTPisSecure Then
+                Return _sftp.FileExists(FTPSubfolder & "/" & fname)
+            End If
+            Return _ftp.FileExists(FTPSubfolder & "/" & fname)
 
 
         Catch ex As Exception
@@ -654,14 +658,14 @@ errHnd:
 
             Else
                 errorstring = "Local file not found"
-                Return False
+                Return errorstring
             End If
             localFileName = fileName
             RemoteName = ButtonProps.HttpServer
             Dim FTPSubfolder As String
             FTPSubfolder = ""
 
-            If ButtonProps.indexSQLDBName.ToLower.Contains("sql") Then
+            If ButtonProps.indexSQLDBName.ToLower.EndsWith("sql") Then
                 FTPSubfolder = ButtonProps.indexSQLDBName.Remove(ButtonProps.indexSQLDBName.Length - 3, 3)
             Else
                 FTPSubfolder = "ImageRamp"
@@ -687,9 +691,9 @@ errHnd:
 
                 strZoneFile = File.OpenRead(localFileName)
                 ReDim ftpBuffer(CInt(strZoneFile.Length) - 1)
-                ftpResponseStream = ftpRequest.GetRequestStream
                 strZoneFile.Read(ftpBuffer, 0, ftpBuffer.Length)
                 strZoneFile.Close()
+                ftpResponseStream = ftpRequest.GetRequestStream
 
                 ftpResponseStream.Write(ftpBuffer, 0, ftpBuffer.Length)
                 ftpResponseStream.Close()
@@ -702,15 +706,16 @@ errHnd:
                         .KeepAlive = False
                         .UseBinary = False
                         .UsePassive = True
+                        .EnableSsl = True
                         .Method = WebRequestMethods.Ftp.UploadFile
                         .Timeout = 180000
                     End With
 
                     Dim strXMlFile As FileStream = File.OpenRead(localFileName)
-                    Dim ftp2ResponseStream As Stream = ftp2Request.GetRequestStream
                     Dim ftp2Buffer(CInt(strXMlFile.Length) - 1) As Byte
                     strXMlFile.Read(ftp2Buffer, 0, ftp2Buffer.Length)
                     strXMlFile.Close()
+                    Dim ftp2ResponseStream As Stream = ftp2Request.GetRequestStream
 
                     ftp2ResponseStream.Write(ftp2Buffer, 0, ftp2Buffer.Length)
                     ftp2ResponseStream.Close()

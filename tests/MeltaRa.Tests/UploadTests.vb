@@ -152,7 +152,7 @@ Public Class UploadTests
         Answering(Sub() Assert.Equal("The upload of gone.pdf failed", UploadSplit(missing)))
         Assert.False(FTP_UploadFileKellerman(missing, "gone.pdf"))
         Assert.False(SaveToRestURL(missing, ""))
-        Assert.Equal("False", FTP_UploadFile2(missing))
+        Assert.Equal("Local file not found", FTP_UploadFile2(missing))
         Dim log = File.ReadAllText(WriteLog(2, "end"))
         Assert.Contains("SFTP connection Failed:", log)
         Assert.Contains("FTP: Local file not found:" & missing, log)
