@@ -23,7 +23,7 @@ Public Class frmIndexList
         If ButtonProps.IndexUsingInternalProfiles = True Then
 
             If ButtonProps.IndexDBType.ToLower = "sql" Then
-                ConnString = "Server=" & ButtonProps.indexSQLServer & ";Database=" & ButtonProps.indexSQLDBName & ";User ID=" & ButtonProps.indexSQLLoginName & ";Password=" & ButtonProps.indexSQLPassword & ";"
+                ConnString = "Provider=SQLOLEDB;Server=" & ButtonProps.indexSQLServer & ";Database=" & ButtonProps.indexSQLDBName & ";User ID=" & ButtonProps.indexSQLLoginName & ";Password=" & ButtonProps.indexSQLPassword & ";"
 
             ElseIf ButtonProps.IndexDBType.ToLower = "access" Then                                                      'External Admin DB
                 DBName = ButtonProps.IndexDBName
