@@ -602,6 +602,7 @@ Partial Public Class frmSettings
         ' they are disposed here.
         br.Dispose()
         sbTextBrush.Dispose()
+        sf.Dispose()
 
     End Sub
 
@@ -619,7 +620,12 @@ Partial Public Class frmSettings
         Else
             ' CInt rounds to the nearest even number on halves. For example, "2.5" stores 2 and
             ' "3.5" stores 4.
-            ButtonProps.SpeckleSize = CInt(txtSpeckle.Text)
+            Try
+                ButtonProps.SpeckleSize = CInt(txtSpeckle.Text)
+            Catch ex As OverflowException
+                MsgBox("Please enter a numeric value", MsgBoxStyle.Exclamation)
+                txtSpeckle.Text = ""
+            End Try
         End If
     End Sub
     Private Sub txtBorderSize_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtBorderSize.TextChanged
