@@ -82,12 +82,13 @@ Partial Public Class frmSettings
 
             If CfgObj <> 0 Then
                 NsOCR.Cfg_Destroy(CfgObj)
+                CfgObj = 0
             End If
-            ' An exception before here skips the rest of the options with no message, so later
+            ' An exception before here skips the rest of the options and is logged, so later
             ' boxes keep their previous state.
             NsOCR.Engine_Uninitialize()
         Catch ex As Exception
-
+            WriteLog(LogLevel.ERROR, "Error loading LanmeRix OCR Settings: " & ex.Message)
         End Try
     End Sub
 
