@@ -168,6 +168,8 @@ Module mIndexFile
 
 
         Catch ex As Exception
+            If locSqlConnection.State = ConnectionState.Open Then locSqlConnection.Close()
+            If locDbConnection.State = ConnectionState.Open Then locDbConnection.Close()
         End Try
     End Function
 
@@ -290,9 +292,9 @@ Module mIndexFile
 
             locLogText = "     " & strText
             tw = New System.IO.StreamWriter(locLogFilePath, True)
-            ' "hhmmss" is a 12-hour clock with no AM/PM marker, so morning and afternoon entries
-            ' share the same hour digits.
-            tw.WriteLine(Format(Now(), "hhmmss") & locLogText)
+            ' "HHmmss" is a 24-hour clock, so morning and afternoon entries have distinct hour
+            ' digits.
+            tw.WriteLine(Format(Now(), "HHmmss") & locLogText)
             tw.Close()
 
             Return locLogFilePath
@@ -319,7 +321,7 @@ Module mIndexFile
         Dim tw As System.IO.TextWriter
         Dim strTempFormat As String
 
-        Dim stTimeNow As String = Format(Now(), "MM-dd-yy:hhmm")
+        Dim stTimeNow As String = Format(Now(), "MM-dd-yy:HHmm")
 
         If Not System.IO.Directory.Exists(App_Path() & "log\") Then
             System.IO.Directory.CreateDirectory(App_Path() & "log\")
@@ -334,7 +336,7 @@ Module mIndexFile
         locLogFilePath = App_Path() & "log\" & LanmeRixDefaults.ScannerSerial & "_" & Format(Now(), "MMM-yyyy") & ".log"
 
 
-        ' Line layout: *** [profile]-{MM-dd-yy:hhmm}serial,user,OCRtoPDF,format.
+        ' Line layout: *** [profile]-{MM-dd-yy:HHmm}serial,user,OCRtoPDF,format.
         locLogText = "*** [" & SelectedProfile & "]-{" & stTimeNow & "}" & LanmeRixDefaults.ScannerSerial & "," & IRSession.User & "," & ButtonProps.OCRtoPDF & "," & strTempFormat
 
         tw = New System.IO.StreamWriter(locLogFilePath, True)
@@ -394,7 +396,7 @@ Module mIndexFile
         locOutputString = Replace(locOutputString, "[page]", "1", , , vbTextCompare)
 
         If InStr(locOutputString, "%utctime", vbTextCompare) > 0 Then
-            locDefaultTimeString = Format(Now(), "HH:mm:ss")
+            locDefaultTimeString = Format(Now().ToUniversalTime(), "HH:mm:ss")
             locOutputString = Replace(locOutputString, "%utctime", locDefaultTimeString, , , vbTextCompare)
             locIncludesDatePageOrTimeFlag = locIncludesDatePageOrTimeFlag + 1
         End If
@@ -485,6 +487,7 @@ Module mIndexFile
         locOutputString = Replace(locOutputString, "%bar8", locBarcodes(7), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%bar9", locBarcodes(8), , , vbTextCompare)
 
+        locOutputString = Replace(locOutputString, "%Barcode10", locBarcodes(9), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%Barcode1", locBarcodes(0), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%Barcode2", locBarcodes(1), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%Barcode3", locBarcodes(2), , , vbTextCompare)
@@ -494,7 +497,6 @@ Module mIndexFile
         locOutputString = Replace(locOutputString, "%Barcode7", locBarcodes(6), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%Barcode8", locBarcodes(7), , , vbTextCompare)
         locOutputString = Replace(locOutputString, "%Barcode9", locBarcodes(8), , , vbTextCompare)
-        locOutputString = Replace(locOutputString, "%Barcode10", locBarcodes(9), , , vbTextCompare)
 
         ' The whole barcode string is inserted unchanged, separators included.
         locOutputString = Replace(locOutputString, "%AllBarcodes", inBarcode, , , vbTextCompare)
@@ -598,7 +600,7 @@ errHandler:
             ' fallback.
             locDefaultString = GetOutputString(locDefaultString, sBarcode, "|", True, sPageCount)
 
-            If locDefaultString.ToLower.Contains("%filesize") Then
+            If locDefaultString.ToLower.Contains("%filesize") OrElse locDefaultString.ToLower.Contains("[filesize]") Then
 
                 If (System.IO.File.Exists(SplitFiles(ActiveFile.SplitNumber).LocalPath)) Then
                     Dim fileinfostring As System.IO.FileInfo = New System.IO.FileInfo(SplitFiles(ActiveFile.SplitNumber).LocalPath)
@@ -675,7 +677,7 @@ GetField_Err:
     ''' means five characters from position 3, and "(5)" means one character. Only one layer of each
     ''' bracket kind is removed. Any conversion error sets outString to "".
     ''' </summary>
-    Public Sub GetTextbyColumn(ByVal InString As String, ByVal inColumns As String, ByVal outString As String)
+    Public Sub GetTextbyColumn(ByVal InString As String, ByVal inColumns As String, ByRef outString As String)
         Dim locSearchStart As Integer
         Dim locPositionStart As Integer
         Dim locPositionEnd As Integer
@@ -716,7 +718,7 @@ GetColumn_Err:
     ''' <summary>
     ''' Parses inColumns the same way as GetTextbyColumn.
     ''' </summary>
-    Public Sub GetTextbyField(ByVal InString As String, ByVal inColumns As String, ByVal outString As String)
+    Public Sub GetTextbyField(ByVal InString As String, ByVal inColumns As String, ByRef outString As String)
         Dim locSearchStart As Integer
         Dim locPositionStart As Integer
         Dim locPositionEnd As Integer
@@ -777,21 +779,28 @@ GetColumn_Err:
 
 
         Dim regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+        Dim locParentKey As Microsoft.Win32.RegistryKey
 
 
         If regkey IsNot Nothing Then
 
+            locParentKey = regkey
             regkey = regkey.OpenSubKey("ODBC")
+            locParentKey.Close()
 
 
             If regkey IsNot Nothing Then
 
+                locParentKey = regkey
                 regkey = regkey.OpenSubKey("ODBC.INI")
+                locParentKey.Close()
 
 
                 If regkey IsNot Nothing Then
 
+                    locParentKey = regkey
                     regkey = regkey.OpenSubKey("ODBC Data Sources")
+                    locParentKey.Close()
 
 
                     If regkey IsNot Nothing Then
@@ -811,7 +820,7 @@ GetColumn_Err:
                     End If
 
                     ' regkey is Nothing here when the data-sources key is missing, and the Try
-                    ' absorbs the resulting exception. Only the last opened key is closed.
+                    ' absorbs the resulting exception. Each parent key is closed once its child is opened.
                     Try
 
                         regkey.Close()
