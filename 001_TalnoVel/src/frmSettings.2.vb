@@ -452,7 +452,11 @@ Partial Public Class frmSettings
         If txtCropBorderSize.Text = "" Then
             ButtonProps.BorderSize = 0
         ElseIf IsNumeric(txtCropBorderSize.Text) Then
-            ButtonProps.BorderSize = CInt(txtCropBorderSize.Text)
+            Try
+                ButtonProps.BorderSize = CInt(txtCropBorderSize.Text)
+            Catch ex As OverflowException
+                MsgBox("Please enter a Numeric Value.")
+            End Try
         Else
             MsgBox("Please enter a Numeric Value.")
         End If
