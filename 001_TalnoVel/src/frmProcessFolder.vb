@@ -847,7 +847,7 @@ next_File:
         Dim monthName As String
         Dim timeStamp As String
         Dim curTimerX As String
-        timeStamp = Format(Now, "MM-dd-yy:hhmm")
+        timeStamp = Format(Now, "MM-dd-yy:HHmm")
         Dim datastring As String
         If Directory.Exists(App_Path() & "log\") = False Then
             Directory.CreateDirectory(App_Path() & "log\")
