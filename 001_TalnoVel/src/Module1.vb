@@ -1678,11 +1678,12 @@ whoa:
                     barcodes(bCnt) = ToFileNamePart(sArray(bCnt))
                     If bCnt >= 15 Then Exit For
                 Next
-                outFileName = Replace(outFileName, "%numbarcodes", bCnt.ToString, , , CompareMethod.Text)
+                outFileName = Replace(outFileName, "%numbarcodes", UBound(sArray).ToString, , , CompareMethod.Text)
             End If
             ' These replacements run whenever inBarcode is non-empty, even when it holds only
             ' spaces, in which case the tokens become empty. When inBarcode is "", the barcode
             ' tokens stay in the name.
+            outFileName = Replace(outFileName, "%barcode10", barcodes(10), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%barcode1", barcodes(1), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Barcode2", barcodes(2), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Barcode3", barcodes(3), , , CompareMethod.Text)
@@ -1692,7 +1693,7 @@ whoa:
             outFileName = Replace(outFileName, "%Barcode7", barcodes(7), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Barcode8", barcodes(8), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Barcode9", barcodes(9), , , CompareMethod.Text)
-            outFileName = Replace(outFileName, "%barcode10", barcodes(10), , , CompareMethod.Text)
+            outFileName = Replace(outFileName, "%bar10", barcodes(10), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Bar1", barcodes(1), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Bar2", barcodes(2), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Bar3", barcodes(3), , , CompareMethod.Text)
@@ -1702,7 +1703,6 @@ whoa:
             outFileName = Replace(outFileName, "%Bar7", barcodes(7), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Bar8", barcodes(8), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "%Bar9", barcodes(9), , , CompareMethod.Text)
-            outFileName = Replace(outFileName, "%bar10", barcodes(10), , , CompareMethod.Text)
 
             outFileName = Replace(outFileName, "[barcode1]", barcodes(1), , , CompareMethod.Text)
             outFileName = Replace(outFileName, "[Barcode2]", barcodes(2), , , CompareMethod.Text)
