@@ -53,6 +53,8 @@ Public Class StationTests
             f.radioThicken.Checked = True
             f.combIndexProfile.Items.Add("Invoices")
             f.combIndexProfile.SelectedIndex = 0
+            f.chkAutoIndex.Checked = True
+            ButtonProps.PreserveIndexValues = True : ButtonProps.IndexCreateTimeStamp = True : ButtonProps.ftpUser = "scanner"
             f.cmdSave.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using
@@ -68,6 +70,8 @@ Public Class StationTests
         Assert.Equal(3, dfBarCode.LineJump)
         Assert.Equal({180S, 1S}, {ButtonProps.Rotation, ButtonProps.Thicken_Thin})
         Assert.Equal("Invoices", ButtonProps.IndexProfileName)
+        Assert.Equal({True, True, True}, {ButtonProps.AutoIndex, ButtonProps.PreserveIndexValues, ButtonProps.IndexCreateTimeStamp})
+        Assert.Equal("scanner", ButtonProps.ftpUser)
         Assert.Equal(newOut, GetINISetting(profile, "io", "DestFolder"))
         Using f As New frmSettings
             f.Show()
@@ -122,6 +126,13 @@ Public Class StationTests
             End Using
         End Using
         Assert.Equal("Invoices|access|" & Path.Combine(Dir, "index.mdb") & "|True", seen)
+    End Sub
+
+    <Fact>
+    Public Sub NameMasksTakeTheTenthBarcode()
+        Dim bars As String = "A|B|C|D|E|F|G|H|I|J"
+        Assert.Equal("J-J", Module1.GetFileName("%barcode10-%bar10", bars, "|", "scan", ""))
+        Assert.Equal("J", mIndexFile.GetOutputString("%Barcode10", bars, "|"))
     End Sub
 
     ''' <summary>Writes a three-page white TIFF: two split files at two pages per document.</summary>

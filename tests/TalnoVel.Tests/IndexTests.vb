@@ -52,23 +52,25 @@ Public Class IndexTests
     <Fact>
     Public Sub DocumentIsIndexedIntoCsvXmlAndPdf()
         Dim root = Scan(Fields({"InvoiceNo", "Text", "", True, "Invoice number", "TextBox", True, True, "INV-\d+"},
-                               {"InvDate", "Date", "", True, "Invoice date", "TextBox", True, False, ""}))
+                               {"InvDate", "Date", "", True, "Invoice date", "TextBox", True, False, ""},
+                               {"Note", "Text", "", True, "Note", "TextBox", True, False, ""}))
         Dim batchPdf = SplitFiles(1).LocalPath
         Assert.True(File.Exists(batchPdf))
         Dim f As New frmIndexDesktop
         f.Show() : Application.DoEvents()
         Assert.Equal(1, f.GdViewer1.CurrentPage)
-        Assert.Equal({"txtValue_Text", "txtValue_Date"}, f.PanelIndexFile.Controls.OfType(Of TextBox).Select(Function(c) c.Name).ToArray)
+        Assert.Equal({"txtValue_Text", "txtValue_Date", "txtValue_Text"}, f.PanelIndexFile.Controls.OfType(Of TextBox).Select(Function(c) c.Name).ToArray)
         Field(f, "InvoiceNo").Text = "INV-001"
         Field(f, "InvDate").Text = "2024/5/1"
+        Field(f, "Note").Text = "R&D <2>"
         HostButton(f, "Index").PerformClick() : Application.DoEvents()
         Dim outDir = Path.Combine(root, "out")
         Assert.True(f.IsDisposed OrElse Not f.Visible)
         Assert.StartsWith("%PDF", File.ReadAllText(Path.Combine(outDir, "INV-001.pdf")).Substring(0, 4))
-        Assert.Equal({"InvoiceNo,InvDate", """INV-001"",#2024/05/01#"}, File.ReadAllLines(Path.Combine(outDir, "INV-001.csv")))
+        Assert.Equal({"InvoiceNo,InvDate,Note", """INV-001"",#2024/05/01#,""R&D <2>"""}, File.ReadAllLines(Path.Combine(outDir, "INV-001.csv")))
         Dim x = XDocument.Load(Path.Combine(outDir, "INV-001.xml")).Root.Elements.ToList
-        Assert.Equal({"InvoiceNo", "InvDate"}, x.Select(Function(e) e.Attribute("name").Value).ToArray)
-        Assert.Equal({"INV-001", "#2024/05/01#"}, x.Select(Function(e) e.Value).ToArray)
+        Assert.Equal({"InvoiceNo", "InvDate", "Note"}, x.Select(Function(e) e.Attribute("name").Value).ToArray)
+        Assert.Equal({"INV-001", "#2024/05/01#", "R&D <2>"}, x.Select(Function(e) e.Value).ToArray)
         Assert.False(File.Exists(batchPdf))
         Assert.False(File.Exists(Path.Combine(root, "in", "scan.tif")))
         Directory.Delete(root, True)
@@ -76,7 +78,7 @@ Public Class IndexTests
 
     <Fact>
     Public Sub FieldsTakeDefaultsListsAndAreValidated()
-        Dim root = Scan(Fields({"InvoiceNo", "Text", "", True, "", "TextBox", True, True, "INV-\d+"},
+        Dim root = Scan(Fields({"InvoiceNo", "Text", "", True, "", "TextBox", True, True, "INV-\d+|CR-\d+"},
                     {"InvDate", "Date", "", True, "", "TextBox", True, False, ""},
                     {"DocType", "Numeric", "1=Invoice;2=Receipt", True, "", "ComboBox", False, False, ""},
                     {"Source", "Text", "%filename", True, "", "TextBox", False, False, ""},
@@ -94,12 +96,22 @@ Public Class IndexTests
         Assert.False(valid())
         Field(f, "InvoiceNo").Text = "XYZ-1"
         Assert.False(valid())
+        ' The whole value has to match the rule, whichever alternative it takes.
+        Field(f, "InvoiceNo").Text = "INV-7 extra"
+        Assert.False(valid())
         Field(f, "InvoiceNo").Text = "INV-7"
         Assert.True(valid())
         Field(f, "InvDate").Text = "2024/13/45"
         Assert.False(valid())
         Field(f, "InvDate").Text = "2024/12/31"
         Assert.True(valid())
+        ' A day-first source format holds on a month-first culture.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        ButtonProps.IndexDateSource = "d/M/yyyy"
+        Field(f, "InvDate").Text = "25/12/2024"
+        Assert.True(valid())
+        Threading.Thread.CurrentThread.CurrentCulture = culture
         f.Close()
         Directory.Delete(root, True)
     End Sub

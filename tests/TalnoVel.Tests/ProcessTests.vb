@@ -44,10 +44,20 @@ Public Class ProcessTests
         form.cmdStart.PerformClick()
         Assert.True(WaitFor(Function() Directory.GetFiles(backup).Length = 3, 120))
         form.cmdStopProcess.PerformClick()
-        form.Close()
 
         Assert.Single(Directory.GetFiles(watch))
         Assert.Equal(6, Directory.GetFiles(out, "*.tif").Length)
         Assert.Equal(1, TiffPageCount(Directory.GetFiles(out, "*.tif").First))
+        ' A pass still running when Stop was clicked leaves the timer stopped.
+        GetType(frmWatchFolder).GetMethod("TimerWatch_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form.TimerWatch, EventArgs.Empty})
+        Assert.False(form.TimerWatch.Enabled)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NameMasksTakeTheTenthBarcodeAndCountThem()
+        Dim bars As String = "A|B|C|D|E|F|G|H|I|J"
+        Assert.Equal("J-J-10", GetFileName("%barcode10-%bar10-%numbarcodes", bars, "|", "scan", ""))
+        Assert.Equal("J-J-10", mIndexFile.GetOutputString("%Barcode10-%bar10-%NumBarcodes", bars, "|"))
     End Sub
 End Class
