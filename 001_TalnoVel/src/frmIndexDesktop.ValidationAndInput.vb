@@ -448,11 +448,7 @@ Partial Public Class frmIndexDesktop
         Try
             If IsNothing(myTextControl) And IsNothing(myComboControl) Then Exit Sub
 
-            If dfBarcode.everyPage Then
-                frmKB = New frmKeyBoard
-            Else
-                frmKB = New frmKeyBoard
-            End If
+            frmKB = New frmKeyBoard
             ' The keyboard form reads and writes strKeyboardTemp. A combo field takes precedence,
             ' and the text is written back only on OK.
             If IsNothing(myComboControl) Then
