@@ -426,8 +426,6 @@ Partial Public Class frmIndexDesktop
                     xmlDelim.WriteLine("</Document>")
                     xmlDelim.Close()
                     Try
-                        'defect 178, file does not process after the first file.
-                        'fix, wrap in a try statement 
                         Dim IndexResult = String.Empty
                     Catch ex As Exception
 
