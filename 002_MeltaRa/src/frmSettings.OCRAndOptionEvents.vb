@@ -108,10 +108,8 @@ Partial Public Class frmSettings
             ' A zero CfgObj means no configuration is open, so the user is told and nothing is
             ' written.
             If CfgObj = 0 Then
-                If CfgObj = 0 Then
-                    ShowMessage("LanmeRix OCR was not initialized properly to save settings", False, False, True)
-                    Return
-                End If
+                ShowMessage("LanmeRix OCR was not initialized properly to save settings", False, False, True)
+                Return
             End If
             NsOCR.Cfg_SetOption(CfgObj, 0, "Binarizer/BinSmooth", buffer)
 
