@@ -174,7 +174,7 @@ Public Structure RGBQUAD
         If Result = 0 Then
             ' -1 can never equal a rounded percentage, so the first successful reading always
             ' updates the bar.
-            Dim pctCompleteYesterday As Single = -1
+            Dim pctCompletePrevious As Single = -1
             progressBar.Maximum = 100
             OCRState = OCRSTATES.Active
             While True
@@ -183,11 +183,11 @@ Public Structure RGBQUAD
                     ' The fraction is rounded to a whole percent and stored back, so the bar is
                     ' redrawn only when the percent changes. For example, 0.437 gives 44.
                     pcntComplete = CInt(pcntComplete * 100)
-                    If pcntComplete <> pctCompleteYesterday Then
+                    If pcntComplete <> pctCompletePrevious Then
                         ' Value outside 0 to 100 throws, so this relies on the engine reporting a
                         ' fraction between 0 and 1.
                         progressBar.Value = CInt(pcntComplete)
-                        pctCompleteYesterday = pcntComplete
+                        pctCompletePrevious = pcntComplete
                     End If
                 End If
                 ' The loop keeps polling only while Result and Status are both 0.
