@@ -68,7 +68,7 @@ Partial Public Class frmIndexDesktop
                                 Dim myValue As Date
 
                                 ' The value has to match the IndexDateSource format exactly under
-                                ' en-US rules. The check below applies the same exact parse.
+                                ' en-US rules.
                                 If DateTime.TryParseExact(strFieldName, ButtonProps.IndexDateSource, New CultureInfo("en-US"), DateTimeStyles.None, myValue) Then
                                 Else
                                     mymessage = "The field " & strFieldTag & " is not a valid date entry! " & ButtonProps.IndexDateSource
@@ -89,14 +89,6 @@ Partial Public Class frmIndexDesktop
                                 Return False
 
                             End Try
-                            If Not DateTime.TryParseExact(strFieldName, ButtonProps.IndexDateSource, New CultureInfo("en-US"), DateTimeStyles.None, New Date) Then
-                                mymessage = "The field " & strFieldTag & " is not a valid date entry! " & ButtonProps.IndexDateSource
-                                If ButtonProps.DisablePrompts Then
-                                Else
-                                    ShowMessage(mymessage, False, False, True)
-                                End If
-                                Return False
-                            End If
                         End If
                     ElseIf EditableControlTypes(intEditableField).ToLower = "numeric" Then
                         ' Empty is allowed here; a blank required field is caught by the required
