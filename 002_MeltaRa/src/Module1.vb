@@ -818,6 +818,7 @@ Module Module1
             IRSession.DomainLogin = GetINISetting(iniFile, GeneralProfile, "DomainLogin")
             IRSession.DomainPassword = GetINISetting(iniFile, GeneralProfile, "DomainPassword")
 
+            value = GetINISetting(iniFile, GeneralProfile, "SiteIdentityColor")
             If (value <> "") Then
                 IRSession.SiteIdentityColor = Color.FromArgb(CType(value, Integer))
             End If

@@ -10,7 +10,7 @@ Public Class StationTests
         File.WriteAllLines(profile, {"ImageRamp Profile", "[io]", "DestFolder=" & Path.Combine(Dir, "out"), "SourceFolder=" & Path.Combine(Dir, "in"),
                                      "NameMask=%BaseName_%Date", "HttpServer=127.0.0.1", "[splitting]", "PagesPerDoc=2", "SplitMode=2", "[barcodes]", "Type=5"})
         Dim site = Path.Combine(Dir, "site.ini")
-        File.WriteAllLines(site, {"[General]", "CompanyName=Acme", "ScannerSerial=SN-42", "Language=English", "SelectedProfile=" & profile})
+        File.WriteAllLines(site, {"[General]", "LoggingLevel=Verbose", "CompanyName=Acme", "ScannerSerial=SN-42", "Language=English", "SelectedProfile=" & profile})
         StartStation(site)
         Return profile
     End Function
@@ -19,6 +19,7 @@ Public Class StationTests
     Public Sub StartLoadsSiteInfoAndProfile()
         Dim profile = Start()
         Assert.Equal("Acme", LanmeRixDefaults.CompanyName)
+        Assert.Equal(1, IRSession.LoggingLevel)
         Assert.Equal("SN-42", IRSession.ScannerID)
         Assert.Equal("Acme", IRSession.Company)
         Assert.Equal(profile, IRSession.SelectedProfile)
