@@ -1366,6 +1366,7 @@ next_File:
                 Else
                     WriteExceptionLog("ProcessEntireDocument", res.ToString())
                     NsOCR.Svr_Destroy(SvrObj)
+                    SvrObj = 0
                     Exit Function
                 End If
             End If
@@ -1377,6 +1378,7 @@ next_File:
             res = NsOCR.Svr_SaveToFile(SvrObj, outputname)
             ' The server is destroyed after every save, whether or not the save succeeded.
             NsOCR.Svr_Destroy(SvrObj)
+            SvrObj = 0
             If res > &H70000000 Then
                 WriteExceptionLog("ProcessEntireDocument", res.ToString())
             End If
