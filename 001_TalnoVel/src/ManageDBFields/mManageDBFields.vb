@@ -60,7 +60,7 @@ Module mManageDBFields
                 End Try
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
