@@ -126,13 +126,9 @@ Partial Public Class frmSettings
         dfBarcode.Type = If(chkQRCodes.Checked, dfBarcode.Type Or BarcodeType.QRCode, dfBarcode.Type And Not CLng(BarcodeType.QRCode))
     End Sub
 
-    ''' <summary>LoadInterface ticks the box for thicken (1) and thin (2); ticking it keeps thin, clearing it is none.</summary>
+    ''' <summary>LoadInterface ticks the box for thicken (1) and the hidden thin option for thin (2); the box is thicken or none.</summary>
     Private Sub chkThicken_CheckedChanged(sender As Object, e As EventArgs) Handles chkThicken.CheckedChanged
-        If Not chkThicken.Checked Then
-            ButtonProps.ThickThin = 0
-        ElseIf ButtonProps.ThickThin = 0 Then
-            ButtonProps.ThickThin = 1
-        End If
+        ButtonProps.ThickThin = If(chkThicken.Checked, 1, 0)
     End Sub
 
     Private Sub optRotationAuto_CheckedChanged(sender As Object, e As EventArgs) Handles optRotationAuto.CheckedChanged

@@ -197,7 +197,7 @@ Partial Public Class frmSettings
            If ButtonProps.ThickThin = 1 Then
                Me.chkThicken.Checked = True
            ElseIf ButtonProps.ThickThin = 2 Then
-               Me.chkThicken.Checked = True
+               Me.optThin.Checked = True
            Else
                Me.optNone.Checked = True
            End If

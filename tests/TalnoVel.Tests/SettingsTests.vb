@@ -240,8 +240,12 @@ Public Class SettingsTests
     <Fact>
     Public Sub CancelLeavesTheProfileAsItWas()
         Dim f = OpenProfile(, Sub()
-                                  ButtonProps.DestinationPath = "/in/use" : ButtonProps.IndexDBType = "xls" : dfBarcode.Type = BarcodeType.Code128
+                                  ButtonProps.DestinationPath = "/in/use" : ButtonProps.IndexDBType = "xls" : dfBarcode.Type = BarcodeType.Code128 : ButtonProps.ThickThin = 2
                               End Sub)
+        ' A thin profile shows the thin option; the thicken box then means thicken.
+        Assert.True(f.optThin.Checked And Not f.chkThicken.Checked)
+        f.chkThicken.Checked = True
+        Assert.Equal(1S, ButtonProps.ThickThin)
         f.txtDestFolder.Text = "/elsewhere" : f.chkPosttoHTTP.Checked = True : f.BC39.Checked = True : f.optDBSQL.Checked = True
         Assert.Equal("/elsewhere", ButtonProps.DestinationPath)
         Click(f.cmdCancel)
