@@ -295,12 +295,10 @@ Partial Class frmSettings
             End If
 
             Do While objReader.Peek() <> -1
-                ' ReadLine strips the line end and a CRLF is appended again, so every library tag
-                ' read from the file ends in CRLF.
-                textFromFile = objReader.ReadLine() & vbCrLf
+                textFromFile = objReader.ReadLine()
                 ' Each line is split at its first bar into name and value, and the value keeps any
                 ' further bars. Lines without a bar are skipped. Example: "Date|\d+|x" gives the
-                ' name "Date" and the tag "\d+|x" plus CRLF.
+                ' name "Date" and the tag "\d+|x".
                 Dim breakPosition As Integer = InStr(textFromFile, "|")
                 If breakPosition > 0 Then
                     Dim strName As String = Strings.Left(textFromFile, (breakPosition - 1))
@@ -345,6 +343,7 @@ Partial Class frmSettings
         If ButtonProps.RegexField5 <> "" And (ButtonProps.RegexField5.EndsWith(")") = True) Then
             fieldExpression = fieldExpression & "|" & ButtonProps.RegexField5
         End If
+        If fieldExpression.StartsWith("|") Then fieldExpression = fieldExpression.Substring(1)
 
         ' The same options serve this preview and the test run, so both match alike.
         myRegExOptions = SetRegexOptions()
@@ -371,6 +370,7 @@ Partial Class frmSettings
         If ButtonProps.RegexField5Remove <> "" Then
             fieldExpression = fieldExpression & "|" & ButtonProps.RegexField5Remove
         End If
+        If fieldExpression.StartsWith("|") Then fieldExpression = fieldExpression.Substring(1)
         myRegEx = New System.Text.RegularExpressions.Regex(fieldExpression, myRegExOptions)
         For Each mymatch In myRegEx.Matches(RichTextBox1.Text)
             RichTextBox1.Select(mymatch.Index, mymatch.Length)
@@ -491,9 +491,9 @@ Partial Class frmSettings
         ButtonProps.OCRFast = False
     End Sub
     Private Sub TabControl2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl2.SelectedIndexChanged
-        ' Tab index 4 holds the library. It is rebuilt every time it is shown so it reflects the
+        ' Tab index 3 holds the library. It is rebuilt every time it is shown so it reflects the
         ' current rules, and the test box gets a copy of RichTextBox1's text.
-        If TabControl2.SelectedIndex = 4 Then
+        If TabControl2.SelectedIndex = 3 Then
             Call LoadRegexLibrary()
             RichTextBox2.Text = RichTextBox1.Text
         End If
@@ -598,7 +598,7 @@ Partial Class frmSettings
     End Sub
 
     Private Sub LibTree_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles LibTree.AfterSelect
-        ' The tag holds the pattern. Entries from the library file keep their trailing CRLF.
+        ' The tag holds the pattern.
         txtLibValue.Text = CStr(LibTree.SelectedNode.Tag)
     End Sub
 

@@ -306,7 +306,20 @@ Public Class SettingsTests
         Assert.Equal({"SplitFile 1", "2", "SplitFile 2"}, Thumbs(f.thumbRegex))
         Invoke(f, "thumbRegex_ItemClicked", 2, MouseButton.MouseButtonLeft)
         Assert.Equal("Splitting with: 1002" & vbCrLf & "Fields:" & vbCrLf & "  Total:75", f.txtPageSelected.Text)
-        f.txtLibValue.Text = "INVOICE \d+"
+        ' Later fields and remove patterns are highlighted when the first ones are empty.
+        f.txtRegexField1.Text = "" : f.txtRegexField2.Text = "(TOTAL \d+)" : f.txtRegexField2Remove.Text = "INVOICE"
+        Invoke(f, "thumbRegex_ItemClicked", 2, MouseButton.MouseButtonLeft)
+        Dim colour = Function(word As String)
+                         f.RichTextBox1.Select(f.RichTextBox1.Text.IndexOf(word), 1)
+                         Return f.RichTextBox1.SelectionColor
+                     End Function
+        Assert.Equal({Color.Red, Color.Green}, {colour("TOTAL"), colour("INVOICE")})
+        ' A pattern taken from the library file runs as written.
+        Dim library = Path.Combine(Dir, "library.txt")
+        IO.File.WriteAllLines(library, {"Invoice|INVOICE \d+"})
+        GetType(frmSettings).GetField("RegexFILE_NAME", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, library)
+        f.TabControl2.SelectedTab = f.TabLibrary
+        f.LibTree.SelectedNode = f.LibTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Invoice")
         Click(f.btnRunScript)
         Assert.Equal({"INVOICE 1002"}, f.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
         f.Close()
