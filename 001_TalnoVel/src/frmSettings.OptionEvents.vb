@@ -305,8 +305,10 @@ Partial Public Class frmSettings
                 GDImaging.ReleaseGdPictureImage(m_CurrentImage)
                 pdf.LoadFromFile(OpenFileDialog1.FileName, True)
                 m_CurrentImage = pdf.RenderPageToGdPictureImage(ButtonProps.PDFResolution, True)
+                pdf.CloseDocument()
                 GdViewerCleanup.DisplayFromGdPictureImage(m_CurrentImage)
             Else
+                GDImaging.ReleaseGdPictureImage(m_CurrentImage)
                 m_CurrentImage = GDImaging.CreateGdPictureImageFromFile(OpenFileDialog1.FileName)
             End If
 
