@@ -301,14 +301,13 @@ Partial Public Class frmSettings
             Dim pdf = New GdPicturePDF()
 
 
+            GDImaging.ReleaseGdPictureImage(m_CurrentImage)
             If Path.GetExtension(OpenFileDialog1.FileName).ToLower = ".pdf" Then
-                GDImaging.ReleaseGdPictureImage(m_CurrentImage)
                 pdf.LoadFromFile(OpenFileDialog1.FileName, True)
                 m_CurrentImage = pdf.RenderPageToGdPictureImage(ButtonProps.PDFResolution, True)
                 pdf.CloseDocument()
                 GdViewerCleanup.DisplayFromGdPictureImage(m_CurrentImage)
             Else
-                GDImaging.ReleaseGdPictureImage(m_CurrentImage)
                 m_CurrentImage = GDImaging.CreateGdPictureImageFromFile(OpenFileDialog1.FileName)
             End If
 
